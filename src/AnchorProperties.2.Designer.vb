@@ -1,0 +1,56 @@
+Partial Class AnchorProperties
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents AnchorsTab_Panel As System.Windows.Forms.Panel
+    Friend WithEvents CS_Label As System.Windows.Forms.Label
+    Friend WithEvents fy_Label As System.Windows.Forms.Label
+    Friend WithEvents Ductile_Label As System.Windows.Forms.Label
+    Friend WithEvents futa_Label As System.Windows.Forms.Label
+    Friend WithEvents SteelType_Combo As System.Windows.Forms.ComboBox
+    Friend WithEvents Steel_Label As System.Windows.Forms.Label
+    Friend WithEvents fy_Box As System.Windows.Forms.TextBox
+    Friend WithEvents futa_Box As System.Windows.Forms.TextBox
+    Friend WithEvents AnchorList As System.Windows.Forms.ListBox
+    Friend WithEvents Adhesive_GroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents SpIn_Label As System.Windows.Forms.Label
+    Friend WithEvents Cond_Label As System.Windows.Forms.Label
+    Friend WithEvents Temp_Label As System.Windows.Forms.Label
+    Friend WithEvents Drill_Label As System.Windows.Forms.Label
+    Friend WithEvents SpInBox As System.Windows.Forms.ComboBox
+    Friend WithEvents CondBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Drillbox As System.Windows.Forms.ComboBox
+    Friend WithEvents Anchor_Panel As System.Windows.Forms.Panel
+    Friend WithEvents tfix_Label As System.Windows.Forms.Label
+    Friend WithEvents tfix_Box As System.Windows.Forms.TextBox
+    Friend WithEvents Abrg_Box As System.Windows.Forms.TextBox
+    Friend WithEvents hef_Box As System.Windows.Forms.TextBox
+    Friend WithEvents Ase_Box As System.Windows.Forms.TextBox
+    Friend WithEvents ha_Box As System.Windows.Forms.TextBox
+    Friend WithEvents AnchorType_Label As System.Windows.Forms.Label
+    Friend WithEvents Help_Button As System.Windows.Forms.Button
+    Friend WithEvents Anchor_Label As System.Windows.Forms.Label
+    Friend WithEvents AnchorType_Combo As System.Windows.Forms.ComboBox
+    Friend WithEvents HeadedBolt_Picture As System.Windows.Forms.PictureBox
+    Friend WithEvents HeadedStud_Picture As System.Windows.Forms.PictureBox
+    Friend WithEvents JLHook_Picture As System.Windows.Forms.PictureBox
+    Friend WithEvents Adhesive_Picture As System.Windows.Forms.PictureBox
+    Friend WithEvents Expansion_Picture As System.Windows.Forms.PictureBox
+    Friend WithEvents Undercut_Picture As System.Windows.Forms.PictureBox
+    Friend WithEvents OKbutton As System.Windows.Forms.Button
+    Friend WithEvents Emb_label As System.Windows.Forms.Label
+    Friend WithEvents EmbBox As System.Windows.Forms.ComboBox
+    Public WithEvents Anchor_Groupbox As System.Windows.Forms.GroupBox
+    Public WithEvents CoverPanel As System.Windows.Forms.Panel
+    Public WithEvents Steel_Groupbox As System.Windows.Forms.GroupBox
+    Friend WithEvents Ductile_Box As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents LongTemp_Box As System.Windows.Forms.TextBox
+    Friend WithEvents ShortTemp_Box As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents CreateButton As System.Windows.Forms.Button
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents ScrewCoverPanel As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents da_Box As System.Windows.Forms.TextBox
+End Class
