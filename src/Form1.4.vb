@@ -52,7 +52,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ComboBox_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ConCrack_Combo.SelectedIndexChanged, ConType_Combo.SelectedIndexChanged, Grout_Combo.SelectedIndexChanged, Shear_Combo.SelectedIndexChanged, Tension_Combo.SelectedIndexChanged, Abrg_Box.Validating, epsilon0_Box.TextChanged, fc_Box.TextChanged, Nu_Box.TextChanged, Nus_Box.TextChanged, Nuseis_Box.TextChanged, Mux_Box.TextChanged, Muxs_Box.TextChanged, Muxseis_Box.TextChanged, Muy_Box.TextChanged, Muys_Box.TextChanged, Muyseis_Box.TextChanged, Vux_Box.TextChanged, Vuxseis_Box.TextChanged, Vuy_Box.TextChanged, Vuyseis_Box.TextChanged, Muz_Box.TextChanged, Muzseis_Box.TextChanged
         'We use this Flag that allows us to check if user changed combobox items
         indexchange = 1
     End Sub
@@ -88,7 +88,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         Dim RegistrationOption As String
         If QAgroup = "QAPro" Then
             RegistrationOption = "https://secure.vendor.example/product/download.php?isbn=PR8800NL"

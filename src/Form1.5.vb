@@ -712,7 +712,7 @@ Partial Public Class Form1
         e.Handled = True
     End Sub
 
-    Private Sub Hc_Box_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Hc_Box_TextChanged(sender As Object, e As EventArgs) Handles Hc_Box.TextChanged, AnchorNo_Box.TextChanged, Row_Box.TextChanged, Column_Box.TextChanged
 
         ' This only raises the flag; nothing is recalculated here.
         indexchange = 1

@@ -92,7 +92,7 @@ Partial Public Class Form1
         LeftPanel.Controls.Add(f)
     End Sub
 
-    Private Sub EditToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EditToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditToolStripButton.Click
         FrontPanel.Controls.SetChildIndex(Arrange_Picture, 0)
         FrontPanel.Controls.Item(0).Show()
         LeftPanel.Controls.Item(0).Hide()
@@ -100,7 +100,7 @@ Partial Public Class Form1
         LeftPanel.Controls.Item(0).Show()
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         ProjectInformation.ShowDialog()
 
     End Sub
@@ -164,7 +164,7 @@ Partial Public Class Form1
         Next
     End Sub
 
-    Private Sub TakeSnap_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TakeSnap_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TakeSnap.Click
         Dim back_image As Image = Arrange_Picture.Image
         My.Computer.Clipboard.SetImage(Arrange_Picture.Image)
         Arrange_Picture.BorderStyle = Windows.Forms.BorderStyle.Fixed3D
@@ -172,7 +172,7 @@ Partial Public Class Form1
         Arrange_Picture.Image = back_image
     End Sub
 
-    Private Sub ReportFont_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ReportFont_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ReportFont.Click
 
         FontDialog1.FontMustExist = True
         ' Minimum and maximum size are both 11, so the dialog only picks a typeface.
@@ -194,20 +194,20 @@ Partial Public Class Form1
         End If
 
     End Sub
-    Private Sub FontDialog1_Apply(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FontDialog1_Apply(ByVal sender As Object, ByVal e As System.EventArgs) Handles FontDialog1.Apply
         ' Only the font name is taken from the dialog; each PDF report font keeps its own fixed
         ' size and style.
         deffont = FontDialog1.Font.Name
-        Output.regTBFont = New XFont(deffont, 10, XFontStyle.Regular)
-        Output.regTB2Font = New XFont(deffont, 11, XFontStyle.Regular)
-        Output.regFont = New XFont(deffont, 11, XFontStyle.Regular)
-        Output.regSPFont = New XFont(deffont, 9, XFontStyle.Regular)
-        Output.regSPFont_sqrt = New XFont(deffont, 7, XFontStyle.Regular)
-        Output.regFont_BL = New XFont(deffont, 12, XFontStyle.Bold)
-        Output.regSPFont_BL = New XFont(deffont, 9, XFontStyle.Bold)
-        Output.regFont_UL = New XFont(deffont, 11, XFontStyle.Underline)
-        Output.HFFont = New XFont(deffont, 11, XFontStyle.Bold)
-        Output.HFItalicFont = New XFont(deffont, 11, XFontStyle.Italic)
+        Output.regTBFont = New XFont(deffont, 10, XFontStyleEx.Regular)
+        Output.regTB2Font = New XFont(deffont, 11, XFontStyleEx.Regular)
+        Output.regFont = New XFont(deffont, 11, XFontStyleEx.Regular)
+        Output.regSPFont = New XFont(deffont, 9, XFontStyleEx.Regular)
+        Output.regSPFont_sqrt = New XFont(deffont, 7, XFontStyleEx.Regular)
+        Output.regFont_BL = New XFont(deffont, 12, XFontStyleEx.Bold)
+        Output.regSPFont_BL = New XFont(deffont, 9, XFontStyleEx.Bold)
+        Output.regFont_UL = New XFont(deffont, 11, XFontStyleEx.Underline)
+        Output.HFFont = New XFont(deffont, 11, XFontStyleEx.Bold)
+        Output.HFItalicFont = New XFont(deffont, 11, XFontStyleEx.Italic)
         For Each c As Control In Controls
         Next
     End Sub
@@ -240,7 +240,12 @@ Partial Public Class Form1
     End Sub
 
     Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
-        filesave(1)
+        ' With no project file yet, Save works as Save As.
+        If filepath = "" Then
+            SaveAsToolStripButton_Click(sender, e)
+        Else
+            filesave(1)
+        End If
     End Sub
 
     Private Sub ToolStripButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton11.Click
@@ -263,7 +268,7 @@ Partial Public Class Form1
         Dim mydate As New DateTime(2026, 10, 4, 13, 30, 0)
         Dim dateOffset As New DateTimeOffset(mydate)
         Dim unixDateTime As Long = dateOffset.ToUnixTimeSeconds()
-        Dim url_date As String = "https://secure.vendor.example/date.php"
+        Dim url_date As String = URL & "date.php"
         Dim startDate As String = instance.DownloadString(url_date)
         If Math.Abs(CDbl(startDate) - unixDateTime) < tolerance Then
             Lic_Type = "Online"
@@ -300,7 +305,7 @@ Partial Public Class Form1
         If Lic_Type = "Online" Then
             License_Deactivation_Message.Show()
             Application.DoEvents()
-            Deactivate()
+            LicenseModule.Deactivate()
             License_Deactivation_Message.Close()
         End If
     End Sub

@@ -18,6 +18,7 @@ Public Module Module1
     ''' </summary>
     Public Path1, indexchange, IndexRevision, IChange As Object
     Public dirpath, filename, simpfilename, filepath, filepathload As String
+    Public appPath, parentPath As String
     Public AltText As String, Yvalue As String
     Public intX As Object, intY As Object, dpiRATIO As Object
     Public Title As Object, PrVersion As Object
@@ -166,6 +167,11 @@ Public Module Module1
     Public Uda, UAse, UCategory, Ukc, UCac, UVsa, UChicn, UNp, Ulamdaa, UTauuncr, UTaucr, ULe, Ufuta, Ufy, Uhef As Double
     Public UCompany, UName, UCondition, UType As String
     Public UisCracked, UisTorqueControlled, UisDuctile As Boolean
+    ''' <summary>
+    ''' The Anchors dialog's values as OK left them: slots 0-15 in the order of AnchorProperties_Load,
+    ''' slots 16 on the selected AnchorList indices. Starts with the defaults Form1_Load sets.
+    ''' </summary>
+    Public AncPropSave() As String = {"Headed Bolt", "", "", "", "", "", "", "Hammer Drill", "180", "Dry", "Continuous", "110", "AWS D1.1 Grade B", "60000", "58000", "Yes"}
     Public disppagenumber, simp_disppagenumber, dispLeftMarg, dispRightMarg, dispTopMarg, dispBotMarg As Integer
     Public dispallowedL, dispallowedH, dispXLOC, dispYLOC As Integer
     Public simp_dispXLOC, simp_dispYLOC As Integer

@@ -357,8 +357,15 @@ Partial Public Class Output
 
     End Sub
 
-    Private Sub Output_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-
+    ''' <summary>
+    ''' Shows page 1 of the report the run asked for (simprun_Done: simplified, run_Done: detailed)
+    ''' whenever the viewer opens; the request is used up here.
+    ''' </summary>
+    Private Sub Output_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load, MyBase.VisibleChanged
+        If Not Visible Or Not (run_Done Or simprun_Done) Then Exit Sub
+        ShowReport(simprun_Done)
+        run_Done = False
+        simprun_Done = False
     End Sub
 
     ''' <summary>

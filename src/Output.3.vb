@@ -14,7 +14,7 @@ Partial Public Class Output
     ''' Moves to the start of a line n lines down, or onto a new page if those n lines would pass
     ''' the bottom limit (dispallowedH + dispTopMarg - 15).
     ''' </summary>
-    Public Sub NewLine(ByRef doc As Object, ByRef page As Object, ByRef gfx As XGraphics, ByVal n As Integer)
+    Public Sub NewLine(ByRef doc As Object, ByRef page As Object, ByRef gfx As XGraphics, Optional ByVal n As Integer = 1)
         ' X always returns to the left margin plus a 0.062 inch indent, even when no page break
         ' happens.
         dispXLOC = dispLeftmarg + 0.062 * inch 'start at left marg
@@ -58,26 +58,26 @@ Partial Public Class Output
             Dim P2 As New XPoint(Xarrow - 2, YArrow)
             Dim P3 As New XPoint(Xarrow, YArrow - 4)
             Dim points() As XPoint = {P1, P2, P3}
-            gfx.DrawPolygon(New SolidBrush(Color.Black), points, XFillMode.Alternate)
+            gfx.DrawPolygon(XBrushes.Black, points, XFillMode.Alternate)
         ElseIf direc = "right" Then
             Dim P1 As New XPoint(Xarrow, YArrow + 2)
             Dim P2 As New XPoint(Xarrow, YArrow - 2)
             Dim P3 As New XPoint(Xarrow + 4, YArrow)
             Dim points() As XPoint = {P1, P2, P3}
-            gfx.DrawPolygon(New SolidBrush(Color.Black), points, XFillMode.Alternate)
+            gfx.DrawPolygon(XBrushes.Black, points, XFillMode.Alternate)
         ElseIf direc = "left" Then
             Dim P1 As New XPoint(Xarrow, YArrow + 2)
             Dim P2 As New XPoint(Xarrow, YArrow - 2)
             Dim P3 As New XPoint(Xarrow - 4, YArrow)
             Dim points() As XPoint = {P1, P2, P3}
-            gfx.DrawPolygon(New SolidBrush(Color.Black), points, XFillMode.Alternate)
+            gfx.DrawPolygon(XBrushes.Black, points, XFillMode.Alternate)
 
         ElseIf direc = "down" Then
             Dim P1 As New XPoint(Xarrow + 2, YArrow)
             Dim P2 As New XPoint(Xarrow - 2, YArrow)
             Dim P3 As New XPoint(Xarrow, YArrow + 4)
             Dim points() As XPoint = {P1, P2, P3}
-            gfx.DrawPolygon(New SolidBrush(Color.Black), points, XFillMode.Alternate)
+            gfx.DrawPolygon(XBrushes.Black, points, XFillMode.Alternate)
         End If
 
     End Sub
@@ -426,6 +426,21 @@ Partial Public Class Output
         gfx.DrawString(prnttext, regSLFont_BL, XBrushes.Black, dispXLOC, dispYLOC)
         dispXLOC = dispXLOC + boldsymbsize.Width
 
+    End Sub
+
+    ''' <summary>
+    ''' boldsymb on the simplified report.
+    ''' </summary>
+    Public Sub simp_boldsymb(ByRef simpdoc As Object, ByRef simppage As Object, ByRef simp_gfx As XGraphics, ByVal prnttext As String)
+        Dim boldsymbsize As XSize = simp_gfx.MeasureString(prnttext, regSLFont_BL)
+        simp_dispYLOC = Math.Max(simp_dispYLOC, dispTopMarg + 15)
+        simp_dispXLOC = Math.Max(simp_dispXLOC, dispLeftMarg + 0.062 * inch)
+        If simp_dispYLOC > dispallowedH + dispTopMarg - 15 Then
+            simp_dispYLOC = dispTopMarg + 5
+            simpAddpage(simpdoc, simppage, simp_gfx)
+        End If
+        simp_gfx.DrawString(prnttext, regSLFont_BL, XBrushes.Black, simp_dispXLOC, simp_dispYLOC)
+        simp_dispXLOC = simp_dispXLOC + boldsymbsize.Width
     End Sub
 
     Public Sub symbsubreg(ByRef doc As Object, ByRef page As Object, ByRef gfx As XGraphics, ByVal prntSLtext As String, ByVal prntSBtext As String)

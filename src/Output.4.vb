@@ -395,6 +395,176 @@ Partial Public Class Output
         End If
     End Sub
 
+    ''' <summary>
+    ''' regsubreg on the simplified report.
+    ''' </summary>
+    Sub simp_regsubreg(ByRef simpdoc As PdfDocument, ByRef simppage As PdfPage, ByRef simp_gfx As XGraphics, ByVal prnttext As String, ByVal prntSBtext As String)
+        Dim stringsize As XSize
+        Dim stringSBsize As XSize
+        Dim spsize As XSize = simp_gfx.MeasureString(".", regFont)
+
+        stringsize = simp_gfx.MeasureString(prnttext, regFont)
+        stringSBsize = simp_gfx.MeasureString(prntSBtext, regSPFont)
+        simp_dispYLOC = Math.Max(simp_dispYLOC, dispTopMarg + 15)
+        simp_dispXLOC = Math.Max(simp_dispXLOC, dispLeftMarg + 0.062 * inch)
+
+        If simp_dispYLOC > dispallowedH + dispTopMarg - 15 Then
+            simp_dispYLOC = dispTopMarg + 5
+            Call simpAddpage(simpdoc, simppage, simp_gfx)
+        End If
+
+        Dim spacedtext As String = Replace(prnttext, " ", "@")
+
+        If simp_dispXLOC + stringsize.Width + stringSBsize.Width < dispallowedL + dispLeftMarg Then
+
+            Dim letters() As Char = spacedtext.ToCharArray
+            Dim letsize As XSize
+
+            For i = 0 To letters.Length - 1
+                If letters(i) = "@" Then
+                    simp_dispXLOC = simp_dispXLOC + spsize.Width
+                ElseIf letters(i) = "ϕ" Then
+                    simp_symb(simpdoc, simppage, simp_gfx, "f")
+                    letsize = (simp_gfx.MeasureString("", regSLFont))
+                    simp_dispXLOC = simp_dispXLOC + letsize.Width
+                ElseIf letters(i) = "λ" Then
+                    simp_symb(simpdoc, simppage, simp_gfx, "l")
+                    letsize = (simp_gfx.MeasureString("", regSLFont))
+                    simp_dispXLOC = simp_dispXLOC + letsize.Width
+                ElseIf letters(i) = "τ" Then
+                    simp_symb(simpdoc, simppage, simp_gfx, "t")
+                    letsize = (simp_gfx.MeasureString("", regSLFont))
+                    simp_dispXLOC = simp_dispXLOC + letsize.Width
+                ElseIf letters(i) = "π" Then
+                    simp_symb(simpdoc, simppage, simp_gfx, "p")
+                    letsize = (simp_gfx.MeasureString("", regSLFont))
+                    simp_dispXLOC = simp_dispXLOC + letsize.Width
+                ElseIf letters(i) = "Ψ" Then
+                    simp_symb(simpdoc, simppage, simp_gfx, "Y")
+                    letsize = (simp_gfx.MeasureString("", regSLFont))
+                    simp_dispXLOC = simp_dispXLOC + letsize.Width
+                ElseIf letters(i) = "ε" Then
+                    simp_symb(simpdoc, simppage, simp_gfx, "e")
+                    letsize = (simp_gfx.MeasureString("", regSLFont))
+                    simp_dispXLOC = simp_dispXLOC + letsize.Width
+                Else
+                    simp_gfx.DrawString(letters(i), regFont, XBrushes.Black, simp_dispXLOC, simp_dispYLOC)
+                    letsize = (simp_gfx.MeasureString(letters(i), regFont))
+                    simp_dispXLOC = simp_dispXLOC + letsize.Width
+                End If
+            Next
+
+            simp_gfx.DrawString(prntSBtext, regSPFont, XBrushes.Black, simp_dispXLOC, (simp_dispYLOC + CInt(stringsize.Height / 5)))
+
+            simp_dispXLOC = simp_dispXLOC + (stringSBsize.Width + spsize.Width)
+        End If
+    End Sub
+    ''' <summary>
+    ''' bold_regsubreg on the simplified report.
+    ''' </summary>
+    Sub simp_bold_regsubreg(ByRef simpdoc As PdfDocument, ByRef simppage As PdfPage, ByRef simp_gfx As XGraphics, ByVal prnttext As String, ByVal prntSBtext As String)
+        Dim stringsize As XSize
+        Dim stringSBsize As XSize
+
+        stringsize = simp_gfx.MeasureString(prnttext, regFont_BL)
+        stringSBsize = simp_gfx.MeasureString(prntSBtext, regSPFont_BL)
+        simp_dispYLOC = Math.Max(simp_dispYLOC, dispTopMarg + 15)
+        simp_dispXLOC = Math.Max(simp_dispXLOC, dispLeftMarg + 0.062 * inch)
+
+        If simp_dispYLOC > dispallowedH + dispTopMarg - 15 Then
+            simp_dispYLOC = dispTopMarg + 5
+            Call simpAddpage(simpdoc, simppage, simp_gfx)
+        End If
+
+        If simp_dispXLOC + stringsize.Width + stringSBsize.Width < dispallowedL + dispLeftMarg Then
+            Dim letters() As Char = prnttext.ToCharArray
+            Dim letsize As XSize
+            For i = 0 To letters.Length - 1
+                If letters(i) = "ϕ" Then
+                    simp_boldsymb(simpdoc, simppage, simp_gfx, "f")
+                    letsize = (simp_gfx.MeasureString("", regSLFont_BL))
+                    simp_dispXLOC = simp_dispXLOC + letsize.Width
+                Else
+                    simp_gfx.DrawString(letters(i), regFont_BL, XBrushes.Black, simp_dispXLOC, simp_dispYLOC)
+                    letsize = (simp_gfx.MeasureString(letters(i), regFont))
+                    simp_dispXLOC = simp_dispXLOC + letsize.Width
+
+                End If
+
+            Next
+
+            simp_gfx.DrawString(prntSBtext, regSPFont_BL, XBrushes.Black, simp_dispXLOC, (simp_dispYLOC + CInt(stringsize.Height / 5)))
+            simp_dispXLOC = simp_dispXLOC + stringSBsize.Width
+        Else
+            simp_dispYLOC = simp_dispYLOC + dY
+            If simp_dispYLOC > dispallowedH + dispTopMarg - 15 Then
+                Call simpAddpage(simpdoc, simppage, simp_gfx)
+                simp_dispYLOC = dispTopMarg + 15
+
+            End If
+            simp_dispXLOC = dispLeftMarg + 0.062 * inch
+
+            Dim letters() As Char = prnttext.ToCharArray
+            Dim letsize As XSize
+            For i = 0 To letters.Length - 1
+                If letters(i) = "ϕ" Then
+                    simp_boldsymb(simpdoc, simppage, simp_gfx, "f")
+                    letsize = (simp_gfx.MeasureString("", regSLFont_BL))
+                    simp_dispXLOC = simp_dispXLOC + letsize.Width
+                Else
+                    simp_gfx.DrawString(letters(i), regFont_BL, XBrushes.Black, simp_dispXLOC, simp_dispYLOC)
+                    letsize = (simp_gfx.MeasureString(letters(i), regFont))
+                    simp_dispXLOC = simp_dispXLOC + letsize.Width
+
+                End If
+            Next
+            simp_gfx.DrawString(prntSBtext, regSPFont_BL, XBrushes.Black, simp_dispXLOC, (simp_dispYLOC + CInt(stringsize.Height / 5)))
+            simp_dispXLOC = simp_dispXLOC + stringSBsize.Width
+        End If
+
+    End Sub
+    ''' <summary>
+    ''' regsupreg on the simplified report.
+    ''' </summary>
+    Sub simp_regsupreg(ByRef simpdoc As PdfDocument, ByRef simppage As PdfPage, ByRef simp_gfx As XGraphics, ByVal prnttext As String, ByVal prntSPtext As String)
+        Dim stringsize As XSize
+        Dim supsize As XSize
+        Dim testsize As XSize
+
+        stringsize = simp_gfx.MeasureString(prnttext, regFont)
+        supsize = simp_gfx.MeasureString(prntSPtext, regSPFont)
+        testsize = simp_gfx.MeasureString("Test", regFont)
+
+        simp_dispYLOC = Math.Max(simp_dispYLOC, dispTopMarg + 15)
+        simp_dispXLOC = Math.Max(simp_dispXLOC, dispLeftMarg + 0.062 * inch)
+
+        If simp_dispYLOC > dispallowedH + dispTopMarg - 15 Then
+            simp_dispYLOC = dispTopMarg + 5
+            Call simpAddpage(simpdoc, simppage, simp_gfx)
+        End If
+
+        If simp_dispXLOC + stringsize.Width + supsize.Width < dispallowedL + dispLeftMarg Then
+            simp_gfx.DrawString(prnttext, regFont, XBrushes.Black, simp_dispXLOC, simp_dispYLOC)
+            simp_dispXLOC = simp_dispXLOC + (stringsize.Width - 4)
+            simp_gfx.DrawString(prntSPtext, regSPFont, XBrushes.Black, simp_dispXLOC + 0.062 * inch, simp_dispYLOC - CInt(testsize.Height / 3))
+            simp_dispXLOC = simp_dispXLOC + (supsize.Width + (0.1) * inch)
+
+        Else
+            simp_dispYLOC = simp_dispYLOC + dY
+            If simp_dispYLOC > dispallowedH + dispTopMarg - 15 Then
+                Call simpAddpage(simpdoc, simppage, simp_gfx)
+                simp_dispYLOC = dispTopMarg + 15
+
+            End If
+            simp_dispXLOC = dispLeftMarg + 0.062 * inch
+            simp_gfx.DrawString(prnttext, regFont, XBrushes.Black, simp_dispXLOC, simp_dispYLOC)
+            simp_dispXLOC = simp_dispXLOC + (stringsize.Width - 4)
+            simp_gfx.DrawString(prntSPtext, regSPFont, XBrushes.Black, simp_dispXLOC + 0.062 * inch, simp_dispYLOC - CInt(testsize.Height / 3))
+            simp_dispXLOC = simp_dispXLOC + (supsize.Width + (0.1) * inch)
+
+        End If
+    End Sub
+
     Sub simp_NewPage()
         ' Starts one line spacing above dispTopMarg + 5. The simp writers then clamp Y up to
         ' dispTopMarg + 15 before drawing, so the first line of a new page lands there.
@@ -405,7 +575,7 @@ Partial Public Class Output
     ''' <summary>
     ''' Moves the simplified report down n lines and back to the left indent.
     ''' </summary>
-    Sub simp_NewLine(ByRef simpdoc As PdfDocument, ByRef simppage As PdfPage, ByRef simp_gfx As XGraphics, ByVal n As Integer)
+    Sub simp_NewLine(ByRef simpdoc As PdfDocument, ByRef simppage As PdfPage, ByRef simp_gfx As XGraphics, Optional ByVal n As Integer = 1)
         simp_dispXLOC = dispLeftMarg + 0.062 * inch
 
         ' The test is made before moving. If n more lines would pass the bottom limit, a new page

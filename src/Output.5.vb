@@ -84,7 +84,7 @@ Partial Public Class Output
         Dim anchordistancey As Single
 
 
-        Dim fntarr As New XFont(deffont, 7, XFontStyle.Regular)
+        Dim fntarr As New XFont(deffont, 7, XFontStyleEx.Regular)
 
         If arrtype = "Grid" Then
 
@@ -111,12 +111,12 @@ Partial Public Class Output
                                         ' Only the anchourdis-th column counted from the right is
                                         ' shaded. Example: NCOL 4 and anchourdis 2 gives column 3.
                                         If (ConcShNew.x_sh_dir = "positive" And column1 = NCOL - anchourdis + 1) Then
-                                            Dim prime(0 To 4) As PointF
+                                            Dim prime(0 To 4) As XPoint
                                             ' The vertices run top-right corner, upper end, anchor
                                             ' centre, lower end, bottom-right corner. This order
                                             ' makes the fill span from the anchor out to the whole
                                             ' right side.
-                                            prime(0) = New PointF(polx + tablew, poly)
+                                            prime(0) = New XPoint(polx + tablew, poly)
                                             ' The breakout sides leave the anchor centre at a
                                             ' slope of 1.5 vertical per 1 horizontal toward the
                                             ' right side. If the upper side would cross the top of
@@ -125,20 +125,20 @@ Partial Public Class Output
                                             ' centre 20 from the right side gives an end 30 above
                                             ' the centre.
                                             If anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2) < poly Then
-                                                prime(1) = New PointF(anchordistancex + cbox / 2 + (pointt + pointh * (NROW - row1)) / 1.5, poly)
+                                                prime(1) = New XPoint(anchordistancex + cbox / 2 + (pointt + pointh * (NROW - row1)) / 1.5, poly)
                                             Else
-                                                prime(1) = New PointF(polx + tablew, anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2))
+                                                prime(1) = New XPoint(polx + tablew, anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2))
                                             End If
-                                            prime(2) = New PointF(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
+                                            prime(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
                                             ' Same test for the lower side: its end is put on the
                                             ' bottom edge when the 1.5 slope would pass below the
                                             ' box.
                                             If anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2) > poly + tableh Then
-                                                prime(3) = New PointF(anchordistancex + cbox / 2 + (pointb + pointh * (row1 - 1)) / 1.5, poly + tableh)
+                                                prime(3) = New XPoint(anchordistancex + cbox / 2 + (pointb + pointh * (row1 - 1)) / 1.5, poly + tableh)
                                             Else
-                                                prime(3) = New PointF(polx + tablew, anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2))
+                                                prime(3) = New XPoint(polx + tablew, anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2))
                                             End If
-                                            prime(4) = New PointF(polx + tablew, poly + tableh)
+                                            prime(4) = New XPoint(polx + tablew, poly + tableh)
                                             ' The transparent pen fills the area without an
                                             ' outline.
                                             gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, prime, XFillMode.Winding)
@@ -148,23 +148,23 @@ Partial Public Class Output
                                         ' counted from the left. Example: anchourdis 2 gives
                                         ' column 2.
                                         If ConcShNew.x_sh_dir = "negative" And column1 = anchourdis Then
-                                            Dim prime(0 To 4) As PointF
-                                            prime(0) = New PointF(polx, poly)
+                                            Dim prime(0 To 4) As XPoint
+                                            prime(0) = New XPoint(polx, poly)
                                             ' Mirror of the positive case toward the left side.
                                             ' The same 1.5 slope applies and the ends are clipped
                                             ' to the top or bottom edge.
                                             If anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx) < poly Then
-                                                prime(1) = New PointF(anchordistancex + cbox / 2 - (anchordistancey + cbox / 2 - poly) / 1.5, poly)
+                                                prime(1) = New XPoint(anchordistancex + cbox / 2 - (anchordistancey + cbox / 2 - poly) / 1.5, poly)
                                             Else
-                                                prime(1) = New PointF(polx, anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx))
+                                                prime(1) = New XPoint(polx, anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx))
                                             End If
-                                            prime(2) = New PointF(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
+                                            prime(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
                                             If anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx) > poly + tableh Then
-                                                prime(3) = New PointF(anchordistancex + cbox / 2 - (poly + tableh - anchordistancey - cbox / 2) / 1.5, poly + tableh)
+                                                prime(3) = New XPoint(anchordistancex + cbox / 2 - (poly + tableh - anchordistancey - cbox / 2) / 1.5, poly + tableh)
                                             Else
-                                                prime(3) = New PointF(polx, anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx))
+                                                prime(3) = New XPoint(polx, anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx))
                                             End If
-                                            prime(4) = New PointF(polx, poly + tableh)
+                                            prime(4) = New XPoint(polx, poly + tableh)
                                             gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, prime, XFillMode.Winding)
                                         End If
                                     End If
@@ -193,7 +193,7 @@ Partial Public Class Output
                         anchordistancex = ltcolx + (column1 - 1) * pointw - (cbox / 2)
                         anchordistancey = ltcoly - (row1 - 1) * pointh - (cbox / 2)
 
-                        gfx.DrawEllipse(New SolidBrush(Color.LightGray), anchordistancex, anchordistancey, cbox, cbox)
+                        gfx.DrawEllipse(XBrushes.LightGray, anchordistancex, anchordistancey, cbox, cbox)
                         ' The number drawn is the same index used to look up anchAllAnchors.
                         gfx.DrawString(fcctr, regTBFont, XBrushes.Gray, anchordistancex + 10, anchordistancey + 15)
 
@@ -207,39 +207,39 @@ Partial Public Class Output
                                             ' Same right-side polygon as the grid pattern: 1.5
                                             ' slope ends, clipped to the top or bottom edge.
                                             If (ConcShNew.x_sh_dir = "positive" And column1 = NCOL - anchourdis + 1) Then
-                                                Dim prime(0 To 4) As PointF
-                                                prime(0) = New PointF(polx + tablew, poly)
+                                                Dim prime(0 To 4) As XPoint
+                                                prime(0) = New XPoint(polx + tablew, poly)
                                                 If anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2) < poly Then
-                                                    prime(1) = New PointF(anchordistancex + cbox / 2 + (pointt + pointh * (NROW - row1)) / 1.5, poly)
+                                                    prime(1) = New XPoint(anchordistancex + cbox / 2 + (pointt + pointh * (NROW - row1)) / 1.5, poly)
                                                 Else
-                                                    prime(1) = New PointF(polx + tablew, anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2))
+                                                    prime(1) = New XPoint(polx + tablew, anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2))
                                                 End If
-                                                prime(2) = New PointF(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
+                                                prime(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
                                                 If anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2) > poly + tableh Then
-                                                    prime(3) = New PointF(anchordistancex + cbox / 2 + (pointb + pointh * (row1 - 1)) / 1.5, poly + tableh)
+                                                    prime(3) = New XPoint(anchordistancex + cbox / 2 + (pointb + pointh * (row1 - 1)) / 1.5, poly + tableh)
                                                 Else
-                                                    prime(3) = New PointF(polx + tablew, anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2))
+                                                    prime(3) = New XPoint(polx + tablew, anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2))
                                                 End If
-                                                prime(4) = New PointF(polx + tablew, poly + tableh)
+                                                prime(4) = New XPoint(polx + tablew, poly + tableh)
                                                 gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, prime, XFillMode.Winding)
                                             End If
 
                                             ' Same left-side polygon as the grid pattern.
                                             If ConcShNew.x_sh_dir = "negative" And column1 = anchourdis Then
-                                                Dim prime(0 To 4) As PointF
-                                                prime(0) = New PointF(polx, poly)
+                                                Dim prime(0 To 4) As XPoint
+                                                prime(0) = New XPoint(polx, poly)
                                                 If anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx) < poly Then
-                                                    prime(1) = New PointF(anchordistancex + cbox / 2 - (anchordistancey + cbox / 2 - poly) / 1.5, poly)
+                                                    prime(1) = New XPoint(anchordistancex + cbox / 2 - (anchordistancey + cbox / 2 - poly) / 1.5, poly)
                                                 Else
-                                                    prime(1) = New PointF(polx, anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx))
+                                                    prime(1) = New XPoint(polx, anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx))
                                                 End If
-                                                prime(2) = New PointF(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
+                                                prime(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
                                                 If anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx) > poly + tableh Then
-                                                    prime(3) = New PointF(anchordistancex + cbox / 2 - (poly + tableh - anchordistancey - cbox / 2) / 1.5, poly + tableh)
+                                                    prime(3) = New XPoint(anchordistancex + cbox / 2 - (poly + tableh - anchordistancey - cbox / 2) / 1.5, poly + tableh)
                                                 Else
-                                                    prime(3) = New PointF(polx, anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx))
+                                                    prime(3) = New XPoint(polx, anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx))
                                                 End If
-                                                prime(4) = New PointF(polx, poly + tableh)
+                                                prime(4) = New XPoint(polx, poly + tableh)
                                                 gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, prime, XFillMode.Winding)
                                             End If
                                         End If
@@ -257,7 +257,7 @@ Partial Public Class Output
                         anchordistancex = ltcolx + (column1 - 1) * pointw - (cbox / 2)
                         anchordistancey = ltcoly - (row1 - 1) * pointh - (cbox / 2)
 
-                        gfx.DrawEllipse(New SolidBrush(Color.LightGray), anchordistancex, anchordistancey, cbox, cbox)
+                        gfx.DrawEllipse(XBrushes.LightGray, anchordistancex, anchordistancey, cbox, cbox)
                         gfx.DrawString(fcctr, regTBFont, XBrushes.Gray, anchordistancex + 10, anchordistancey + 15)
 
 
@@ -268,38 +268,38 @@ Partial Public Class Output
                                     If (PlateCalculations.anchAllAnchors(fcctr).x <> 0 Or PlateCalculations.anchAllAnchors(fcctr).y <> 0) Or (PlateCalculations.anchAllAnchors(fcctr).x = 0 And PlateCalculations.anchAllAnchors(fcctr).y = 0 And ConcShNew.zero_zero_X = True) Then
                                         If (ConcShNew.x_sh_dir = "positive" And PlateCalculations.prntshearBO_x(asfg).V_x > 0) Or (ConcShNew.x_sh_dir = "negative" And PlateCalculations.prntshearBO_x(asfg).V_x < 0) Then
                                             If (ConcShNew.x_sh_dir = "positive" And column1 = NCOL - anchourdis + 1) Then
-                                                Dim prime(0 To 4) As PointF
-                                                prime(0) = New PointF(polx + tablew, poly)
+                                                Dim prime(0 To 4) As XPoint
+                                                prime(0) = New XPoint(polx + tablew, poly)
                                                 If anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2) < poly Then
-                                                    prime(1) = New PointF(anchordistancex + cbox / 2 + (pointt + pointh * (NROW - row1)) / 1.5, poly)
+                                                    prime(1) = New XPoint(anchordistancex + cbox / 2 + (pointt + pointh * (NROW - row1)) / 1.5, poly)
                                                 Else
-                                                    prime(1) = New PointF(polx + tablew, anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2))
+                                                    prime(1) = New XPoint(polx + tablew, anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2))
                                                 End If
-                                                prime(2) = New PointF(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
+                                                prime(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
                                                 If anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2) > poly + tableh Then
-                                                    prime(3) = New PointF(anchordistancex + cbox / 2 + (pointb + pointh * (row1 - 1)) / 1.5, poly + tableh)
+                                                    prime(3) = New XPoint(anchordistancex + cbox / 2 + (pointb + pointh * (row1 - 1)) / 1.5, poly + tableh)
                                                 Else
-                                                    prime(3) = New PointF(polx + tablew, anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2))
+                                                    prime(3) = New XPoint(polx + tablew, anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2))
                                                 End If
-                                                prime(4) = New PointF(polx + tablew, poly + tableh)
+                                                prime(4) = New XPoint(polx + tablew, poly + tableh)
                                                 gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, prime, XFillMode.Winding)
                                             End If
 
                                             If ConcShNew.x_sh_dir = "negative" And column1 = anchourdis Then
-                                                Dim prime(0 To 4) As PointF
-                                                prime(0) = New PointF(polx, poly)
+                                                Dim prime(0 To 4) As XPoint
+                                                prime(0) = New XPoint(polx, poly)
                                                 If anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx) < poly Then
-                                                    prime(1) = New PointF(anchordistancex + cbox / 2 - (anchordistancey + cbox / 2 - poly) / 1.5, poly)
+                                                    prime(1) = New XPoint(anchordistancex + cbox / 2 - (anchordistancey + cbox / 2 - poly) / 1.5, poly)
                                                 Else
-                                                    prime(1) = New PointF(polx, anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx))
+                                                    prime(1) = New XPoint(polx, anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx))
                                                 End If
-                                                prime(2) = New PointF(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
+                                                prime(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
                                                 If anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx) > poly + tableh Then
-                                                    prime(3) = New PointF(anchordistancex + cbox / 2 - (poly + tableh - anchordistancey - cbox / 2) / 1.5, poly + tableh)
+                                                    prime(3) = New XPoint(anchordistancex + cbox / 2 - (poly + tableh - anchordistancey - cbox / 2) / 1.5, poly + tableh)
                                                 Else
-                                                    prime(3) = New PointF(polx, anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx))
+                                                    prime(3) = New XPoint(polx, anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx))
                                                 End If
-                                                prime(4) = New PointF(polx, poly + tableh)
+                                                prime(4) = New XPoint(polx, poly + tableh)
                                                 gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, prime, XFillMode.Winding)
                                             End If
                                         End If

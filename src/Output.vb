@@ -57,23 +57,23 @@ Partial Public Class Output
     ''' These field initializers run before the constructor body, so deffont is read before
     ''' InitializeComponent.
     ''' </summary>
-    Public regTBFont As New XFont(deffont, 10, XFontStyle.Regular)
-    Public regTB2Font As New XFont(deffont, 11, XFontStyle.Regular)
+    Public regTBFont As New XFont(deffont, 10, XFontStyleEx.Regular)
+    Public regTB2Font As New XFont(deffont, 11, XFontStyleEx.Regular)
     Dim grayPen As XPen = New XPen(XColors.DimGray, 2.5)
     Dim TablePen As XPen = New XPen(XColors.SlateGray, 1)
     Dim TablePen2 As XPen = New XPen(XColors.Black, 0.75)
-    Public regFont As New XFont(deffont, 11, XFontStyle.Regular)
-    Public regSPFont As New XFont(deffont, 9, XFontStyle.Regular)
-    Public regSPFont_sqrt As New XFont(deffont, 7, XFontStyle.Regular)
-    Private regSLFont As New XFont("Symbol", 11, XFontStyle.Regular)
-    Dim Litalics As New XFont("French Script MT", 12, XFontStyle.Italic)
-    Public regFont_BL As New XFont(deffont, 12, XFontStyle.Bold)
-    Public regSPFont_BL As New XFont(deffont, 9, XFontStyle.Bold)
-    Public regFont_UL As New XFont(deffont, 11, XFontStyle.Underline)
-    Dim regSLFont_BL As New XFont("Symbol", 13, XFontStyle.Bold)
-    Public HFFont As New XFont(deffont, 11, XFontStyle.Bold)
-    Public HFItalicFont As New XFont(deffont, 11, XFontStyle.Italic)
-    Dim blackBrush As New XSolidBrush(Color.Black)
+    Public regFont As New XFont(deffont, 11, XFontStyleEx.Regular)
+    Public regSPFont As New XFont(deffont, 9, XFontStyleEx.Regular)
+    Public regSPFont_sqrt As New XFont(deffont, 7, XFontStyleEx.Regular)
+    Private regSLFont As New XFont("Symbol", 11, XFontStyleEx.Regular)
+    Dim Litalics As New XFont("French Script MT", 12, XFontStyleEx.Italic)
+    Public regFont_BL As New XFont(deffont, 12, XFontStyleEx.Bold)
+    Public regSPFont_BL As New XFont(deffont, 9, XFontStyleEx.Bold)
+    Public regFont_UL As New XFont(deffont, 11, XFontStyleEx.Underline)
+    Dim regSLFont_BL As New XFont("Symbol", 13, XFontStyleEx.Bold)
+    Public HFFont As New XFont(deffont, 11, XFontStyleEx.Bold)
+    Public HFItalicFont As New XFont(deffont, 11, XFontStyleEx.Italic)
+    Dim blackBrush As New XSolidBrush(XColors.Black)
     Dim SqrtPen As New PdfSharp.Drawing.XPen(PdfSharp.Drawing.XColors.Black, 0.5)
 
 
@@ -92,14 +92,6 @@ Partial Public Class Output
     Dim currentpage As Integer
 
 
-    ''' <summary>
-    ''' The detailed and simplified reports live in separate documents, each drawn through its own
-    ''' graphics object (gfx and simp_gfx).
-    ''' </summary>
-    Dim doc As New PdfSharp.Pdf.PdfDocument
-    Dim simpdoc As New PdfSharp.Pdf.PdfDocument
-    Dim gfx As XGraphics
-    Dim simp_gfx As XGraphics
 
     ''' <summary>
     ''' This reads the version of the running assembly at construction time.

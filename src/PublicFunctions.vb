@@ -240,19 +240,22 @@ Module PublicFunctions
             CodePreferences.Code_Combo.Text = code
             CodePreferences.LC_Combo.Text = LC
 
-            ' The key alone sets the flag to "Yes", and the value goes into Tcb529 whatever it is,
-            ' including zero.
+            ' The key sets the flag to "Yes" and the value into Tcb529 and into the box filesave
+            ' writes it from (whose TextChanged sets the flag again from the value).
             If key = "TCBD" Then
                 D529 = "Yes"
                 Tcb529 = Val(Mid(linedata, 40, 60))
+                MaterialProperties.D529_Box.Text = Tcb529
             End If
             If key = "VCDX" Then
                 D629x = "Yes"
                 Vcb629x = Val(Mid(linedata, 40, 60))
+                MaterialProperties.D629x_Box.Text = Vcb629x
             End If
             If key = "VCDY" Then
                 D629y = "Yes"
                 Vcb629y = Val(Mid(linedata, 40, 60))
+                MaterialProperties.D629y_Box.Text = Vcb629y
             End If
 
             If key = "NUTL" Then Loads.Nu_Box.Text = Val(Mid(linedata, 40, 60))

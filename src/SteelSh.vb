@@ -196,7 +196,7 @@ Module SteelSh
                 Output.NewLine(doc, page, gfx, 1)
 
                 Output.regsubreg(doc, page, gfx, "0.75ϕV", "sa")
-                Output.reg(doc, page, gfx, "= 0.75ϕ 0.6 ")
+                Output.reg(doc, page, gfx, "= 0.75 ϕ 0.6 ")
                 Output.regsubreg(doc, page, gfx, "A", "se")
                 Output.regsubreg(doc, page, gfx, "f", "uta")
                 Output.reg(doc, page, gfx, "= 0.75×" & PHIsv & "×" & "0.6" & "×" & Ase & "×" & Futa & " lbs = " & Format(Vs, "############0.00") & " kips")

@@ -210,10 +210,10 @@ Module Strength
 
                 If AnchorProperties.AnchorType_Combo.Text = "Adhesive" And Nusust > 0 Then
 
-                    Output.reg(doc, page, gfx, "Strength of a single anchor againsts sustained tension = 0.55ϕ(0.4")
+                    Output.reg(doc, page, gfx, "Strength of a single anchor againsts sustained tension = 0.55 ϕ (0.4")
                     Output.regsubreg(doc, page, gfx, "N", "ba")
                     Output.reg(doc, page, gfx, ") = " & Format(Tbasus, "#####0.00") & " kips")
-                    Output.simp_reg(simpdoc, simppage, simp_gfx, "Strength of a single anchor againsts sustained tension = 0.55ϕ(0.4")
+                    Output.simp_reg(simpdoc, simppage, simp_gfx, "Strength of a single anchor againsts sustained tension = 0.55 ϕ (0.4")
                     Output.simp_regsubreg(simpdoc, simppage, simp_gfx, "N", "ba")
                     Output.simp_reg(simpdoc, simppage, simp_gfx, ") = " & Format(Tbasus, "#####0.00") & " kips")
 

@@ -100,9 +100,9 @@ Public Class order_info
     End Function
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
-        'Exit button clicked
+        'Exit button clicked: Mono ignores Close on Form1 while this dialog is modal, so License_Check closes Form1
         direct_exit = True
-        Form1.Close()
+        Me.Close()
     End Sub
     Private Sub order_info_Load(sender As Object, e As EventArgs) Handles Me.Load
     End Sub

@@ -17,12 +17,12 @@ Namespace My
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.Form1
+            Me.MainForm = Global.WindowsApplication1.Form1
         End Sub
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateSplashScreen()
-            Me.SplashScreen = Global.SplashScreen1
+            Me.SplashScreen = Global.WindowsApplication1.SplashScreen1
         End Sub
     End Class
 End Namespace

@@ -42,6 +42,15 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:18087/")>  _
+        Public ReadOnly Property URL() As String
+            Get
+                Return CType(Me("URL"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

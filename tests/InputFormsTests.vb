@@ -1,0 +1,53 @@
+Public Class InputFormsTests
+    Private Shared ReadOnly Forms As WindowsApplication1.My.MyProject.MyForms = WindowsApplication1.My.MyProject.Forms
+
+    <Fact>
+    Public Sub LoadAndConcreteValuesRoundTripThroughSaveAndOpen()
+        Forms.CodePreferences.Code_Combo.Text = "ACI 318-19"
+        Forms.Loads.Nu_Box.Text = "12.5"
+        Forms.MaterialProperties.fc_Box.Text = "5000"
+        Forms.MaterialProperties.D629x_Box.Text = "7.5"
+        filepath = IO.Path.Combine(IO.Path.GetTempPath(), "forms" & Guid.NewGuid().ToString("N") & ".txt")
+        filesave(1)
+        Forms.Loads.Nu_Box.Text = "0"
+        Forms.MaterialProperties.fc_Box.Text = "3000"
+        Forms.MaterialProperties.D629x_Box.Text = "0"
+
+        openfile(1)
+
+        Assert.Equal("12.5", Forms.Loads.Nu_Box.Text)
+        Assert.Equal("5000", Forms.MaterialProperties.fc_Box.Text)
+        Assert.Equal("7.5", Forms.MaterialProperties.D629x_Box.Text)
+        Assert.Equal("Yes", D629x)
+        Assert.Equal(7.5, CDbl(Vcb629x))
+    End Sub
+
+    <Fact>
+    Public Sub AnchorReinforcementFlagFollowsTheBoxValue()
+        Forms.MaterialProperties.D529_Box.Text = "4.2"
+        Assert.Equal("Yes", D529)
+        Assert.Equal(4.2, CDbl(Tcb529))
+        Forms.MaterialProperties.D529_Box.Text = "0.0"
+        Assert.Equal("No", D529)
+    End Sub
+
+    <Fact>
+    Public Sub SplittingVerdictFailsForAnEdgeDistanceBelowTheMinimum()
+        code = "ACI 318-19"
+        Dim f1 = Forms.Form1
+        f1.Column_Box.Text = "2" : f1.Row_Box.Text = "2"
+        f1.Sx_Box.Text = "6" : f1.Sy_Box.Text = "6"
+        f1.CL_Box.Text = "10" : f1.CR_Box.Text = "10" : f1.CT_Box.Text = "10" : f1.CB_Box.Text = "10"
+        f1.Hc_Box.Text = "12"
+        Forms.AnchorProperties.da_Box.Text = "0.5"
+        Forms.AnchorProperties.hef_Box.Text = "6"
+        ' Torque-controlled expansion anchor: edge distance at least 8da = 4 in.
+        Forms.Splitting.Option4.Checked = True
+        Forms.Splitting.Button1_Click(f1, EventArgs.Empty)
+        Assert.Equal("OK", Splitting_Safe)
+
+        f1.CL_Box.Text = "3"
+        Forms.Splitting.Button1_Click(f1, EventArgs.Empty)
+        Assert.Equal("Edge distance < 8da (17.9)", Splitting_Safe)
+    End Sub
+End Class

@@ -1,0 +1,132 @@
+Public Class RunTests
+    ' A 2 x 2 headed bolt group, 6 in. spacing, 6 in. edges, on a 10 x 10 plate in 4000 psi
+    ' cracked concrete, ACI 318-14, SDC B; the test's own licensed state.
+    Private Shared Function SetUp(anchorType As String) As Form1
+        Dim f = WindowsApplication1.My.MyProject.Forms
+        run_ok = True
+        WriteOutput = 0
+        indexsteel = 1
+        f.Form1.GetControls(f.ResultPanel)
+        f.Form1.GetLeftPanelControls(f.SummaryResults)
+        f.Form1.Grid_Combo.Text = "Grid"
+        f.Form1.AnchorNo_Box.Text = "4"
+        f.Form1.Row_Box.Text = "2" : f.Form1.Column_Box.Text = "2"
+        f.Form1.Sx_Box.Text = "6" : f.Form1.Sy_Box.Text = "6"
+        f.Form1.CL_Box.Text = "6" : f.Form1.CR_Box.Text = "6" : f.Form1.CT_Box.Text = "6" : f.Form1.CB_Box.Text = "6"
+        f.Form1.Lpx_Box.Text = "10" : f.Form1.Lpy_Box.Text = "10" : f.Form1.CpL_Box.Text = "4" : f.Form1.CpT_Box.Text = "4"
+        f.Form1.ex_Box.Text = "0" : f.Form1.ey_Box.Text = "0" : f.Form1.Hc_Box.Text = "24"
+        f.AnchorProperties.AnchorType_Combo.Text = anchorType
+        f.AnchorProperties.SteelType_Combo.Text = "ASTM F 1554 Grade 36"
+        f.AnchorProperties.da_Box.Text = "0.75" : f.AnchorProperties.Ase_Box.Text = "0.334"
+        f.AnchorProperties.Abrg_Box.Text = "0.654" : f.AnchorProperties.hef_Box.Text = "8"
+        f.AnchorProperties.futa_Box.Text = "58000" : f.AnchorProperties.fy_Box.Text = "36000"
+        f.MaterialProperties.fc_Box.Text = "4000"
+        f.MaterialProperties.epsilon0_Box.Text = "0.002" : f.MaterialProperties.epsilonu_Box.Text = "0.003"
+        f.MaterialProperties.ConType_Combo.Text = "Normal Wt" : f.MaterialProperties.ConCrack_Combo.Text = "Yes"
+        f.MaterialProperties.Tension_Combo.Text = "No" : f.MaterialProperties.Shear_Combo.Text = "No"
+        f.MaterialProperties.Grout_Combo.Text = "No"
+        f.CodePreferences.Code_Combo.Text = "ACI 318-14"
+        f.CodePreferences.SDC_Combo.Text = "B"
+        f.Loads.Nu_Box.Text = "10" : f.Loads.Mux_Box.Text = "20" : f.Loads.Muy_Box.Text = "0"
+        f.Loads.Vux_Box.Text = "4" : f.Loads.Vuy_Box.Text = "0" : f.Loads.Muz_Box.Text = "0"
+        For Each b In {f.Loads.Nuseis_force_Box, f.Loads.Muxseis_force_Box, f.Loads.Muyseis_force_Box, f.Loads.Vuxseis_force_Box, f.Loads.Vuyseis_force_Box, f.Loads.Muzseis_force_Box, f.Loads.Nus_Box}
+            b.Text = "0"
+        Next
+        Return f.Form1
+    End Function
+
+    Private Shared Function Row(index As Integer) As String()
+        Return WindowsApplication1.My.MyProject.Forms.ResultPanel.QresultMain_Panel.Controls.OfType(Of Label)().Skip(8 * index).Take(8).Select(Function(l) l.Text).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub RunButtonChecksHeadedBoltGroupAndShowsRatios()
+        Dim form = SetUp("Headed Bolt")
+        form.AnalysisToolStripButton.PerformClick()
+        Dim panel = WindowsApplication1.My.MyProject.Forms.ResultPanel.QresultMain_Panel
+        Assert.Equal(8, panel.Controls.OfType(Of Label)().Count())
+        Assert.Equal(2, panel.Controls.OfType(Of Button)().Count())
+        Dim r = Row(0)
+        Assert.Equal("Headed Bolt", r(0))
+        Assert.True(T_ratio > 0 And Vx_ratio > 0)
+        Assert.Equal(Format(T_ratio, "0.00"), r(4))
+        Assert.Equal(Format(Vx_ratio, "0.00"), r(5))
+        Assert.Equal("N/A", r(6))
+        Assert.Equal(Format(WindowsApplication1.Module1.interaction, "0.00"), r(7))
+        Assert.True(form.ResultModeToolStripButton.Enabled)
+        ' A larger tension gives a larger tension ratio.
+        Dim before = T_ratio
+        WindowsApplication1.My.MyProject.Forms.Loads.Nu_Box.Text = "20"
+        form.AnalysisToolStripButton.PerformClick()
+        Assert.True(T_ratio > before)
+        Assert.Equal(8, panel.Controls.OfType(Of Label)().Count())
+    End Sub
+
+    <Fact>
+    Public Sub ShearOnlyLoadShowsNoTensionRatio()
+        Dim form = SetUp("Headed Bolt")
+        WindowsApplication1.My.MyProject.Forms.Loads.Nu_Box.Text = "-5"
+        WindowsApplication1.My.MyProject.Forms.Loads.Mux_Box.Text = "0"
+        form.AnalysisToolStripButton.PerformClick()
+        Assert.False(iftension)
+        Dim r = Row(0)
+        Assert.Equal("N/A", r(4))
+        Assert.Equal(Format(Vx_ratio, "0.00"), r(5))
+        Assert.True(Vx_ratio > 0)
+        Assert.Equal("N/A", r(7))
+    End Sub
+
+    <Fact>
+    Public Sub PhiFactorsAndDuctilityCheckFollowTheCodeEdition()
+        Dim form = SetUp("Headed Bolt")
+        Dim f = WindowsApplication1.My.MyProject.Forms
+        f.CodePreferences.SDC_Combo.Text = "C or higher"
+        f.Loads.Nu_Box.Text = "30"
+        indexsteel = 0
+        Nuatt = 0
+        ' ACI 318-08, Appendix C load combinations, non-ductile steel: old brittle-failure options,
+        ' none met with a governing ratio above 0.4.
+        f.CodePreferences.Code_Combo.Text = "ACI 318-08"
+        f.CodePreferences.LC_Combo.Text = "ACI 318 Appendix C"
+        form.AnalysisToolStripButton.PerformClick()
+        Assert.Equal(0.7, CDbl(PHIst), 6)
+        Assert.Equal(0.75, CDbl(PHIct), 6)
+        Assert.Equal(0.75, CDbl(PHIctp), 6)
+        Assert.Equal(0.75, CDbl(PHIseis), 6)
+        Assert.Equal("D.5.2.9", secD529)
+        Assert.True(T_ratio > 0.4)
+        Assert.Equal(0, ductcheckten)
+        ' ACI 318-19 (Section 5.3 combinations): no earthquake share of tension, so the 318-11-on
+        ' check leaves tension unchecked.
+        indexsteel = 0
+        f.CodePreferences.Code_Combo.Text = "ACI 318-19"
+        form.AnalysisToolStripButton.PerformClick()
+        Assert.Equal(0.65, CDbl(PHIst), 6)
+        Assert.Equal(0.7, CDbl(PHIct), 6)
+        Assert.Equal("17.5.2.1(a)", secD529)
+        Assert.Equal(1, ductcheckten)
+    End Sub
+    <Fact>
+    Public Sub PostInstalledRunListsOneRowPerSelectedProduct()
+        Dim form = SetUp("Expansion")
+        Dim f = WindowsApplication1.My.MyProject.Forms
+        f.Loads.Nu_Box.Text = "4" : f.Loads.Mux_Box.Text = "0"
+        f.AnchorProperties.AnchorList.ClearSelected()
+        f.AnchorProperties.AnchorList.SetSelected(0, True)
+        f.AnchorProperties.AnchorList.SetSelected(2, True)
+        form.AnalysisToolStripButton.PerformClick()
+        Dim labels = f.ResultPanel.QresultMain_Panel.Controls.OfType(Of Label)().ToList()
+        Assert.Equal(16, labels.Count)
+        Assert.Equal({"Sample Sleeve S", "0.625"}, Row(0).Skip(1).Take(2).ToArray())
+        Assert.Equal({"Sample Wedge W", "0.500"}, Row(1).Skip(1).Take(2).ToArray())
+        Assert.NotEqual(Row(0)(4), Row(1)(4))
+        ' Clicking the first row re-checks that product alone and keeps both rows.
+        Assert.Equal(1, labels(0).Tag)
+        GetType(Label).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(labels(0), {EventArgs.Empty})
+        Assert.Equal(0, f.AnchorProperties.AnchorList.SelectedIndex)
+        Assert.Equal(0.625!, CSng(D))
+        Assert.Equal(Row(0)(4), Format(T_ratio, "0.00"))
+        Assert.Equal(16, f.ResultPanel.QresultMain_Panel.Controls.OfType(Of Label)().Count())
+        Assert.Equal(Color.LightBlue, labels(0).BackColor)
+    End Sub
+End Class
