@@ -17,6 +17,8 @@ INSERT INTO Product (Type, Company, Family, SteelFamily, ESR, Dia, Hef, HefMax, 
   VALUES ('Adhesive', 'Sample Co', 'Sample Epoxy A', 'ASTM F1554 Gr.36-CS', 'Sample ER-1', 0.625, 2.75, 12.5, 0.226, 'Yes', 'Yes', 'Yes', 1, 17, 24, 14, 1.0, 5, 3, 1700, 950, 1.0);
 INSERT INTO Product (Type, Company, Family, SteelFamily, ESR, Dia, Hef, HefMax, Ase, Ductile, Cracked, Seismic, Category, kcr, kuncr, cac, aVseis, Le, BondCat, tuncr, tcr, lambda_a)
   VALUES ('Adhesive', 'Sample Co', 'Sample Hybrid B', 'ASTM A193 Gr.B7-CS', 'Sample ER-2', 0.5, 2.375, 10, 0.1419, 'Yes', 'No', 'No', 2, 17, 24, 10, 0.75, 4, 3, 1500, 0, 1.0);
+INSERT INTO Product (Type, Company, Family, SteelFamily, ESR, Dia, Hef, HefMax, Ase, Ductile, Cracked, Seismic, Category, kcr, kuncr, cac, aVseis, Le, BondCat, tuncr, tcr, lambda_a)
+  VALUES ('Adhesive', 'Sample Co', 'Sample Hybrid B', 'ASTM A193 Gr.B7-CS', 'Sample ER-2', 0.75, 3.5, 15, 0.3345, 'Yes', 'No', 'No', 2, 17, 24, 15, 0.75, 6, 3, 1400, 0, 1.0);
 INSERT INTO Product (Type, Company, Family, Dia, Hef, HefMax, Ase, TfixMin, TfixMax, Lb, LCode, Fy, Futa, Ductile, Cracked, Seismic, Category, kcr, kuncr, cac, Vsanom, Le)
   VALUES ('Undercut', 'Sample Co', 'Sample Undercut U', 0.5, 5, 5, 0.1419, 0.25, 1.0, 7, 'A', 92000, 116000, 'Yes', 'Yes', 'Yes', 1, 24, 30, 10, 8000, 4);
 INSERT INTO Product (Type, Company, Family, Dia, Hef, HefMax, Ase, TfixMin, TfixMax, Lb, LCode, Fy, Futa, Ductile, Cracked, Seismic, Category, kcr, kuncr, cac, Vsanom, Le)

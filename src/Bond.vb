@@ -59,7 +59,7 @@ Module Bond
 
         If PHIseis = 0.75 Then Output.reg(doc, page, gfx, "0.75")
         Output.regsubreg(doc, page, gfx, "ϕN", Mid(CHARNa, 2))
-        Output.shift_x(115)
+        Output.shift_x(If(PHIseis = 0.75, 140, 115))
         Output.regsubreg(doc, page, gfx, "= ϕ(A", "Na")
         Output.regsubreg(doc, page, gfx, "/ A", "Nao")
         Output.reg(doc, page, gfx, ")")

@@ -16,6 +16,8 @@ Partial Public Module ConcShNew
         Dim govdir(2) As String, govline(2) As Integer
 
         VcbgX = 0 : VcbgY = 0
+        CHARVcb = "Vcb"
+        If N > 1 Then CHARVcb = "Vcbg"
         util_xstrength(1) = 0 : util_ystrength(1) = 0
 
         For axy = 1 To 2
@@ -110,7 +112,7 @@ Partial Public Module ConcShNew
             If axy = 2 Then Vcbg = VcbgY : util = util_ystrength(1)
 
             If (axy = 1 And D629x = "Yes") Or (axy = 2 And D629y = "Yes") Then
-                Output.reg(doc, page, gfx, "Anchor reinforcement for shear is provided in accordance with " & secD629 & ". Its design strength is used:")
+                Output.reg(doc, page, gfx, "Anchor reinforcement for shear is provided. Its design strength is used:")
                 Output.NewLine(doc, page, gfx, 1)
             Else
                 BreakoutCase(govdir(axy), govline(axy))

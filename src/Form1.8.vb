@@ -41,7 +41,11 @@ Partial Public Class Form1
             items.Add(0)
         End If
         If panelclearindex = 0 Then
-            ResultPanel.QresultMain_Panel.Controls.Clear()
+            For Each c As Control In ResultPanel.QresultMain_Panel.Controls.OfType(Of Control)().Where(Function(x) TypeOf x Is Label Or TypeOf x Is Button).ToList()
+                c.Dispose()
+            Next
+            ' Shown before rows are added, so the scaling of its first showing leaves them in place.
+            ResultPanel.Show()
             Yb = 0
         End If
 
@@ -78,7 +82,8 @@ Partial Public Class Form1
             SummaryResults.strengthbox.Invalidate()
             ResultModeToolStripButton.Enabled = True
             ResultModeToolStripButton_Click(sender, e)
-            If report Then Output.Show()
+            ' Hidden first so that a viewer still open from an earlier report shows the new one.
+            If report Then Output.Hide() : Output.Show()
         End If
         run_Done = False
         simprun_Done = False
@@ -166,7 +171,6 @@ Partial Public Class Form1
         Dim tA As Double = If(indexb <= 3, If(c = 0, 0.75, 0.85), tB + 0.1)
         PHIct = If(MaterialProperties.Tension_Combo.Text = "Yes", tA, tB)
         PHIctp = tB
-        PHIseis = If(SDCat = "C or higher", 0.75, 1.0)
 
         Select Case code
             Case "ACI 318-14"
@@ -241,8 +245,19 @@ Partial Public Class Form1
         Dim texts() As String = {company, family, Format(D, "0.000"), Format(H, "0.00"),
             If(iftension, Format(T_ratio, "0.00"), "N/A"), If(ifshearx, Format(Vx_ratio, "0.00"), "N/A"),
             If(ifsheary, Format(Vy_ratio, "0.00"), "N/A"), If(interaction = -1, "N/A", Format(interaction, "0.00"))}
-        Dim xs() As Integer = {5, 150, 258, 332, 411, 490, 570, 647}
-        Dim wd() As Integer = {140, 103, 70, 75, 75, 75, 75, 100}
+        ' Each column starts where ResultPanel's header draws its heading.
+        Dim heads() As String = {"Manufacturer", "Family", "D, in", "Hef, in", "T Ratio", "Vx Ratio", "Vy Ratio", "Interaction", "Report"}
+        Dim gaps() As Integer = {7, 17, 20, 13, 10, 10, 8, 7, 13}
+        Dim xs(8) As Integer, prefix As String = ""
+        Dim sf As New StringFormat(StringFormat.GenericDefault)
+        sf.FormatFlags = sf.FormatFlags Or StringFormatFlags.MeasureTrailingSpaces
+        Using g As Graphics = ResultPanel.QresultTop_Panel.CreateGraphics(), fo As New Font("Segoe UI", 9, FontStyle.Bold)
+            For k As Integer = 0 To 8
+                prefix = prefix & Space(gaps(k))
+                xs(k) = g.MeasureString(prefix, fo, New PointF(0, 0), sf).Width
+                prefix = prefix & heads(k)
+            Next
+        End Using
         Dim y As Integer = Yb + ResultPanel.QresultMain_Panel.AutoScrollPosition.Y
         For k As Integer = 0 To texts.Length - 1
             Dim lbl As New Label()
@@ -250,24 +265,26 @@ Partial Public Class Form1
             lbl.BackColor = Color.White
             lbl.Tag = tagvalue
             lbl.AutoSize = False
-            lbl.Size = New Size(wd(k) * dpiRATIO, 22 * dpiRATIO)
-            lbl.Location = New Point(xs(k) * dpiRATIO, y)
+            lbl.Width = xs(k + 1) - xs(k) - 4
+            lbl.Location = New Point(xs(k), y)
             AddHandler lbl.Click, AddressOf lbl_Click
             ResultPanel.QresultMain_Panel.Controls.Add(lbl)
         Next
+        Dim x As Integer = xs(8)
         For k As Integer = 0 To 1
             btn = New Button()
             btn.Text = If(k = 0, "Detailed", "Simple")
             btn.Tag = tagvalue
-            btn.Size = New Size(70 * dpiRATIO, 22 * dpiRATIO)
-            btn.Location = New Point((750 + 75 * k) * dpiRATIO, y)
+            btn.AutoSize = True
+            btn.Location = New Point(x, y)
             If k = 0 Then
                 AddHandler btn.Click, AddressOf btn_Click
             Else
                 AddHandler btn.Click, AddressOf simpbtn_click
             End If
             ResultPanel.QresultMain_Panel.Controls.Add(btn)
+            x = x + btn.Width + 4
         Next
-        Yb = Yb + 25 * dpiRATIO
+        Yb = Yb + btn.Height + 4
     End Sub
 End Class

@@ -105,7 +105,8 @@ Partial Public Class Form1
     End Sub
 
     Friend Sub Layout_Validating(sender As Object, e As EventArgs) Handles Sx_Box.Validating, Sy_Box.Validating, CL_Box.Validating, CR_Box.Validating, CT_Box.Validating, CB_Box.Validating, Lpx_Box.Validating, Lpy_Box.Validating, CpL_Box.Validating, CpT_Box.Validating, ex_Box.Validating, ey_Box.Validating
-        indexchange = 1
+        ' Only a typed value marks a change: closing the window validates the box again.
+        If sender.Modified Then indexchange = 1 : sender.Modified = False
         ' As in BasePlate_CheckBox_CheckedChanged: without a base plate, an axial load keeps the
         ' eccentricities at zero.
         If (sender Is ex_Box Or sender Is ey_Box) AndAlso BasePlate_CheckBox.Checked = False AndAlso Val(sender.Text) <> 0 AndAlso (Val(Loads.Nu_Box.Text) <> 0 Or Val(Loads.Nus_Box.Text) <> 0) Then
@@ -117,7 +118,9 @@ Partial Public Class Form1
 
     Private Sub Grid_Combo_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Grid_Combo.SelectedIndexChanged
         indexchange = 1
-        Text1_Validating(sender, e)
+        ' A pick by the user fits rows and columns to the new type; openfile sets the type before
+        ' the counts it reads.
+        If Grid_Combo.Focused Then Text1_Validating(sender, e) Else initial_image()
     End Sub
 
     Private Sub Combo_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Grid_Combo.KeyPress, AnchorType_Combo.KeyPress, ConCrack_Combo.KeyPress, ConType_Combo.KeyPress, Grout_Combo.KeyPress, Shear_Combo.KeyPress, Tension_Combo.KeyPress

@@ -6,13 +6,13 @@ Public Class Form5
         ' Save works as Save As when there is no file yet; a cancelled Save As leaves indexchange
         ' set, so the window stays open.
         Form1.SaveToolStripButton.PerformClick()
-        Close()
-        If indexchange = 0 Then Form1.Close()
+        If indexchange = 0 Then No_Button_Click(sender, e) Else Close()
     End Sub
 
     Private Sub No_Button_Click(sender As Object, e As EventArgs) Handles No_Button.Click
-        indexchange = 0
         Close()
+        ' Set after closing this prompt: leaving it can validate a box on Form1, which marks a change.
+        indexchange = 0
         Form1.Close()
     End Sub
 

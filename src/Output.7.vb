@@ -143,10 +143,8 @@ Partial Public Class Output
     ''' <summary>
     ''' Numbers the pages of both reports and saves them in appPath under this run's ids; the viewer
     ''' reads them through filename/simpfilename and their page counts prntpagenumber/simp_prntpagenumber.
-    ''' An open viewer is hidden, so that showing it again shows the new report.
     ''' </summary>
     Public Sub SaveReports()
-        Hide()
         writePageNo(doc, page, gfx)
         writePageNo(simpdoc, simppage, simp_gfx)
         filenameid = filenameid + 1

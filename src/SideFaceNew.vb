@@ -12,7 +12,7 @@ Imports System.Runtime.InteropServices
 Module SideFaceNew
     Private BOLTcnt, ACTBOLTcnt As Integer
     Private CHARNsb As String
-    Private ACTBOLTarr(50), ACTBoltLabel(5) As Integer
+    Private ACTBOLTarr(50), ACTBoltLabel(50) As Integer
     Private Tprop As Single = 0
     Private CAMIN, CMINX, CMINY As Single
     Private Crlowers, lowers1, CrS, S1 As Single
@@ -115,10 +115,12 @@ Module SideFaceNew
                 ' and the one with the higher load-to-strength ratio governs.
                 If lowers1 > 6 * Ca1 Then
 
-                    Dim T_anch1 = anchAllAnchors(ACTBoltLabel(ACTBOLTcnt)).T
+                    Dim T_anch1 = -anchAllAnchors(ACTBoltLabel(ACTBOLTcnt)).T / 1000
                     Dim ROW_tempss, ROW_yy As Integer
                     Dim CA_tmps, edgeF_2, edgeF_2L, NsbgL, NsbgR, CA_tmpsL As Single
                     Dim T_anch2 As Double
+                    ' An end anchor with no orthogonal edge within 3 ca1 keeps the full strength.
+                    NsbgR = Nsb : NsbgL = Nsb : edgeF_2 = 1 : edgeF_2L = 1
                     ROW_tempss = ACTBOLTarr(ACTBOLTcnt)
 
                     ' For the last qualifying anchor, this is the distance to the top edge
@@ -132,7 +134,7 @@ Module SideFaceNew
                         NsbgR = Nsb * edgeF_2
                     End If
 
-                    T_anch2 = anchAllAnchors(ACTBoltLabel(1)).T
+                    T_anch2 = -anchAllAnchors(ACTBoltLabel(1)).T / 1000
                     ROW_yy = ACTBOLTarr(1)
 
                     ' For the first qualifying anchor, this is the distance to the bottom or left
@@ -164,7 +166,8 @@ Module SideFaceNew
 
             ' Tprop holds the summed kip tension of every qualifying anchor in the line for the
             ' group and single cases, but the end-anchor branch above replaces it with that
-            ' anchor's own T. The ratio then compares that anchor with its own reduced strength.
+            ' anchor's own tension in kips. The ratio then compares that anchor with its own
+            ' reduced strength.
             Tsfb(xy) = Tprop / Nsbg
             ' Strict greater-than keeps the earlier edge on a tie, in the order left, right, top,
             ' bottom. util_strength(3) starts at 0, so an edge must give a positive ratio to
@@ -461,8 +464,8 @@ Module SideFaceNew
                     ' Example: CXLEFT = 4, SX = 6 and column 2 give Ca1 = 10.
                     Ca1 = CXLEFT + (co_l - 1) * SX
                     ' Rows are stored in ascending order, so entries 1 and ACTBOLTcnt are the end
-                    ' anchors used for S1 and the end-anchor check. ACTBoltLabel has indices 0 to
-                    ' 5 and ACTBOLTarr 0 to 50, with one entry per qualifying anchor from index 1.
+                    ' anchors used for S1 and the end-anchor check. ACTBoltLabel and ACTBOLTarr
+                    ' have indices 0 to 50, with one entry per qualifying anchor from index 1.
                     ACTBOLTarr(ACTBOLTcnt) = ro_w
                     ACTBoltLabel(ACTBOLTcnt) = BOLTcnt
                     Tprop = Tprop - anchAllAnchors(BOLTcnt).T / 1000

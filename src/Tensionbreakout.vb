@@ -85,7 +85,7 @@ Module Tensionbreakout
         Else
             If PHIseis = 0.75 Then Output.reg(doc, page, gfx, "0.75")
             Output.regsubreg(doc, page, gfx, "ϕN", Mid(CHARNcb, 2))
-            Output.shift_x(115)
+            Output.shift_x(If(PHIseis = 0.75, 140, 115))
             Output.regsubreg(doc, page, gfx, "= ϕ(A", "Nc")
             Output.regsubreg(doc, page, gfx, "/ A", "Nco")
             Output.reg(doc, page, gfx, ")")

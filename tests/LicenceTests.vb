@@ -42,8 +42,12 @@ Public Class LicenceTests
     Public Sub LicenceFileRefusedByServerIsNotAccepted()
         ' A local server that refuses every request ("o") and keeps what was asked.
         Dim asked As New List(Of String)
+        Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        URL = "http://127.0.0.1:" & CType(probe.LocalEndpoint, IPEndPoint).Port & "/"
+        probe.Stop()
         Dim listener As New HttpListener()
-        listener.Prefixes.Add("http://127.0.0.1:18098/")
+        listener.Prefixes.Add(URL)
         listener.Start()
         Dim serve As New Threading.Thread(Sub()
                                               Do
@@ -54,7 +58,6 @@ Public Class LicenceTests
                                               Loop
                                           End Sub) With {.IsBackground = True}
         serve.Start()
-        URL = "http://127.0.0.1:18098/"
         appPath = NewAppPath()
         QAgroup = "QA4"
         IO.File.WriteAllLines(appPath & "\License.txt", {"TYPE.  License Type: ".PadRight(39) & "Online", "ORID.  Order ID: ".PadRight(39) & "A1", "SECD.  Security Code: ".PadRight(39) & "S1"})

@@ -129,4 +129,39 @@ Public Class RunTests
         Assert.Equal(16, f.ResultPanel.QresultMain_Panel.Controls.OfType(Of Label)().Count())
         Assert.Equal(Color.LightBlue, labels(0).BackColor)
     End Sub
+    <Fact>
+    Public Sub RunWithoutLicenceIsRefused()
+        Dim form = SetUp("Headed Bolt")
+        form.AnalysisToolStripButton.PerformClick()
+        Dim before = T_ratio
+        WindowsApplication1.My.MyProject.Forms.Loads.Nu_Box.Text = "20"
+        run_ok = False
+        ' Closes the refusal message once it is shown, as a user would.
+        Dim shown As String = Nothing
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot form AndAlso x.Text = "License").ToList()
+                                   shown = m.Text
+                                   m.Close()
+                               Next
+                           End Sub
+        t.Start()
+        form.AnalysisToolStripButton.PerformClick()
+        t.Stop()
+        Assert.Equal("License", shown)
+        Assert.Equal(before, T_ratio)
+    End Sub
+
+    <Fact>
+    Public Sub SideFaceBlowoutOfWidelySpacedAnchorsTakesEachEndAnchor()
+        Dim form = SetUp("Headed Bolt")
+        Dim f = WindowsApplication1.My.MyProject.Forms
+        ' Left edge 1.5 in. < hef / 2.5; rows 12 in. apart > 6 ca1, so each end anchor counts alone.
+        f.AnchorProperties.hef_Box.Text = "12"
+        form.CL_Box.Text = "1.5" : form.CpL_Box.Text = "0.5" : form.Sy_Box.Text = "12" : form.Lpy_Box.Text = "16"
+        f.Loads.Mux_Box.Text = "0" : f.Loads.Vux_Box.Text = "0"
+        form.AnalysisToolStripButton.PerformClick()
+        Dim Nsb = 0.7 * 160 * 1.5 * Math.Sqrt(0.654) * Math.Sqrt(4000) / 1000
+        Assert.InRange(util_strength(3), -T_max_anc / Nsb * 0.999, -T_max_anc / Nsb * 1.001)
+    End Sub
 End Class

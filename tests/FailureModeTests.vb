@@ -1,0 +1,91 @@
+Public Class FailureModeTests
+    ' One anchor at the plate centre (0, 0) of a 10 x 10 plate, 10 kips tension and 5 kips shear
+    ' in +X, cracked concrete, 4000 psi, hef 6, da 0.75, ACI 318-14, SDC B. caRight is the edge
+    ' distance to the right; the other edges are 105 in. away and the member 40 in. thick.
+    Private Shared Sub SetUp(anchorType As String, caRight As Double)
+        Dim f = WindowsApplication1.My.MyProject.Forms
+        f.AnchorProperties.AnchorType_Combo.Text = anchorType
+        f.MaterialProperties.ConCrack_Combo.Text = "Yes"
+        f.MaterialProperties.Tension_Combo.Text = "No"
+        f.MaterialProperties.EdgeOption1.Checked = True
+        indexb = If(anchorType = "Adhesive", 4, 1)
+        WriteOutput = 0
+        code = "ACI 318-14" : SDCat = "B"
+        PHIseis = 1.0 : PHIct = 0.7 : PHIcv = 0.75
+        Fc = 4000 : lamba = 1.0 : lambabond = 1.0 : H = 6 : D = 0.75 : Hc = 40
+        N = 1 : NROW = 1 : NCOL = 1 : SX = 0 : SY = 0 : arrtype = "Grid"
+        welded = "No" : D623 = "No" : D529 = "No" : D629x = "No" : D629y = "No"
+        bondcat = 3 : tuncrp = 1100 : tcr = 600
+        PLX = 10 : PLY = 10 : PLCLEFT = 100 : PLCTOP = 100 : PLCBOTTOM = 100 : PLCRIGHT = caRight - 5
+        CXLEFT = 105 : CYTOP = 105 : CYBOTTOM = 105 : CXRIGHT = caRight
+        PRECCX = 0 : PRECCY = 0
+        ReDim anchAllAnchors(1)
+        anchAllAnchors(1).intension = True
+        anchAllAnchors(1).T = -10000
+        T_anchors = -10 : T_max_anc = -10 : NinT = 1 : final_T_ex = 0 : final_T_ey = 0
+        Vuxtot = 5.0 : Vuytot = 0.0 : Tutot = 0.0
+        iftension = True : ifshearx = True : ifsheary = False
+        calcualte_A_N()
+    End Sub
+
+    <Fact>
+    Public Sub BreakoutInTensionOfSingleAnchorFarFromEdgesFollowsAci()
+        SetUp("Headed Stud", 25)
+        Tensionbreakout.Tbreakout()
+        ' phi kc lambda sqrt(f'c) hef^1.5 with ANc = ANco and every factor 1.
+        Dim expected = 0.7 * 24 * Math.Sqrt(4000) * 6 ^ 1.5 / 1000
+        Assert.InRange(CDbl(Tcb), expected * 0.99, expected * 1.01)
+        Assert.InRange(util_strength(2), 10 / expected * 0.99, 10 / expected * 1.01)
+        Assert.Equal("Ncb", CHARNcb)
+    End Sub
+
+    <Fact>
+    Public Sub BondOfSingleAdhesiveAnchorFarFromEdgesFollowsAci()
+        SetUp("Adhesive", 25)
+        Bond.Tbond()
+        ' Nba = lambda tau_cr pi da hef; ANa = ANao = (2 x 10 da)^2.
+        Dim Nba = 600 * Math.PI * 0.75 * 6 / 1000
+        Assert.InRange(CDbl(Ta), 0.7 * Nba * 0.99, 0.7 * Nba * 1.01)
+        Assert.InRange(CDbl(Tbasus), 0.55 * 0.7 * 0.4 * Nba * 0.999, 0.55 * 0.7 * 0.4 * Nba * 1.001)
+        Assert.InRange(util_strength(4), 10 / (0.7 * Nba) * 0.99, 10 / (0.7 * Nba) * 1.01)
+    End Sub
+
+    <Fact>
+    Public Sub BreakoutInShearOfSingleAnchorFarFromSideEdgesFollowsAci()
+        SetUp("Headed Stud", 25)
+        ShearBreakout()
+        ' 0.75 x min(7 (le/da)^0.2 sqrt(da), 9) lambda sqrt(f'c) ca1^1.5, le = hef = 6, ca1 = 25.
+        Dim expected = 0.75 * Math.Min(7 * (6 / 0.75) ^ 0.2 * Math.Sqrt(0.75), 9) * Math.Sqrt(4000) * 25 ^ 1.5 / 1000
+        Assert.InRange(CDbl(VcbgX), expected * 0.999, expected * 1.001)
+        Assert.InRange(util_xstrength(1), 5 / expected * 0.999, 5 / expected * 1.001)
+        Assert.Equal("positive", x_sh_dir)
+        Assert.Equal(1, Vx_act_anchs)
+    End Sub
+
+    <Fact>
+    Public Sub CloserEdgeLowersBreakoutInTensionAndShear()
+        SetUp("Headed Stud", 25)
+        Tensionbreakout.Tbreakout()
+        ShearBreakout()
+        Dim farTcb = CDbl(Tcb), farVcb = CDbl(VcbgX)
+        SetUp("Headed Stud", 5)
+        Tensionbreakout.Tbreakout()
+        ShearBreakout()
+        Assert.True(CDbl(Tcb) < farTcb)
+        Assert.True(CDbl(VcbgX) < farVcb)
+    End Sub
+
+    <Fact>
+    Public Sub AnchorReinforcementStandsInForBreakout()
+        SetUp("Headed Stud", 5)
+        D529 = "Yes" : Tcb529 = 12.0
+        D629x = "Yes" : Vcb629x = 8.0
+        Tensionbreakout.Tbreakout()
+        ShearBreakout()
+        D529 = "No" : D629x = "No"
+        Assert.Equal(12.0, CDbl(Tcb))
+        Assert.Equal(10 / 12.0, util_strength(2), 6)
+        Assert.Equal(8.0, CDbl(VcbgX))
+        Assert.Equal(5 / 8.0, util_xstrength(1), 6)
+    End Sub
+End Class
