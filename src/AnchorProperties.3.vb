@@ -241,6 +241,8 @@ Partial Public Class AnchorProperties
 
     Private Sub OKbutton_Click(sender As Object, e As EventArgs) Handles OKbutton.Click
         SaveAndClose()
+        ' Under Mono, Hide alone leaves the modal loop running and Form1 disabled.
+        DialogResult = DialogResult.OK
     End Sub
 
     Private Sub SteelType_Combo_SelectedIndexChanged(sender As Object, e As EventArgs) Handles SteelType_Combo.SelectedIndexChanged

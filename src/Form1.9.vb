@@ -77,14 +77,9 @@ Partial Public Class Form1
                 AnchorNo_Box.Text = ""
                 MsgBox("Maximum number of anchors allowed in this free version is 4")
             ElseIf Grid_Combo.Text = "Perimeter" Then
-                If n < 4 Or n Mod 2 = 1 Then
-                    AnchorNo_Box.Text = ""
-                    MsgBox("A perimeter arrangement takes an even number of anchors, 4 or more")
-                Else
-                    r = (n + 4) \ 4
-                    Row_Box.Text = r
-                    Column_Box.Text = (n + 4) \ 2 - r
-                End If
+                r = (n + 4) \ 4
+                Row_Box.Text = r
+                Column_Box.Text = (n + 4) \ 2 - r
             Else
                 r = Int(Math.Sqrt(n))
                 Do While n Mod r <> 0

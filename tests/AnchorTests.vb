@@ -36,6 +36,8 @@ Public Class AnchorTests
 
         filepath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "anchor-test.txt")
         filesave(1)
+        ' only the anchor lines are read back, so the other dialogs' state plays no part
+        IO.File.WriteAllLines(filepath, IO.File.ReadAllLines(filepath).Where(Function(l) l.StartsWith("TACH") Or l.StartsWith("AN")))
         A.AnchorType_Combo.Text = "Screw"
         A.CondBox.Text = "Dry"
         openfile(1)

@@ -36,6 +36,7 @@ Public Class LicenceTests
         Dim form = WindowsApplication1.My.MyProject.Forms.Form1
         Assert.False(form.AnalysisToolStripButton.Enabled)
         Assert.True(form.AnchorNo_Box.Enabled)
+        form.AnalysisToolStripButton.Enabled = True ' later tests share this Form1 and set run_ok themselves
     End Sub
 
     <Fact>
