@@ -74,6 +74,15 @@ Partial Public Class Form1
         End If
         Button1.PerformClick()
     End Sub
+    ' Windows scales MinimumSize with the form and holds the window to it when code sets its size; Mono does neither.
+    Protected Overrides Sub ScaleControl(factor As SizeF, specified As BoundsSpecified)
+        Dim min As Size = MinimumSize
+        MyBase.ScaleControl(factor, specified)
+        If MinimumSize = min Then MinimumSize = New Size(min.Width * factor.Width, min.Height * factor.Height)
+    End Sub
+    Protected Overrides Sub SetBoundsCore(x As Integer, y As Integer, width As Integer, height As Integer, specified As BoundsSpecified)
+        MyBase.SetBoundsCore(x, y, Math.Max(width, MinimumSize.Width), Math.Max(height, MinimumSize.Height), specified)
+    End Sub
     Private Sub AboutToolStripMenuItem1_Click(sender As Object, e As EventArgs)
         'Clicking on Info icon, in toolbar--click
         FormAbout.ShowDialog(Me)

@@ -33,10 +33,6 @@ Partial Public Class Form1
             For Each i As Integer In AnchorProperties.AnchorList.SelectedIndices
                 items.Add(i)
             Next
-            If items.Count = 0 Then
-                MessageBox.Show("Select at least one anchor in Anchor Properties.")
-                Exit Sub
-            End If
         Else
             items.Add(0)
         End If
@@ -160,8 +156,8 @@ Partial Public Class Form1
         PHIsv = If(c = 0, If(duct, 0.65, 0.6), If(duct, 0.75, 0.65))
         PHIcv = If(c = 0, If(MaterialProperties.Shear_Combo.Text = "Yes", 0.75, 0.7), If(MaterialProperties.Shear_Combo.Text = "Yes", 0.85, 0.75))
         PHIcvp = If(c = 0, 0.7, 0.75)
-        ' Tension on concrete: Condition B, or A with supplementary reinforcement; pullout and
-        ' bond always B. Post-installed anchors by their category.
+        ' Tension on concrete: Condition B, or A with supplementary reinforcement; pullout
+        ' (PHIctp) always B. Post-installed anchors by their category.
         Dim tB As Double
         If indexb <= 3 Then
             tB = If(c = 0, 0.7, 0.75)
