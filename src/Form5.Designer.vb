@@ -51,7 +51,7 @@ Partial Class Form5
         Me.Name = "Form5"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Quick Anchor"
+        Me.Text = "Save Changes"
         Me.ResumeLayout(False)
         Me.PerformLayout()
     End Sub

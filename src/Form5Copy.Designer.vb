@@ -47,7 +47,7 @@ Partial Class Form5Copy
         Me.Name = "Form5Copy"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Quick Anchor"
+        Me.Text = "Save Changes"
         Me.ResumeLayout(False)
         Me.PerformLayout()
     End Sub
