@@ -1,7 +1,7 @@
 Public Class RunTests
     ' A 2 x 2 headed bolt group, 6 in. spacing, 6 in. edges, on a 10 x 10 plate in 4000 psi
     ' cracked concrete, ACI 318-14, SDC B; the test's own licensed state.
-    Private Shared Function SetUp(anchorType As String) As Form1
+    Friend Shared Function SetUp(anchorType As String) As Form1
         Dim f = WindowsApplication1.My.MyProject.Forms
         run_ok = True
         WriteOutput = 0
