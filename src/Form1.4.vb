@@ -52,7 +52,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ComboBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ConCrack_Combo.SelectedIndexChanged, ConType_Combo.SelectedIndexChanged, Grout_Combo.SelectedIndexChanged, Shear_Combo.SelectedIndexChanged, Tension_Combo.SelectedIndexChanged, Abrg_Box.Validating, epsilon0_Box.TextChanged, fc_Box.TextChanged, Nu_Box.TextChanged, Nus_Box.TextChanged, Nuseis_Box.TextChanged, Mux_Box.TextChanged, Muxs_Box.TextChanged, Muxseis_Box.TextChanged, Muy_Box.TextChanged, Muys_Box.TextChanged, Muyseis_Box.TextChanged, Vux_Box.TextChanged, Vuxseis_Box.TextChanged, Vuy_Box.TextChanged, Vuyseis_Box.TextChanged, Muz_Box.TextChanged, Muzseis_Box.TextChanged
+    Private Sub ComboBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ConCrack_Combo.SelectedIndexChanged, ConType_Combo.SelectedIndexChanged, Grout_Combo.SelectedIndexChanged, Shear_Combo.SelectedIndexChanged, Tension_Combo.SelectedIndexChanged, Abrg_Box.Validating, epsilon0_Box.TextChanged, fc_Box.TextChanged, Nu_Box.TextChanged, Nus_Box.TextChanged, Nuseis_Box.TextChanged, Mux_Box.TextChanged, Muxs_Box.TextChanged, Muxseis_Box.TextChanged, Muy_Box.TextChanged, Muys_Box.TextChanged, Muyseis_Box.TextChanged, Vux_Box.TextChanged, Vuxseis_Box.TextChanged, Vuy_Box.TextChanged, Vuyseis_Box.TextChanged, Muz_Box.TextChanged, Muzseis_Box.TextChanged, D529_Box.TextChanged, D629x_Box.TextChanged, D629y_Box.TextChanged
         'We use this Flag that allows us to check if user changed combobox items
         indexchange = 1
     End Sub

@@ -194,13 +194,6 @@ Partial Public Class Form1
     ''' The leftover copies of MaterialProperties' boxes: as there, a nonzero design strength of
     ''' anchor reinforcement marks its flag "Yes".
     ''' </summary>
-    Private Sub D529_Box_TextChanged(sender As Object, e As EventArgs) Handles D529_Box.TextChanged, D629x_Box.TextChanged, D629y_Box.TextChanged
-        Dim v As Single = Val(sender.Text)
-        If sender Is D529_Box Then D529 = IIf(v <> 0, "Yes", "No") : Tcb529 = v
-        If sender Is D629x_Box Then D629x = IIf(v <> 0, "Yes", "No") : Vcb629x = v
-        If sender Is D629y_Box Then D629y = IIf(v <> 0, "Yes", "No") : Vcb629y = v
-    End Sub
-
     Private Sub Sustain_GroupBox_Paint(sender As Object, e As PaintEventArgs) Handles Sustain_GroupBox.Paint
         ' As on Loads: each sustained load's symbol and subscript left of its box.
         Dim subscripts() As String = {"ua,s", "ux,s", "uy,s"}

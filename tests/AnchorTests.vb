@@ -1,5 +1,3 @@
-Imports Xunit
-
 Public Class AnchorTests
     Private ReadOnly A As AnchorProperties = WindowsApplication1.My.MyProject.Forms.AnchorProperties
 
