@@ -39,6 +39,9 @@ Partial Public Class Form1
         LeftPanel.Controls(0).Hide()
         LeftPanel.Controls.SetChildIndex(ArrangementPanel, 0)
         LeftPanel.Controls(0).Show()
+        ' The new project has no file yet and no unsaved change.
+        filepath = ""
+        indexchange = 0
     End Sub
 
 End Class

@@ -190,10 +190,6 @@ Partial Public Class Form1
         indexchange = changed
     End Sub
 
-    ''' <summary>
-    ''' The leftover copies of MaterialProperties' boxes: as there, a nonzero design strength of
-    ''' anchor reinforcement marks its flag "Yes".
-    ''' </summary>
     Private Sub Sustain_GroupBox_Paint(sender As Object, e As PaintEventArgs) Handles Sustain_GroupBox.Paint
         ' As on Loads: each sustained load's symbol and subscript left of its box.
         Dim subscripts() As String = {"ua,s", "ux,s", "uy,s"}

@@ -232,8 +232,8 @@ Module PublicFunctions
             If key = "COMB" Then LC = Mid(linedata, 40, 60)
 
             If key = "SDCC" Then SDCat = Mid(linedata, 40, 60)
-            If key = "WELD" Then welded = Mid(linedata, 40, 60)
-            If key = "D623" Then D623 = Mid(linedata, 40, 60)
+            If key = "WELD" Then CodePreferences.Weld_Checkbox.Checked = (Mid(linedata, 40, 60) = "Yes")
+            If key = "D623" Then CodePreferences.Stmin_Checkbox.Checked = (Mid(linedata, 40, 60) = "Yes")
             ' Refreshed on every line from the module-level values, so a file without CODE, COMB
             ' or SDCC shows whatever those values held before.
             CodePreferences.SDC_Combo.Text = SDCat

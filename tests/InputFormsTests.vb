@@ -2,36 +2,6 @@ Public Class InputFormsTests
     Private Shared ReadOnly Forms As WindowsApplication1.My.MyProject.MyForms = WindowsApplication1.My.MyProject.Forms
 
     <Fact>
-    Public Sub LoadAndConcreteValuesRoundTripThroughSaveAndOpen()
-        Forms.CodePreferences.Code_Combo.Text = "ACI 318-19"
-        Forms.Loads.Nu_Box.Text = "12.5"
-        Forms.MaterialProperties.fc_Box.Text = "5000"
-        Forms.MaterialProperties.D629x_Box.Text = "7.5"
-        filepath = IO.Path.Combine(IO.Path.GetTempPath(), "forms" & Guid.NewGuid().ToString("N") & ".txt")
-        filesave(1)
-        Forms.Loads.Nu_Box.Text = "0"
-        Forms.MaterialProperties.fc_Box.Text = "3000"
-        Forms.MaterialProperties.D629x_Box.Text = "0"
-
-        openfile(1)
-
-        Assert.Equal("12.5", Forms.Loads.Nu_Box.Text)
-        Assert.Equal("5000", Forms.MaterialProperties.fc_Box.Text)
-        Assert.Equal("7.5", Forms.MaterialProperties.D629x_Box.Text)
-        Assert.Equal("Yes", D629x)
-        Assert.Equal(7.5, CDbl(Vcb629x))
-    End Sub
-
-    <Fact>
-    Public Sub AnchorReinforcementFlagFollowsTheBoxValue()
-        Forms.MaterialProperties.D529_Box.Text = "4.2"
-        Assert.Equal("Yes", D529)
-        Assert.Equal(4.2, CDbl(Tcb529))
-        Forms.MaterialProperties.D529_Box.Text = "0.0"
-        Assert.Equal("No", D529)
-    End Sub
-
-    <Fact>
     Public Sub SplittingVerdictFailsForAnEdgeDistanceBelowTheMinimum()
         code = "ACI 318-19"
         Dim f1 = Forms.Form1

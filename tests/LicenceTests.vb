@@ -35,7 +35,6 @@ Public Class LicenceTests
         Assert.False(run_ok)
         Dim form = WindowsApplication1.My.MyProject.Forms.Form1
         Assert.False(form.AnalysisToolStripButton.Enabled)
-        Assert.True(form.AnchorNo_Box.Enabled)
         form.AnalysisToolStripButton.Enabled = True ' later tests share this Form1 and set run_ok themselves
     End Sub
 

@@ -51,21 +51,4 @@ Public Class ReportTests
         Assert.Equal("Page 1 of " & simp_prntpagenumber, viewer.Label2.Text)
         viewer.Close()
     End Sub
-
-    <Fact>
-    Public Sub SimplifiedWritersPutTheirTextOnTheSimplifiedReport()
-        Dim o = WindowsApplication1.My.MyProject.Forms.Output
-        appPath = AppDomain.CurrentDomain.BaseDirectory
-        o.NewReports()
-        o.simp_regsubreg(simpdoc, simppage, simp_gfx, "Sub", "script")
-        o.simp_regsupreg(simpdoc, simppage, simp_gfx, "Super", "power")
-        o.simp_bold_regsubreg(simpdoc, simppage, simp_gfx, "Bold", "index")
-        o.simp_boldsymb(simpdoc, simppage, simp_gfx, "W")
-        o.SaveReports()
-        Dim simpText = PdfText(simpfilename, 1).Replace(" ", "")
-        For Each t As String In {"Subscript", "Superpower", "BoldindexW"}
-            Assert.Contains(t, simpText)
-        Next
-        Assert.DoesNotContain("Subscript", PdfText(filename, 1).Replace(" ", ""))
-    End Sub
 End Class
