@@ -129,7 +129,7 @@ Partial Public Class Form1
         End Select
         lamba = lamb
         lambabond = lamb
-        If Not old Then
+        If Not old And lamb < 1 Then
             If indexb = 4 Or indexb > 5 Then lamba = 0.8 * lamb
             lambabond = 0.6 * lamb
         End If
@@ -162,7 +162,7 @@ Partial Public Class Form1
         If indexb <= 3 Then
             tB = If(c = 0, 0.7, 0.75)
         Else
-            tB = {0.65, 0.55, 0.45}(Val(If(indexb = 4, bondcat, category)) - 1) + 0.1 * c
+            tB = {0.65, 0.55, 0.45}(Val(category) - 1) + 0.1 * c
         End If
         Dim tA As Double = If(indexb <= 3, If(c = 0, 0.75, 0.85), tB + 0.1)
         PHIct = If(MaterialProperties.Tension_Combo.Text = "Yes", tA, tB)

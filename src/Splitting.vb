@@ -9,6 +9,13 @@ Public Class Splitting
     Public Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
         Dim da As Double = Val(AnchorProperties.da_Box.Text)
         Dim hef As Double = Val(AnchorProperties.hef_Box.Text)
+        ' Post-installed types: the selected product's da, and its hef except for adhesive, as the run takes them.
+        Dim type As String = AnchorProperties.AnchorType_Combo.Text
+        If {"Adhesive", "Undercut", "Expansion", "Screw"}.Contains(type) And AnchorProperties.AnchorList.SelectedIndices.Count > 0 Then
+            Dim item As Integer = AnchorProperties.AnchorList.SelectedIndices(0)
+            da = diap(item)
+            If type <> "Adhesive" Then hef = hefp(item)
+        End If
         Dim ha As Double = Val(Form1.Hc_Box.Text)
         Dim sec As String = "D.8"
         If code = "ACI 318-14" Then sec = "17.7"

@@ -7,11 +7,15 @@ Public Class InputFormsTests
         Dim f1 = Forms.Form1
         f1.Column_Box.Text = "2" : f1.Row_Box.Text = "2"
         f1.Sx_Box.Text = "6" : f1.Sy_Box.Text = "6"
-        f1.CL_Box.Text = "10" : f1.CR_Box.Text = "10" : f1.CT_Box.Text = "10" : f1.CB_Box.Text = "10"
+        f1.CL_Box.Text = "5" : f1.CR_Box.Text = "10" : f1.CT_Box.Text = "10" : f1.CB_Box.Text = "10"
         f1.Hc_Box.Text = "12"
-        Forms.AnchorProperties.da_Box.Text = "0.5"
+        Forms.AnchorProperties.da_Box.Text = "0.75"
         Forms.AnchorProperties.hef_Box.Text = "6"
-        ' Torque-controlled expansion anchor: edge distance at least 8da = 4 in.
+        ' Torque-controlled expansion anchor, the selected product Sample Wedge W of da 0.5 in.
+        ' (not the hidden cast-in da): edge distance at least 8da = 4 in.
+        Forms.AnchorProperties.AnchorType_Combo.Text = "Expansion"
+        Forms.AnchorProperties.AnchorList.ClearSelected()
+        Forms.AnchorProperties.AnchorList.SetSelected(2, True)
         Forms.Splitting.Option4.Checked = True
         Forms.Splitting.Button1_Click(f1, EventArgs.Empty)
         Assert.Equal("OK", Splitting_Safe)

@@ -130,6 +130,30 @@ Public Class RunTests
         Assert.Equal(Color.LightBlue, labels(0).BackColor)
     End Sub
     <Fact>
+    Public Sub AdhesiveAnchorNearOneEdgeGetsItsBondAndBreakoutStrengths()
+        ' One 0.625 in. Sample Epoxy A anchor (Category 1, tau_cr 950 psi, kcr 17), hef 6 in.,
+        ' left edge 5 in., the others 20 in.; Nu 5 kips, Vux 2 kips.
+        Dim form = SetUp("Adhesive")
+        Dim f = WindowsApplication1.My.MyProject.Forms
+        form.AnchorNo_Box.Text = "1" : form.Row_Box.Text = "1" : form.Column_Box.Text = "1"
+        form.CL_Box.Text = "5" : form.CR_Box.Text = "20" : form.CT_Box.Text = "20" : form.CB_Box.Text = "20"
+        f.AnchorProperties.hef_Box.Text = "6"
+        f.Loads.Nu_Box.Text = "5" : f.Loads.Mux_Box.Text = "0" : f.Loads.Vux_Box.Text = "2"
+        Dim list = f.AnchorProperties.AnchorList
+        list.ClearSelected()
+        list.SetSelected(Enumerable.Range(0, list.Items.Count).First(Function(i) list.Items(i).ToString.Contains("Sample Epoxy A") And list.Items(i).ToString.Contains("0.625")), True)
+        form.AnalysisToolStripButton.PerformClick()
+        ' phi Na = 0.65 x 198.4 / 241.5 x 0.89 x (1.0 x 950 x pi x 0.625 x 6); Nb = 17 sqrt(4000) 6^1.5 = 15.80.
+        Assert.Equal(5.34, CDbl(Ta), 2)
+        Assert.Equal(0.65 * 252 / 324 * (0.7 + 0.3 * 5 / 9) * 15.8, CDbl(Tcb), 2)
+        Assert.Equal("0.94", Row(0)(4))
+        ' Sand-lightweight concrete: lambda_a = 0.6 x 0.85 for bond.
+        f.MaterialProperties.ConType_Combo.Text = "Sand-Light-Wt"
+        form.AnalysisToolStripButton.PerformClick()
+        Assert.Equal(5.34 * 0.6 * 0.85, CDbl(Ta), 2)
+    End Sub
+
+    <Fact>
     Public Sub RunWithoutLicenceIsRefused()
         Dim form = SetUp("Headed Bolt")
         form.AnalysisToolStripButton.PerformClick()
