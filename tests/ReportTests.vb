@@ -53,6 +53,26 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub ReportEmbedsTheTypefacePickedInTheFontDialog()
+        Dim f = WindowsApplication1.My.MyProject.Forms
+        ' OnApply raises the dialog's Apply event, as its Apply button does (OK calls the same handler).
+        Dim apply = GetType(FontDialog).GetMethod("OnApply", BindingFlags.NonPublic Or BindingFlags.Instance)
+        f.Form1.FontDialog1.Font = New Font("Liberation Mono", 11)
+        apply.Invoke(f.Form1.FontDialog1, {EventArgs.Empty})
+        Try
+            RunAndClickReport("Detailed").Close()
+            For Each pdf In {filename, simpfilename}
+                Using p = Process.Start(New ProcessStartInfo("pdffonts", """" & pdf & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                    Assert.Contains("+Liberation Mono", p.StandardOutput.ReadToEnd())
+                End Using
+            Next
+        Finally
+            f.Form1.FontDialog1.Font = New Font("Times New Roman", 11)
+            apply.Invoke(f.Form1.FontDialog1, {EventArgs.Empty})
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SimplifiedWritersPutTheirTextOnTheSimplifiedReport()
         Dim o = WindowsApplication1.My.MyProject.Forms.Output
         appPath = AppDomain.CurrentDomain.BaseDirectory
