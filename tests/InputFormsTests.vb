@@ -50,4 +50,36 @@ Public Class InputFormsTests
         Forms.Splitting.Button1_Click(f1, EventArgs.Empty)
         Assert.Equal("Edge distance < 8da (17.9)", Splitting_Safe)
     End Sub
+
+    <Fact>
+    Public Sub EachEditionSetsItsLoadCombinationsAndOverstrengthRule()
+        Dim c = Forms.CodePreferences
+        ' 318-08 turns adhesive anchors away with a message box
+        Forms.AnchorProperties.AnchorType_Combo.Text = "Headed Bolt"
+        c.Code_Combo.Text = "ACI 318-19"
+        c.Overstrength_Box.Text = "1.5"
+        c.Code_Combo.Text = "ACI 318-08"
+        Assert.Equal({"ACI 318 Section 9.2", "ACI 318 Appendix C"}, c.LC_Combo.Items.Cast(Of String)())
+        Assert.Equal("ACI 318 Section 9.2", LC)
+        Assert.Equal(2.5, CDbl(omega))
+        Assert.False(c.Overstrength_Box.Enabled)
+
+        c.Code_Combo.Text = "ACI 318-14"
+        Assert.Equal({"ACI 318 Section 5.3"}, c.LC_Combo.Items.Cast(Of String)())
+        Assert.Equal("ACI 318 Section 5.3", LC)
+        Assert.True(c.Overstrength_Box.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub SustainedLoadsAreOpenForAdhesiveAnchorsOnly()
+        Dim loadsForm = Forms.Loads
+        Forms.AnchorProperties.AnchorType_Combo.Text = "Adhesive"
+        loadsForm.Show()
+        Assert.True(loadsForm.Sustain_GroupBox.Enabled)
+        loadsForm.Hide()
+        Forms.AnchorProperties.AnchorType_Combo.Text = "Headed Bolt"
+        loadsForm.Show()
+        Assert.False(loadsForm.Sustain_GroupBox.Enabled)
+        loadsForm.Hide()
+    End Sub
 End Class
