@@ -29,7 +29,7 @@ Public Class RunTests
         f.CodePreferences.SDC_Combo.Text = "B"
         f.Loads.Nu_Box.Text = "10" : f.Loads.Mux_Box.Text = "20" : f.Loads.Muy_Box.Text = "0"
         f.Loads.Vux_Box.Text = "4" : f.Loads.Vuy_Box.Text = "0" : f.Loads.Muz_Box.Text = "0"
-        For Each b In {f.Loads.Nuseis_force_Box, f.Loads.Muxseis_force_Box, f.Loads.Muyseis_force_Box, f.Loads.Vuxseis_force_Box, f.Loads.Vuyseis_force_Box, f.Loads.Muzseis_force_Box, f.Loads.Nus_Box}
+        For Each b In {f.Loads.Nuseis_force_Box, f.Loads.Muxseis_force_Box, f.Loads.Muyseis_force_Box, f.Loads.Vuxseis_force_Box, f.Loads.Vuyseis_force_Box, f.Loads.Muzseis_force_Box, f.Loads.Nus_Box, f.MaterialProperties.D529_Box, f.MaterialProperties.D629x_Box, f.MaterialProperties.D629y_Box}
             b.Text = "0"
         Next
         Return f.Form1
@@ -48,32 +48,40 @@ Public Class RunTests
         Assert.Equal(2, panel.Controls.OfType(Of Button)().Count())
         Dim r = Row(0)
         Assert.Equal("Headed Bolt", r(0))
-        Assert.True(T_ratio > 0 And Vx_ratio > 0)
         Assert.Equal(Format(T_ratio, "0.00"), r(4))
         Assert.Equal(Format(Vx_ratio, "0.00"), r(5))
         Assert.Equal("N/A", r(6))
         Assert.Equal(Format(WindowsApplication1.Module1.interaction, "0.00"), r(7))
         Assert.True(form.ResultModeToolStripButton.Enabled)
-        ' A larger tension gives a larger tension ratio.
-        Dim before = T_ratio
-        WindowsApplication1.My.MyProject.Forms.Loads.Nu_Box.Text = "20"
+        ' A new run lists its rows afresh.
         form.AnalysisToolStripButton.PerformClick()
-        Assert.True(T_ratio > before)
         Assert.Equal(8, panel.Controls.OfType(Of Label)().Count())
     End Sub
 
     <Fact>
-    Public Sub ShearOnlyLoadShowsNoTensionRatio()
+    Public Sub SingleHeadedBoltFarFromEdgesGetsTheHandStrengths()
+        ' hef 6, every edge 18 in., member 30 in., plate 8 x 8; tension only, then shear only.
         Dim form = SetUp("Headed Bolt")
-        WindowsApplication1.My.MyProject.Forms.Loads.Nu_Box.Text = "-5"
-        WindowsApplication1.My.MyProject.Forms.Loads.Mux_Box.Text = "0"
+        Dim f = WindowsApplication1.My.MyProject.Forms
+        form.AnchorNo_Box.Text = "1" : form.Row_Box.Text = "1" : form.Column_Box.Text = "1"
+        form.CL_Box.Text = "18" : form.CR_Box.Text = "18" : form.CT_Box.Text = "18" : form.CB_Box.Text = "18"
+        form.Hc_Box.Text = "30" : form.Lpx_Box.Text = "8" : form.Lpy_Box.Text = "8"
+        f.AnchorProperties.hef_Box.Text = "6"
+        f.Loads.Nu_Box.Text = "8" : f.Loads.Mux_Box.Text = "0" : f.Loads.Vux_Box.Text = "0"
+        form.AnalysisToolStripButton.PerformClick()
+        Assert.Equal(14.53, CDbl(Tsa), 2)
+        Assert.Equal(15.62, CDbl(Tcb), 2)
+        Assert.Equal(14.65, CDbl(Tpn), 2)
+        Assert.Equal(8 / 14.53, util_strength(1), 2)
+        Assert.Equal(Format(8 / 14.53, "0.00"), Row(0)(4))
+        ' No tension: the row shows no tension ratio and no interaction.
+        f.Loads.Nu_Box.Text = "0" : f.Loads.Vux_Box.Text = "5"
         form.AnalysisToolStripButton.PerformClick()
         Assert.False(iftension)
-        Dim r = Row(0)
-        Assert.Equal("N/A", r(4))
-        Assert.Equal(Format(Vx_ratio, "0.00"), r(5))
-        Assert.True(Vx_ratio > 0)
-        Assert.Equal("N/A", r(7))
+        Assert.Equal(7.56, CDbl(Vsax), 2)
+        Assert.Equal(18.26, CDbl(VcbgX), 2)
+        Assert.Equal(31.23, CDbl(Vcpx), 2)
+        Assert.Equal({"N/A", Format(5 / 7.56, "0.00"), "N/A", "N/A"}, Row(0).Skip(4))
     End Sub
 
     <Fact>
