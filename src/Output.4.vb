@@ -42,7 +42,16 @@ Partial Public Class Output
 
         Dim spacedtext As String = Replace(prnttext, " ", "@")
 
-        ' Text and subscript must both end before the right limit dispallowedL + dispLeftMarg.
+        ' Text and subscript must both end before the right limit dispallowedL + dispLeftMarg; if
+        ' they don't, they go on the next line, on a new page past the bottom limit.
+        If dispXLOC + stringsize.Width + stringSBsize.Width >= dispallowedL + dispLeftMarg Then
+            dispYLOC = dispYLOC + dY
+            If dispYLOC > dispallowedH + dispTopMarg - 15 Then
+                Call Addpage(doc, page, gfx)
+                dispYLOC = dispTopMarg + 15
+            End If
+            dispXLOC = dispLeftMarg + 0.062 * inch
+        End If
         If dispXLOC + stringsize.Width + stringSBsize.Width < dispallowedL + dispLeftMarg Then
 
             Dim letters() As Char = spacedtext.ToCharArray
@@ -180,7 +189,7 @@ Partial Public Class Output
         Dim spsize As XSize = gfx.MeasureString(".", regFont)
         stringsize = gfx.MeasureString(prnttext, regFont)
         stringSBsize = gfx.MeasureString(prntSBtext, regSPFont)
-        stringAfterSBsize = gfx.MeasureString(prntafterSB, regSPFont)
+        stringAfterSBsize = gfx.MeasureString(prntafterSB, regFont)
         If dispYLOC > dispallowedH + dispTopMarg - 15 Then
             dispYLOC = dispTopMarg + 5
             Call Addpage(doc, page, gfx)
@@ -415,6 +424,14 @@ Partial Public Class Output
 
         Dim spacedtext As String = Replace(prnttext, " ", "@")
 
+        If simp_dispXLOC + stringsize.Width + stringSBsize.Width >= dispallowedL + dispLeftMarg Then
+            simp_dispYLOC = simp_dispYLOC + dY
+            If simp_dispYLOC > dispallowedH + dispTopMarg - 15 Then
+                Call simpAddpage(simpdoc, simppage, simp_gfx)
+                simp_dispYLOC = dispTopMarg + 15
+            End If
+            simp_dispXLOC = dispLeftMarg + 0.062 * inch
+        End If
         If simp_dispXLOC + stringsize.Width + stringSBsize.Width < dispallowedL + dispLeftMarg Then
 
             Dim letters() As Char = spacedtext.ToCharArray
@@ -609,7 +626,7 @@ Partial Public Class Output
 
         If simp_dispYLOC > dispallowedH + dispTopMarg - 15 Then
             simp_dispYLOC = dispTopMarg + 5
-
+            Call simpAddpage(simpdoc, simppage, simp_gfx)
         End If
 
         If simp_dispXLOC + stringsize.Width < dispallowedL + dispLeftMarg Then
@@ -670,7 +687,7 @@ Partial Public Class Output
 
         If simp_dispYLOC > dispallowedH + dispTopMarg - 15 Then
             simp_dispYLOC = dispTopMarg + 5
-
+            Call simpAddpage(simpdoc, simppage, simp_gfx)
         End If
 
         If simp_dispXLOC + stringsize.Width < dispallowedL + dispLeftMarg Then
@@ -700,6 +717,10 @@ Partial Public Class Output
                     simp_dispXLOC = simp_dispXLOC + (dX + stringsize.Width)
                 Else
                     simp_dispYLOC = simp_dispYLOC + dY
+                    If simp_dispYLOC > dispallowedH + dispTopMarg - 15 Then
+                        Call simpAddpage(simpdoc, simppage, simp_gfx)
+                        simp_dispYLOC = dispTopMarg + 15
+                    End If
                     simp_dispXLOC = dispLeftMarg + 0.062 * inch
                     simp_gfx.DrawString(words(i), regFont_BL, XBrushes.Black, simp_dispXLOC, simp_dispYLOC)
                     simp_dispXLOC = simp_dispXLOC + (dX + stringsize.Width)
@@ -721,7 +742,7 @@ Partial Public Class Output
 
         If simp_dispYLOC > dispallowedH + dispTopMarg - 15 Then
             simp_dispYLOC = dispTopMarg + 5
-
+            Call simpAddpage(simpdoc, simppage, simp_gfx)
         End If
 
 

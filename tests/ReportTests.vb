@@ -71,4 +71,36 @@ Public Class ReportTests
             apply.Invoke(f.Form1.FontDialog1, {EventArgs.Empty})
         End Try
     End Sub
+
+    ' The writers called directly on a fresh report, as a run starts it (Form1's Run calls NewReports).
+    <Fact>
+    Public Sub WritersWrapAndStartANewPageInsteadOfLosingOrOverprintingText()
+        Dim o = WindowsApplication1.My.MyProject.Forms.Output
+        o.NewReports()
+        ' Text and subscript too wide for the rest of the line go on the next line.
+        Dim y = dispYLOC
+        dispXLOC = dispLeftMarg + dispallowedL - 10
+        o.regsubreg(doc, page, gfx, "Abc", "xyz")
+        Assert.True(dispYLOC > y)
+        ' Trailing text under a root sign advances X by its width in the regular font it is drawn in.
+        dispXLOC = 200
+        o.regsubreg_sqrt2(doc, page, gfx, "f", "c", "")
+        Dim x = dispXLOC
+        dispXLOC = 200
+        o.regsubreg_sqrt2(doc, page, gfx, "f", "c", "WWWW")
+        Dim w = gfx.MeasureString("WWWW", o.regFont).Width
+        Assert.InRange(dispXLOC - x, w - 1, w + 1)
+        ' Each simplified writer past the bottom limit, and bold text wrapping off the last line,
+        ' starts a new page.
+        Dim bottom = dispallowedH + dispTopMarg - 15
+        For Each write As Action In {Sub() o.simp_reg(simpdoc, simppage, simp_gfx, "Alpha"), Sub() o.simp_bold(simpdoc, simppage, simp_gfx, "Beta"), Sub() o.simp_symb(simpdoc, simppage, simp_gfx, "f")}
+            simp_dispYLOC = bottom + 1
+            write()
+        Next
+        simp_dispYLOC = bottom
+        simp_dispXLOC = dispLeftMarg + dispallowedL - 20
+        o.simp_bold(simpdoc, simppage, simp_gfx, "Gamma Delta")
+        Assert.Equal(5, simpdoc.PageCount)
+        Assert.True(simp_dispYLOC <= bottom)
+    End Sub
 End Class
