@@ -258,10 +258,14 @@ Partial Public Class Output
 
         'check if sq root can fit on existing line
         If dispXLOC + sq_offset + regsize.Width > dispallowedL + dispLeftMarg Then
-            ' The wrap returns to dispLeftMarg without the 0.062 inch indent, and the new Y is not
-            ' checked against the bottom limit.
+            ' The wrap returns to dispLeftMarg without the 0.062 inch indent, and goes on a new page
+            ' past the bottom limit.
             dispXLOC = dispLeftMarg
             dispYLOC = dispYLOC + dY
+            If dispYLOC > dispallowedH + dispTopMarg - 15 Then
+                Addpage(doc, page, gfx)
+                dispYLOC = dispTopMarg + 15
+            End If
         End If
 
 

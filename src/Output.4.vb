@@ -138,7 +138,7 @@ Partial Public Class Output
                     dispXLOC = dispXLOC + letsize.Width
                 Else
                     gfx.DrawString(letters(i), regFont_BL, XBrushes.Black, dispXLOC, dispYLOC)
-                    letsize = (gfx.MeasureString(letters(i), regFont))
+                    letsize = (gfx.MeasureString(letters(i), regFont_BL))
                     dispXLOC = dispXLOC + letsize.Width
 
                 End If
@@ -168,7 +168,7 @@ Partial Public Class Output
                     dispXLOC = dispXLOC + letsize.Width
                 Else
                     gfx.DrawString(letters(i), regFont_BL, XBrushes.Black, dispXLOC, dispYLOC)
-                    letsize = (gfx.MeasureString(letters(i), regFont))
+                    letsize = (gfx.MeasureString(letters(i), regFont_BL))
                     dispXLOC = dispXLOC + letsize.Width
 
                 End If
@@ -201,7 +201,10 @@ Partial Public Class Output
 
             dispXLOC = dispLeftMarg + 0.062 * inch
             dispYLOC = dispYLOC + dY
-
+            If dispYLOC > dispallowedH + dispTopMarg - 15 Then
+                Call Addpage(doc, page, gfx)
+                dispYLOC = dispTopMarg + 15
+            End If
         End If
 
         Dim x1 As Single = dispXLOC
@@ -263,7 +266,10 @@ Partial Public Class Output
 
             dispXLOC = dispLeftMarg + 0.062 * inch
             dispYLOC = dispYLOC + dY
-
+            If dispYLOC > dispallowedH + dispTopMarg - 15 Then
+                Call Addpage(doc, page, gfx)
+                dispYLOC = dispTopMarg + 15
+            End If
         End If
 
 
@@ -503,7 +509,7 @@ Partial Public Class Output
                     simp_dispXLOC = simp_dispXLOC + letsize.Width
                 Else
                     simp_gfx.DrawString(letters(i), regFont_BL, XBrushes.Black, simp_dispXLOC, simp_dispYLOC)
-                    letsize = (simp_gfx.MeasureString(letters(i), regFont))
+                    letsize = (simp_gfx.MeasureString(letters(i), regFont_BL))
                     simp_dispXLOC = simp_dispXLOC + letsize.Width
 
                 End If
@@ -530,7 +536,7 @@ Partial Public Class Output
                     simp_dispXLOC = simp_dispXLOC + letsize.Width
                 Else
                     simp_gfx.DrawString(letters(i), regFont_BL, XBrushes.Black, simp_dispXLOC, simp_dispYLOC)
-                    letsize = (simp_gfx.MeasureString(letters(i), regFont))
+                    letsize = (simp_gfx.MeasureString(letters(i), regFont_BL))
                     simp_dispXLOC = simp_dispXLOC + letsize.Width
 
                 End If

@@ -330,7 +330,7 @@ Partial Public Class Output
                     simp_reg(doc, page, gfx, "N/A")
                 Else
                     ' A direction whose governing ratio is zero is left out of the formula. The "
-                    ' + " after a term depends only on which directions are on.
+                    ' + " after a term is printed only when a later term follows.
                     If iftension = True And util_strength.Max > 0 Then
                         simp_regsubreg(doc, page, gfx, "[ N", "ua")
                         simp_reg(doc, page, gfx, " / ϕ")
@@ -338,7 +338,7 @@ Partial Public Class Output
                         ' The printed formula is the sum of each governing ratio raised to 5/3.
                         ' For example, 0.80 and 0.50 give 0.689 + 0.315 = 1.004, which is NOT OK.
                         simp_regsupreg(doc, page, gfx, "]", "5/3")
-                        If ifshearx = True Or ifsheary = True Then
+                        If (ifshearx = True And util_xstrength.Max > 0) Or (ifsheary = True And util_ystrength.Max > 0) Then
                             simp_reg(doc, page, gfx, " + ")
                         End If
                     End If
@@ -347,7 +347,7 @@ Partial Public Class Output
                         simp_reg(doc, page, gfx, " / ϕ")
                         simp_regsubreg(doc, page, gfx, "V", "nx")
                         simp_regsupreg(doc, page, gfx, "]", "5/3")
-                        If ifsheary = True Then
+                        If ifsheary = True And util_ystrength.Max > 0 Then
                             simp_reg(doc, page, gfx, " + ")
                         End If
                     End If
@@ -365,14 +365,14 @@ Partial Public Class Output
                         ' by hand can differ slightly from the interaction value shown below.
                         simp_reg(doc, page, gfx, "[ " & Format(util_strength.Max, "0.00"))
                         simp_regsupreg(doc, page, gfx, "]", "5/3")
-                        If ifshearx = True Or ifsheary = True Then
+                        If (ifshearx = True And util_xstrength.Max > 0) Or (ifsheary = True And util_ystrength.Max > 0) Then
                             simp_reg(doc, page, gfx, " + ")
                         End If
                     End If
                     If ifshearx = True And util_xstrength.Max > 0 Then
                         simp_reg(doc, page, gfx, "[ " & Format(util_xstrength.Max, "0.00"))
                         simp_regsupreg(doc, page, gfx, "]", "5/3")
-                        If ifsheary = True Then
+                        If ifsheary = True And util_ystrength.Max > 0 Then
                             simp_reg(doc, page, gfx, " + ")
                         End If
                     End If
@@ -445,7 +445,7 @@ Partial Public Class Output
                         reg(doc, page, gfx, " / ϕ")
                         regsubreg(doc, page, gfx, "N", "n")
                         regsupreg(doc, page, gfx, "]", "5/3")
-                        If ifshearx = True Or ifsheary = True Then
+                        If (ifshearx = True And util_xstrength.Max > 0) Or (ifsheary = True And util_ystrength.Max > 0) Then
                             reg(doc, page, gfx, " + ")
                         End If
                     End If
@@ -454,7 +454,7 @@ Partial Public Class Output
                         reg(doc, page, gfx, " / ϕ")
                         regsubreg(doc, page, gfx, "V", "nx")
                         regsupreg(doc, page, gfx, "]", "5/3")
-                        If ifsheary = True Then
+                        If ifsheary = True And util_ystrength.Max > 0 Then
                             reg(doc, page, gfx, " + ")
                         End If
                     End If
@@ -470,14 +470,14 @@ Partial Public Class Output
                     If iftension = True And util_strength.Max > 0 Then
                         reg(doc, page, gfx, "[ " & Format(util_strength.Max, "0.00"))
                         regsupreg(doc, page, gfx, "]", "5/3")
-                        If ifshearx = True Or ifsheary = True Then
+                        If (ifshearx = True And util_xstrength.Max > 0) Or (ifsheary = True And util_ystrength.Max > 0) Then
                             reg(doc, page, gfx, " + ")
                         End If
                     End If
                     If ifshearx = True And util_xstrength.Max > 0 Then
                         reg(doc, page, gfx, "[ " & Format(util_xstrength.Max, "0.00"))
                         regsupreg(doc, page, gfx, "]", "5/3")
-                        If ifsheary = True Then
+                        If ifsheary = True And util_ystrength.Max > 0 Then
                             reg(doc, page, gfx, " + ")
                         End If
                     End If

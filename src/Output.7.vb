@@ -30,6 +30,7 @@ Partial Public Class Output
             ' drawing starts at 480.
             Dim sizepage As XSize = gfx.MeasureString(st, regFont)
             gfx.DrawString(st, regFont, XBrushes.Black, bodyright - sizepage.Width, dispTopMarg + dispallowedH + 0.26 * inch)
+            gfx.Dispose()
         Next i
         gfx.Dispose()
     End Sub
