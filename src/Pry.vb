@@ -270,6 +270,8 @@ Public Module Pry
                 arrayct(1) = PLY / 2 + PLCBOTTOM + xminn
                 arrayct(2) = PLX / 2 + PLCRIGHT - ymaxp
                 arrayct(3) = PLX / 2 + PLCLEFT + xminp
+                ' The X pass's sort may have left its largest distance in the fifth slot.
+                arrayct(4) = 0
                 Array.Sort(arrayct)
                 ca1yneg = arrayct(1)
 
@@ -826,8 +828,8 @@ Public Module Pry
                     End If
                     Call Output.shift_x(115)
                     Call Output.reg(doc, page, gfx, "= (" & Format(areatemp2x, "############0.00") & "/" & Format(cac2, "############0.00") & ")×")
-                    If N > 1 Then Call Output.reg(doc, page, gfx, Format(edNax, "0.00") & "×")
-                    Call Output.reg(doc, page, gfx, Format(ecNax, "0.00") & "×" & Format(cpNax, "0.00") & "×" & Format(Vbgx, "############0.00"))
+                    If N > 1 Then Call Output.reg(doc, page, gfx, Format(ecNax, "0.00") & "×")
+                    Call Output.reg(doc, page, gfx, Format(edNax, "0.00") & "×" & Format(cpNax, "0.00") & "×" & Format(Vbgx, "############0.00"))
                     Call Output.NewLine(doc, page, gfx, 1)
                     Call Output.shift_x(115)
                     Call Output.reg(doc, page, gfx, "= " & Format(Nagx, "############0.00") & " kips")
@@ -839,8 +841,8 @@ Public Module Pry
                             Call Output.shift_x(115)
                             Call Output.regsubreg(doc, page, gfx, "= (A", "Nc")
                             Call Output.regsubreg(doc, page, gfx, "/ A", "Nco")
-                            Call Output.regsubreg(doc, page, gfx, ") Ψ", "ed,N")
-                            Call Output.regsubreg(doc, page, gfx, "Ψ", "ec,N")
+                            Call Output.regsubreg(doc, page, gfx, ") Ψ", "ec,N")
+                            Call Output.regsubreg(doc, page, gfx, "Ψ", "ed,N")
                             Call Output.regsubreg(doc, page, gfx, "Ψ", "c,N")
                             Call Output.regsubreg(doc, page, gfx, "Ψ", "cp,N")
                             Call Output.regsubreg(doc, page, gfx, "N", "b")
@@ -1030,8 +1032,8 @@ Public Module Pry
                         Call Output.shift_x(115)
                         Call Output.regsubreg(doc, page, gfx, "= (A", "Na")
                         Call Output.regsubreg(doc, page, gfx, "/ A", "Nao")
-                        Call Output.regsubreg(doc, page, gfx, ") Ψ", "ed,Na")
-                        Call Output.regsubreg(doc, page, gfx, "Ψ", "ec,Na")
+                        Call Output.regsubreg(doc, page, gfx, ") Ψ", "ec,Na")
+                        Call Output.regsubreg(doc, page, gfx, "Ψ", "ed,Na")
                         Call Output.regsubreg(doc, page, gfx, "Ψ", "cp,Na")
                         Call Output.regsubreg(doc, page, gfx, "N", "ba")
                         Call Output.NewLine(doc, page, gfx, 1)
@@ -1048,8 +1050,8 @@ Public Module Pry
                     End If
                     Call Output.shift_x(115)
                     Call Output.reg(doc, page, gfx, "= (" & Format(areatemp2y, "############0.00") & "/" & Format(cac2, "############0.00") & ")×")
-                    If N > 1 Then Call Output.reg(doc, page, gfx, Format(edNay, "0.00") & "×")
-                    Call Output.reg(doc, page, gfx, Format(ecNay, "0.00") & "×" & Format(cpNay, "0.00") & "×" & Format(Vbgx, "############0.00"))
+                    If N > 1 Then Call Output.reg(doc, page, gfx, Format(ecNay, "0.00") & "×")
+                    Call Output.reg(doc, page, gfx, Format(edNay, "0.00") & "×" & Format(cpNay, "0.00") & "×" & Format(Vbgx, "############0.00"))
                     Call Output.NewLine(doc, page, gfx, 1)
                     Call Output.shift_x(115)
                     Call Output.reg(doc, page, gfx, "= " & Format(Nagy, "############0.00") & " kips")

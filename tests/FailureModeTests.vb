@@ -88,4 +88,15 @@ Public Class FailureModeTests
         Assert.Equal(8.0, CDbl(VcbgX))
         Assert.Equal(5 / 8.0, util_xstrength(1), 6)
     End Sub
+
+    <Fact>
+    Public Sub PryoutInYSeesTheNearEdgeWhenShearIsAlsoInX()
+        SetUp("Headed Stud", 5)
+        PHIcvp = 0.7 : Vuytot = 5.0 : ifsheary = True
+        anchAllAnchors(1).V_x = 5 : anchAllAnchors(1).V_y = 5
+        Pryout()
+        ' One anchor with the same shear both ways: the same edge 5 in. away governs X and Y.
+        Assert.Equal(CDbl(Vcpx), CDbl(Vcpy), 4)
+    End Sub
+
 End Class
