@@ -93,6 +93,7 @@ Module SideFaceNew
             Dim Nsbg As Object
             Nsbg = Nsb
             If ACTBOLTcnt = 1 Then
+                edgeF_1 = 1
                 If Ca2 < 3 * Ca1 Then
                     ' This is the same (1 + ca2/ca1)/4 factor, clamped to 0.5–1.0. Example: Ca1 =
                     ' 4, Ca2 = 2 gives 0.375, raised to 0.5; Ca2 = 6 gives 0.625.
@@ -265,7 +266,7 @@ Module SideFaceNew
             Call Output.NewLine(doc, page, gfx)
 
             Call Output.shift_x(115)
-            Call Output.reg(doc, page, gfx, "= 0.75×" & PHIct & "×" & "(160" & "×" & Format(CrCa1, "0.00") & "×" & "")
+            Call Output.reg(doc, page, gfx, "= " & If(PHIseis = 0.75, "0.75×", "") & PHIct & "×" & "(160" & "×" & Format(CrCa1, "0.00") & "×" & "")
             Call Output.reg_sqrt(doc, page, gfx, Format(Abrg, "0.00"))
             Call Output.reg(doc, page, gfx, ")×" & lamba & "×" & "")
             Call Output.reg_sqrt(doc, page, gfx, Fc)
@@ -323,7 +324,7 @@ Module SideFaceNew
         Call Output.NewLine(doc, page, gfx)
 
         Call Output.shift_x(130)
-        Call Output.reg(doc, page, gfx, "= 0.75×" & PHIct & "×" & "(160" & "×" & Format(CrCa1, "0.00") & "×" & "")
+        Call Output.reg(doc, page, gfx, "= " & If(PHIseis = 0.75, "0.75×", "") & PHIct & "×" & "(160" & "×" & Format(CrCa1, "0.00") & "×" & "")
         Call Output.reg_sqrt(doc, page, gfx, Format(Abrg, "0.00"))
         Call Output.reg(doc, page, gfx, ")×" & lamba & "×" & "")
         Call Output.reg_sqrt(doc, page, gfx, Fc)
@@ -437,7 +438,7 @@ Module SideFaceNew
                 If arrtype = "Grid" Then
                     ' Grid numbering is row by row: column + (row − 1)·NCOL, so NCOL = 3, row 2,
                     ' column 1 gives 4. Other layouts hold anchors on the perimeter only, so each
-                    ' position has its own formula.
+                    ' position has its own formula and an inner position, holding none, is skipped.
                     BOLTcnt = co_l + (ro_w - 1) * NCOL
                 Else
                     If co_l = 1 Then
@@ -447,6 +448,8 @@ Module SideFaceNew
                             BOLTcnt = co_l
                         ElseIf ro_w = NROW Then
                             BOLTcnt = 2 * (co_l + NROW - 2) + (NCOL - co_l)
+                        Else
+                            Continue For
                         End If
                     ElseIf co_l = NCOL Then
                         If ro_w < NROW Then
@@ -520,6 +523,8 @@ Module SideFaceNew
                             BOLTcnt = co_l
                         ElseIf ro_w = NROW Then
                             BOLTcnt = 2 * (co_l + NROW - 2) + (NCOL - co_l)
+                        Else
+                            Continue For
                         End If
                     ElseIf co_l = NCOL Then
                         If ro_w < NROW Then
@@ -582,9 +587,11 @@ Module SideFaceNew
                         BOLTcnt = co_l
                     ElseIf ro_w > 1 And ro_w < NROW Then
                         If co_l = 1 Then
-                            BOLTcnt = NCOL + 2 * (ro_w - 1) + 1
+                            BOLTcnt = NCOL + 2 * (ro_w - 2) + 1
                         ElseIf co_l = NCOL Then
-                            BOLTcnt = NCOL + 2 * (ro_w - 1) + 2
+                            BOLTcnt = NCOL + 2 * (ro_w - 2) + 2
+                        Else
+                            Continue For
                         End If
                     ElseIf ro_w = NROW Then
                         BOLTcnt = NCOL + 2 * (NROW - 2) + co_l
@@ -641,9 +648,11 @@ Module SideFaceNew
                         BOLTcnt = co_l
                     ElseIf ro_w > 1 And ro_w < NROW Then
                         If co_l = 1 Then
-                            BOLTcnt = NCOL + 2 * (ro_w - 1) + 1
+                            BOLTcnt = NCOL + 2 * (ro_w - 2) + 1
                         ElseIf co_l = NCOL Then
-                            BOLTcnt = NCOL + 2 * (ro_w - 1) + 2
+                            BOLTcnt = NCOL + 2 * (ro_w - 2) + 2
+                        Else
+                            Continue For
                         End If
                     ElseIf ro_w = NROW Then
                         BOLTcnt = NCOL + 2 * (NROW - 2) + co_l

@@ -99,4 +99,32 @@ Public Class FailureModeTests
         Assert.Equal(CDbl(Vcpx), CDbl(Vcpy), 4)
     End Sub
 
+    ' Side-face blowout of headed studs, SX = SY = 6, Abrg 1, on a 3 x 3 perimeter: anchors 1-3
+    ' the bottom row, 4 and 5 the middle row's left and right, 6-8 the top row. T is each
+    ' anchor's tension in kips, 0 for none. The edge nearEdge (0 top, 1 bottom, 2 left, 3 right)
+    ' is 1 in. away, the others 100 in.
+    Private Shared Function SideFaceOfPerimeter(nearEdge As Integer, ParamArray T() As Double) As Double
+        SetUp("Headed Stud", 100)
+        arrtype = "Perimeter" : NROW = 3 : NCOL = 3 : N = 8 : SX = 6 : SY = 6 : Abrg = 1
+        ReDim anchAllAnchors(N)
+        For i = 1 To N
+            anchAllAnchors(i).T = -1000 * T(i - 1) : anchAllAnchors(i).intension = T(i - 1) > 0
+        Next
+        NinT = T.Count(Function(x) x > 0)
+        For e = 0 To 3 : NEW_CA_ARR(e) = If(e = nearEdge, 1, 100) : Next
+        CYTOP = NEW_CA_ARR(0) : CYBOTTOM = NEW_CA_ARR(1) : CXLEFT = NEW_CA_ARR(2) : CXRIGHT = NEW_CA_ARR(3) : ca_min_T = 1
+        sidefaceBNew()
+        Return util_strength(3)
+    End Function
+
+    <Fact>
+    Public Sub SideFaceBlowoutOfPerimeterTakesTheTensionedLineNearestTheEdge()
+        ' The middle row (anchors 4 and 5, 5 kips each) or the middle column (2 and 7) is the
+        ' tensioned line nearest the edge: ca1 = 7, s = 12, group factor 1 + 12 / 42, and
+        ' phi 160 ca1 sqrt(Abrg) lambda sqrt(f'c) in kips.
+        Dim expected = 10 / (0.7 * 160 * 7 * Math.Sqrt(4000) / 1000 * (1 + 12 / 42))
+        Assert.Equal(expected, SideFaceOfPerimeter(1, 0, 0, 0, 5, 5, 2, 2, 2), 4)
+        Assert.Equal(expected, SideFaceOfPerimeter(0, 2, 2, 2, 5, 5, 0, 0, 0), 4)
+        Assert.Equal(expected, SideFaceOfPerimeter(2, 0, 5, 2, 0, 2, 0, 5, 2), 4)
+    End Sub
 End Class
