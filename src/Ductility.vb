@@ -34,7 +34,7 @@ Module Ductility
             If indexsteel = 1 And util_strength(1) = tension Then
                 H11 = 1
             End If
-            If Nuatt > 1 And tension * Nuatt <= 1 Then
+            If Nuatt > 1 And tension / Nuatt >= 1 Then
                 H12 = 1
             End If
             If tension / 0.4 <= 1 Then
@@ -51,7 +51,7 @@ Module Ductility
             If indexsteel = 1 And util_xstrength(2) = shearx Then
                 H14 = 1
             End If
-            If Vuxatt > 1 And shearx * Vuxatt <= 1 Then
+            If Vuxatt > 1 And shearx / Vuxatt >= 1 Then
                 H15 = 1
             End If
             If shearx / 0.4 <= 1 Then
@@ -66,7 +66,7 @@ Module Ductility
             If indexsteel = 1 And util_ystrength(2) = sheary Then
                 H17 = 1
             End If
-            If Vuyatt > 1 And sheary * Vuyatt <= 1 Then
+            If Vuyatt > 1 And sheary / Vuyatt >= 1 Then
                 H18 = 1
             End If
             If sheary / 0.4 <= 1 Then
@@ -77,9 +77,9 @@ Module Ductility
             End If
         End If
 
-        ' passALL drops to 0 only when all three direction flags are 0. A skipped direction keeps
-        ' its flag at 1, so passALL stays 1 unless every direction is checked and fails.
-        If ductcheckten_foc + ductcheckshearx_foc + ductchecksheary_foc = 0 Then
+        ' passALL drops to 0 when any direction flag is 0. A skipped direction keeps its flag at 1,
+        ' so it never fails passALL.
+        If ductcheckten_foc + ductcheckshearx_foc + ductchecksheary_foc < 3 Then
             passALL = 0
         End If
 
@@ -415,7 +415,7 @@ skipdoc_duct_old:
                     H3 = 1
                 End If
                 If Nuatt <> 0 Then
-                    If Nuatt > 1 And tension / Nuatt <= 1 Then
+                    If Nuatt > 1 And tension / Nuatt >= 1 Then
                         H4 = 1
                     End If
                 End If
@@ -460,7 +460,7 @@ skipdoc_duct_old:
 
         If ifshearx = True Then
             If Vx_anchors_seis > 0.2 Then
-                If Vuxatt > 1 And shearx * Vuxatt <= 1 Then
+                If Vuxatt > 1 And shearx / Vuxatt >= 1 Then
                     H6 = 1
                 End If
                 ' The overstrength shear amplifies the seismic part by omega, adds the non-seismic
@@ -485,7 +485,7 @@ skipdoc_duct_old:
 
         If ifsheary = True Then
             If Vy_anchors_seis > 0.2 Then
-                If Vuyatt > 1 And sheary * Vuyatt <= 1 Then
+                If Vuyatt > 1 And sheary / Vuyatt >= 1 Then
                     H8 = 1
                 End If
                 ' H2 is reused for the y-direction after the x-direction value is no longer
@@ -503,7 +503,7 @@ skipdoc_duct_old:
             End If
         End If
 
-        If ductcheckten_foc + ductcheckshearx_foc + ductchecksheary_foc = 0 Then
+        If ductcheckten_foc + ductcheckshearx_foc + ductchecksheary_foc < 3 Then
             passALL = 0
         End If
 

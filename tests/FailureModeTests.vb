@@ -88,4 +88,23 @@ Public Class FailureModeTests
         Assert.Equal(8.0, CDbl(VcbgX))
         Assert.Equal(5 / 8.0, util_xstrength(1), 6)
     End Sub
+
+    <Fact>
+    Public Sub DuctilityOptionTwoAndOverallFlagFollowTheReport()
+        ' Tension strength 10 kips, factored tension 8 kips; option 2 holds for an attachment
+        ' tension of 5 kips and no option for 20 kips, which must fail the overall flag.
+        iftension = True : ifshearx = False : ifsheary = False : WriteOutput = 0
+        indexsteel = 0 : tension = 10.0 : T_anchors = -8 : T_anchors_seis = 0.5 : Tseis_All = -4 : omega = 1
+        For Each att In {5.0, 20.0}
+            Nuatt = att
+            Check_Ductility()
+            Assert.Equal(If(att = 5, 1.0!, 0.0!), ductcheckten)
+            Assert.Equal(ductcheckten, CSng(passALL))
+            otension = 0
+            Check_Ductility_11()
+            Assert.Equal(If(att = 5, 1.0!, 0.0!), ductcheckten)
+            Assert.Equal(ductcheckten, CSng(passALL))
+        Next
+        Nuatt = 0 : T_anchors_seis = 0
+    End Sub
 End Class
