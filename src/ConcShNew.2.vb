@@ -504,12 +504,12 @@ Partial Public Module ConcShNew
                 S11 = 0
                 S12 = 0
                 P1CA11 = CA21
-                P1CA21 = VX_Applied / 2 + PLCRIGHT - Xcg_n_max
+                P1CA21 = VX_Applied / 2 + PLCRIGHT - SelX
                 ' Makes P1CA21 and P1CA22 add up to VX_Applied + PLCLEFT + PLCRIGHT. Example:
                 ' 20+10+10=40 with P1CA21=14 gives P1CA22=26.
                 P1CA22 = VX_Applied + PLCLEFT + PLCRIGHT - P1CA21
                 P2CA11 = CA22
-                P2CA21 = VX_Applied / 2 + PLCRIGHT - Xcg_n_max
+                P2CA21 = VX_Applied / 2 + PLCRIGHT - SelX
                 P2CA22 = VX_Applied + PLCLEFT + PLCRIGHT - P2CA21
             End If
         End If
@@ -656,11 +656,11 @@ Partial Public Module ConcShNew
                 S11 = 0
                 S12 = 0
                 P1CA11 = CA21
-                P1CA21 = VY_Applied / 2 + PLCTOP - Ycg_n_max
+                P1CA21 = VY_Applied / 2 + PLCTOP - SelY
                 ' P1CA21 and P1CA22 add up to VY_Applied + PLCTOP + PLCBOTTOM.
                 P1CA22 = VY_Applied + PLCTOP + PLCBOTTOM - P1CA21
                 P2CA11 = CA22
-                P2CA21 = VY_Applied / 2 + PLCTOP - Ycg_n_max
+                P2CA21 = VY_Applied / 2 + PLCTOP - SelY
                 P2CA22 = VY_Applied + PLCTOP + PLCBOTTOM - P2CA21
             End If
         End If

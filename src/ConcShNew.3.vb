@@ -192,9 +192,9 @@ Partial Public Module ConcShNew
 
         If Vcbmin = 0 Then
             ' The capacity reported is the one on the line with the highest ratio. The
-            ' perpendicular line wins a tie because it uses >=.
+            ' perpendicular line wins a tie, and the first side line a tie of the side lines.
             If V_line1 >= Max(V_line2a, V_line2b) Then Vcbmin = VcbgF1
-            If V_line2a > Max(V_line1, V_line2b) Then Vcbmin = VcbgF21
+            If V_line2a > V_line1 And V_line2a >= V_line2b Then Vcbmin = VcbgF21
             If V_line2b > Max(V_line1, V_line2a) Then Vcbmin = VcbgF22
         End If
 

@@ -90,6 +90,31 @@ Public Class FailureModeTests
     End Sub
 
     <Fact>
+    Public Sub ShearBreakoutTakesTheGoverningLineAndTheFrontAnchorsEdges()
+        ' Anchor at the top of a 4 in. wide wall, 50 in. from the edge the shear points to: the
+        ' two equal side-edge (parallel) checks govern, 2 x 0.75 x 9 sqrt(f'c) 2^1.5 with AVc = AVco.
+        SetUp("Headed Stud", 50)
+        PLY = 4 : PLCTOP = 0 : PLCBOTTOM = 0 : Hc = 80
+        ShearBreakout()
+        Assert.Equal(1.5 * 9 * Math.Sqrt(4000) * 2 ^ 1.5 / 1000, CDbl(VcbgX), 3)
+        ' Two anchors 4 in. apart along negative shear, the front one 5 in. from its edge: line 1
+        ' governs, and its side lines, shrunk to the front anchor, keep that anchor's 5 in.
+        SetUp("Headed Stud", 105)
+        N = 2 : ReDim anchAllAnchors(2)
+        NCOL = 2 : SX = 4 : PLCLEFT = 2 : Vuxtot = -5
+        anchAllAnchors(1).x = -2 : anchAllAnchors(2).x = 2
+        ShearBreakout()
+        Assert.Equal(5.0!, CA11)
+        Assert.Equal(CA11, P1CA22)
+        NCOL = 1 : NROW = 2 : SX = 0 : SY = 4 : PLCLEFT = 100 : PLCBOTTOM = 2
+        anchAllAnchors(1).x = 0 : anchAllAnchors(2).x = 0 : anchAllAnchors(1).y = -2 : anchAllAnchors(2).y = 2
+        Vuxtot = 0 : Vuytot = -5 : ifshearx = False : ifsheary = True
+        ShearBreakout()
+        Assert.Equal(5.0!, CA11)
+        Assert.Equal(CA11, P1CA22)
+    End Sub
+
+    <Fact>
     Public Sub DuctilityOptionTwoAndOverallFlagFollowTheReport()
         ' Tension strength 10 kips, factored tension 8 kips; option 2 holds for an attachment
         ' tension of 5 kips and no option for 20 kips, which must fail the overall flag.
