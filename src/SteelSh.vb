@@ -58,7 +58,7 @@ Module SteelSh
                     Vsae = 0.5 * Ase * Futa / 1000
                 End If
                 If family = "EPCON C6+" Then
-                    If AnchorProperties.SteelType_Combo.Text = "ASTM F1554 Gr.36-CS" Or (AnchorProperties.SteelType_Combo.Text = "ASTM A193 Gr.B7-CS" And D = 0.375) Then
+                    If (AnchorProperties.SteelType_Combo.Text = "ASTM F1554 Gr.36-CS" Or AnchorProperties.SteelType_Combo.Text = "ASTM A193 Gr.B7-CS") And D = 0.375 Then
                         Vsae = 0.5 * Ase * Futa / 1000
                     End If
                     If AnchorProperties.SteelType_Combo.Text = "ASTM F593 CW-SS" Then
@@ -303,7 +303,8 @@ Module SteelSh
                 If SDCat <> "C or higher" Then
                     Output.reg(doc, page, gfx, "Nominal strength of a single anchor: ")
                     Output.regsubreg(doc, page, gfx, "V", "sa")
-                    If family = "Set-XP" And D = 0.375 Then
+                    ' Prints the factor, 0.5 or 0.6, that Vsae was computed with above.
+                    If Vsae < 0.55 * Ase * Futa / 1000 Then
                         Output.reg(doc, page, gfx, "= 0.5×")
                     Else
                         Output.reg(doc, page, gfx, "= 0.6×")

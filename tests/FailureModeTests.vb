@@ -115,6 +115,15 @@ Public Class FailureModeTests
     End Sub
 
     <Fact>
+    Public Sub SteelShearOfEpconWithF1554RodAboveThreeEighthsTakesSixTenths()
+        SetUp("Adhesive", 25)
+        WindowsApplication1.My.MyProject.Forms.AnchorProperties.SteelType_Combo.Text = "ASTM F1554 Gr.36-CS"
+        family = "EPCON C6+" : company = "" : Ase = 0.334 : Futa = 58000 : PHIsv = 0.65 : Max_anc_Vx = 5
+        SteelShear()
+        Assert.Equal(0.65 * 0.6 * 0.334 * 58, CDbl(Vsax), 3)
+    End Sub
+
+    <Fact>
     Public Sub DuctilityOptionTwoAndOverallFlagFollowTheReport()
         ' Tension strength 10 kips, factored tension 8 kips; option 2 holds for an attachment
         ' tension of 5 kips and no option for 20 kips, which must fail the overall flag.
