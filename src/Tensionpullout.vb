@@ -50,6 +50,8 @@ Module Tensionpullout
             Tpn = PHIseis * PHIctp * CHIcp * Tp
             If Tpn = 0 Then GoTo L0
         End If
+        ' Pullout does not apply to adhesive anchors (type 4), which keep Tpn 0 and get no ratio.
+        If indexb = 4 Then GoTo L0
         ' T_max_anc is negative for tension; the report prints -T_max_anc as the tension. For
         ' example, T_max_anc -10 and Tpn 20 give 0.5.
         util_strength(4) = -T_max_anc / Tpn

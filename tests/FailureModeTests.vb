@@ -124,6 +124,13 @@ Public Class FailureModeTests
     End Sub
 
     <Fact>
+    Public Sub PulloutOfAdhesiveAnchorGivesNoRatio()
+        SetUp("Adhesive", 25)
+        Tensionpullout.Tpullout()
+        Assert.Equal(0.0, util_strength(4))
+    End Sub
+
+    <Fact>
     Public Sub DuctilityOptionTwoAndOverallFlagFollowTheReport()
         ' Tension strength 10 kips, factored tension 8 kips; option 2 holds for an attachment
         ' tension of 5 kips and no option for 20 kips, which must fail the overall flag.
