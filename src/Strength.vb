@@ -233,7 +233,7 @@ Module Strength
 
 
                     If Tbasus >= Nusust Then
-                        Output.under(doc, page, gfx, ">")
+                        Output.simp_reg(simpdoc, simppage, simp_gfx, "≥")
                         Output.simp_regsubreg(simpdoc, simppage, simp_gfx, " N", "ua,s")
                         Output.simp_reg(simpdoc, simppage, simp_gfx, " ......OK")
                         Output.simp_NewLine(simpdoc, simppage, simp_gfx)
