@@ -674,8 +674,17 @@ skip_to_next_anchor:
                 ' Secant step: the last delta and the change it caused in P give the slope, and
                 ' the step aims at the middle of the accepted band, P_r·(1 + tol) / 2. Example:
                 ' P_r = 100 aims at 100.25. If a step of 1e-5 moved P from 90 to 95, the next step
-                ' is 1e-5 / 5 × 5.25 = 1.05e-5.
-                e_delta = e_delta_prev / (P_calc - P_calc_prev) * ((P_r * ((dbP_tolerance + 1) / 2) - P_calc))
+                ' is 1e-5 / 5 × 5.25 = 1.05e-5. Equal values would make the secant divide by zero,
+                ' so the fixed nudge is used instead.
+                If P_calc <> P_calc_prev Then
+                    e_delta = e_delta_prev / (P_calc - P_calc_prev) * ((P_r * ((dbP_tolerance + 1) / 2) - P_calc))
+                Else
+                    If P_calc < P_r Then
+                        e_delta = 0.00001
+                    Else
+                        e_delta = -0.00001
+                    End If
+                End If
             Case Else
                 If P_calc < P_r Then
                     e_delta = 0.00001

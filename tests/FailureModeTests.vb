@@ -148,4 +148,24 @@ Public Class FailureModeTests
         Next
         Nuatt = 0 : T_anchors_seis = 0
     End Sub
+
+    <Fact>
+    Public Sub PlateCompressedBeyondItsBearingStrengthStopsAtCrushing()
+        ' 402 kips on a 10 x 10 plate of 4000 psi concrete, which bears 400 kips at most: the strain
+        ' passes the flat part of the curve until the concrete crushes and the solution stops.
+        SetUp("Headed Stud", 25)
+        Dim conc As New PlateCalculations.strConcrete With {.fp_c = 4000, .e_c0 = 0.002, .e_cu = 0.003}
+        Dim e1, e2, e3, e4, a, b, c As Double
+        Dim solve As New Threading.Thread(Sub() PlateCalculations.Find_e1_e2_e3(10, 10, 402, 0, 0, conc, anchAllAnchors, Nothing, e1, e2, e3, e4, a, b, c)) With {.IsBackground = True}
+        solve.Start()
+        ' Closes the crushing message as a user would; a solution still running after 30 s fails.
+        Dim sw = Stopwatch.StartNew()
+        While Not solve.Join(200) And sw.Elapsed.TotalSeconds < 30
+            For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+                m.BeginInvoke(New Action(AddressOf m.Close))
+            Next
+        End While
+        Assert.True(CompAbort)
+        CompAbort = False
+    End Sub
 End Class
