@@ -29,15 +29,15 @@ Module Ductility
         '1 = does pass check
 
         If iftension = True Then
-            ' Steel governs only when tension holds exactly the same value as util_strength(1);
-            ' this is an exact equality test, not a tolerance.
-            If indexsteel = 1 And util_strength(1) = tension Then
+            ' Steel governs only when tension holds exactly the same value as the steel strength
+            ' Tsa; this is an exact equality test, not a tolerance.
+            If indexsteel = 1 And Tsa = tension Then
                 H11 = 1
             End If
             If Nuatt > 1 And tension / Nuatt >= 1 Then
                 H12 = 1
             End If
-            If tension / 0.4 <= 1 Then
+            If 0.4 * tension >= -T_anchors Then
                 H13 = 1
             End If
             ' A direction fails only when none of the three options is met; any single option
@@ -48,13 +48,13 @@ Module Ductility
         End If
 
         If ifshearx = True Then
-            If indexsteel = 1 And util_xstrength(2) = shearx Then
+            If indexsteel = 1 And Vsax = shearx Then
                 H14 = 1
             End If
             If Vuxatt > 1 And shearx / Vuxatt >= 1 Then
                 H15 = 1
             End If
-            If shearx / 0.4 <= 1 Then
+            If 0.4 * shearx >= If(ConcShNew.x_sh_dir = "positive", Vxpos_tot, -Vxneg_tot) Then
                 H16 = 1
             End If
             If H14 + H15 + H16 = 0 Then
@@ -63,13 +63,13 @@ Module Ductility
         End If
 
         If ifsheary = True Then
-            If indexsteel = 1 And util_ystrength(2) = sheary Then
+            If indexsteel = 1 And Vsay = sheary Then
                 H17 = 1
             End If
             If Vuyatt > 1 And sheary / Vuyatt >= 1 Then
                 H18 = 1
             End If
-            If sheary / 0.4 <= 1 Then
+            If 0.4 * sheary >= If(ConcShNew.y_sh_dir = "positive", Vypos_tot, -Vyneg_tot) Then
                 H19 = 1
             End If
             If H17 + H18 + H19 = 0 Then
@@ -119,10 +119,10 @@ Module Ductility
                 Call Output.reg(doc, page, gfx, "Not Ductile; ")
             End If
             Call Output.reg(doc, page, gfx, "Steel failure governs: ")
-            If util_strength(1) = tension Then
+            If Tsa = tension Then
                 Call Output.reg(doc, page, gfx, "Yes.")
             End If
-            If util_strength(1) < tension Then
+            If tension < Tsa Then
                 Call Output.reg(doc, page, gfx, "No.")
             End If
             Call Output.NewLine(doc, page, gfx)

@@ -131,7 +131,7 @@ Public Class FailureModeTests
     End Sub
 
     <Fact>
-    Public Sub DuctilityOptionTwoAndOverallFlagFollowTheReport()
+    Public Sub DuctilityFlagsFollowTheOptionsTheReportPrints()
         ' Tension strength 10 kips, factored tension 8 kips; option 2 holds for an attachment
         ' tension of 5 kips and no option for 20 kips, which must fail the overall flag.
         iftension = True : ifshearx = False : ifsheary = False : WriteOutput = 0
@@ -146,7 +146,15 @@ Public Class FailureModeTests
             Assert.Equal(If(att = 5, 1.0!, 0.0!), ductcheckten)
             Assert.Equal(ductcheckten, CSng(passALL))
         Next
-        Nuatt = 0 : T_anchors_seis = 0
+        ' No attachment forces: 0.4 x 10 kips covers 3 kips of tension and 0.4 x 6 kips 2 kips of
+        ' shear (option 3); then ductile steel whose strength governs (option 1).
+        Nuatt = 0 : Vuxatt = 0 : T_anchors = -3 : ifshearx = True : shearx = 6.0 : x_sh_dir = "positive" : Vxpos_tot = 2
+        Check_Ductility()
+        Assert.Equal({1.0!, 1.0!}, {ductcheckten, ductcheckshearx})
+        indexsteel = 1 : Tsa = 10.0 : Vsax = 6.0 : T_anchors = -8 : Vxpos_tot = 5
+        Check_Ductility()
+        Assert.Equal({1.0!, 1.0!}, {ductcheckten, ductcheckshearx})
+        T_anchors_seis = 0
     End Sub
 
     <Fact>
