@@ -127,4 +127,92 @@ Public Class FailureModeTests
         Assert.Equal(expected, SideFaceOfPerimeter(0, 2, 2, 2, 5, 5, 0, 0, 0), 4)
         Assert.Equal(expected, SideFaceOfPerimeter(2, 0, 5, 2, 0, 2, 0, 5, 2), 4)
     End Sub
+
+    <Fact>
+    Public Sub ShearBreakoutTakesTheGoverningLineAndTheFrontAnchorsEdges()
+        ' Anchor at the top of a 4 in. wide wall, 50 in. from the edge the shear points to: the
+        ' two equal side-edge (parallel) checks govern, 2 x 0.75 x 9 sqrt(f'c) 2^1.5 with AVc = AVco.
+        SetUp("Headed Stud", 50)
+        PLY = 4 : PLCTOP = 0 : PLCBOTTOM = 0 : Hc = 80
+        ShearBreakout()
+        Assert.Equal(1.5 * 9 * Math.Sqrt(4000) * 2 ^ 1.5 / 1000, CDbl(VcbgX), 3)
+        ' Two anchors 4 in. apart along negative shear, the front one 5 in. from its edge: line 1
+        ' governs, and its side lines, shrunk to the front anchor, keep that anchor's 5 in.
+        SetUp("Headed Stud", 105)
+        N = 2 : ReDim anchAllAnchors(2)
+        NCOL = 2 : SX = 4 : PLCLEFT = 2 : Vuxtot = -5
+        anchAllAnchors(1).x = -2 : anchAllAnchors(2).x = 2
+        ShearBreakout()
+        Assert.Equal(5.0!, CA11)
+        Assert.Equal(CA11, P1CA22)
+        NCOL = 1 : NROW = 2 : SX = 0 : SY = 4 : PLCLEFT = 100 : PLCBOTTOM = 2
+        anchAllAnchors(1).x = 0 : anchAllAnchors(2).x = 0 : anchAllAnchors(1).y = -2 : anchAllAnchors(2).y = 2
+        Vuxtot = 0 : Vuytot = -5 : ifshearx = False : ifsheary = True
+        ShearBreakout()
+        Assert.Equal(5.0!, CA11)
+        Assert.Equal(CA11, P1CA22)
+    End Sub
+
+    <Fact>
+    Public Sub SteelShearOfEpconWithF1554RodAboveThreeEighthsTakesSixTenths()
+        SetUp("Adhesive", 25)
+        WindowsApplication1.My.MyProject.Forms.AnchorProperties.SteelType_Combo.Text = "ASTM F1554 Gr.36-CS"
+        family = "EPCON C6+" : company = "" : Ase = 0.334 : Futa = 58000 : PHIsv = 0.65 : Max_anc_Vx = 5
+        SteelShear()
+        Assert.Equal(0.65 * 0.6 * 0.334 * 58, CDbl(Vsax), 3)
+    End Sub
+
+    <Fact>
+    Public Sub PulloutOfAdhesiveAnchorGivesNoRatio()
+        SetUp("Adhesive", 25)
+        Tensionpullout.Tpullout()
+        Assert.Equal(0.0, util_strength(4))
+    End Sub
+
+    <Fact>
+    Public Sub DuctilityFlagsFollowTheOptionsTheReportPrints()
+        ' Tension strength 10 kips, factored tension 8 kips; option 2 holds for an attachment
+        ' tension of 5 kips and no option for 20 kips, which must fail the overall flag.
+        iftension = True : ifshearx = False : ifsheary = False : WriteOutput = 0
+        indexsteel = 0 : tension = 10.0 : T_anchors = -8 : T_anchors_seis = 0.5 : Tseis_All = -4 : omega = 1
+        For Each att In {5.0, 20.0}
+            Nuatt = att
+            Check_Ductility()
+            Assert.Equal(If(att = 5, 1.0!, 0.0!), ductcheckten)
+            Assert.Equal(ductcheckten, CSng(passALL))
+            otension = 0
+            Check_Ductility_11()
+            Assert.Equal(If(att = 5, 1.0!, 0.0!), ductcheckten)
+            Assert.Equal(ductcheckten, CSng(passALL))
+        Next
+        ' No attachment forces: 0.4 x 10 kips covers 3 kips of tension and 0.4 x 6 kips 2 kips of
+        ' shear (option 3); then ductile steel whose strength governs (option 1).
+        Nuatt = 0 : Vuxatt = 0 : T_anchors = -3 : ifshearx = True : shearx = 6.0 : x_sh_dir = "positive" : Vxpos_tot = 2
+        Check_Ductility()
+        Assert.Equal({1.0!, 1.0!}, {ductcheckten, ductcheckshearx})
+        indexsteel = 1 : Tsa = 10.0 : Vsax = 6.0 : T_anchors = -8 : Vxpos_tot = 5
+        Check_Ductility()
+        Assert.Equal({1.0!, 1.0!}, {ductcheckten, ductcheckshearx})
+        T_anchors_seis = 0
+    End Sub
+
+    <Fact>
+    Public Sub PlateCompressedBeyondItsBearingStrengthStopsAtCrushing()
+        ' 402 kips on a 10 x 10 plate of 4000 psi concrete, which bears 400 kips at most: the strain
+        ' passes the flat part of the curve until the concrete crushes and the solution stops.
+        SetUp("Headed Stud", 25)
+        Dim conc As New PlateCalculations.strConcrete With {.fp_c = 4000, .e_c0 = 0.002, .e_cu = 0.003}
+        Dim e1, e2, e3, e4, a, b, c As Double
+        Dim solve As New Threading.Thread(Sub() PlateCalculations.Find_e1_e2_e3(10, 10, 402, 0, 0, conc, anchAllAnchors, Nothing, e1, e2, e3, e4, a, b, c)) With {.IsBackground = True}
+        solve.Start()
+        ' Closes the crushing message as a user would; a solution still running after 30 s fails.
+        Dim sw = Stopwatch.StartNew()
+        While Not solve.Join(200) And sw.Elapsed.TotalSeconds < 30
+            For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+                m.BeginInvoke(New Action(AddressOf m.Close))
+            Next
+        End While
+        Assert.True(CompAbort)
+        CompAbort = False
+    End Sub
 End Class
