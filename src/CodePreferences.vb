@@ -34,8 +34,8 @@ Public Class CodePreferences
 
 
             ' For 05, the D529/D629 flags become "No" and the matching boxes are zeroed and
-            ' disabled. The 08 branch only re-enables the boxes and leaves their values and flags
-            ' as they were.
+            ' disabled. The later editions only re-enable the boxes and leave their values and
+            ' flags as they were.
             MaterialProperties.D529_Box.Text = Format(0, "0.0")
             MaterialProperties.D629x_Box.Text = Format(0, "0.0")
             MaterialProperties.D629y_Box.Text = Format(0, "0.0")
@@ -97,6 +97,9 @@ Public Class CodePreferences
             End If
 
         ElseIf code = "ACI 318-11" Then
+            MaterialProperties.D529_Box.Enabled = True
+            MaterialProperties.D629x_Box.Enabled = True
+            MaterialProperties.D629y_Box.Enabled = True
             ' In the free edition the box is not enabled here, so it keeps its current state, for
             ' example disabled after 05 or 08.
             If Title = "Quick Anchor v3 Free Edition" Then
@@ -116,6 +119,9 @@ Public Class CodePreferences
             LC_Combo.Items.AddRange(New String() {"ACI 318 Section 9.2", "ACI 318 Appendix C"})
             LC_Combo.Text = "ACI 318 Section 9.2"
         ElseIf code = "ACI 318-14" Then
+            MaterialProperties.D529_Box.Enabled = True
+            MaterialProperties.D629x_Box.Enabled = True
+            MaterialProperties.D629y_Box.Enabled = True
             If Title = "Quick Anchor v3 Free Edition" Then
                 'empty
             Else
@@ -134,6 +140,9 @@ Public Class CodePreferences
             LC_Combo.Items.Add("ACI 318 Section 5.3")
             LC_Combo.Text = "ACI 318 Section 5.3"
         ElseIf code = "ACI 318-19" Then
+            MaterialProperties.D529_Box.Enabled = True
+            MaterialProperties.D629x_Box.Enabled = True
+            MaterialProperties.D629y_Box.Enabled = True
             If Title = "Quick Anchor v3 Free Edition" Then
                 'empty
             Else

@@ -38,10 +38,13 @@ Public Class InputFormsTests
         Assert.Equal(2.5, CDbl(omega))
         Assert.False(c.Overstrength_Box.Enabled)
 
+        ' 318-05 locks the anchor reinforcement boxes; a later edition opens them again
+        c.Code_Combo.Text = "ACI 318-05"
         c.Code_Combo.Text = "ACI 318-14"
         Assert.Equal({"ACI 318 Section 5.3"}, c.LC_Combo.Items.Cast(Of String)())
         Assert.Equal("ACI 318 Section 5.3", LC)
         Assert.True(c.Overstrength_Box.Enabled)
+        Assert.True(Forms.MaterialProperties.D529_Box.Enabled And Forms.MaterialProperties.D629y_Box.Enabled)
     End Sub
 
     <Fact>
