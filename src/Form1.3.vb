@@ -228,9 +228,9 @@ Partial Public Class Form1
         indexchange = 0
 
         For Each fout As String In Directory.GetFiles(appPath, "*.pdf")
-            ' fout is a full path, so if the app folder path contains "Quick Anchor", every PDF
-            ' there except the manual is deleted. The match is case-sensitive.
-            If fout.Contains("Quick Anchor") And fout <> appPath & "\QuickAnchor_v4_Manual.pdf" Then
+            ' Only the file name is matched, so the old reports ("Quick Anchor Report ...") are
+            ' deleted and other PDFs and the manual stay. The match is case-sensitive.
+            If Path.GetFileName(fout).Contains("Quick Anchor") And fout <> appPath & "\QuickAnchor_v4_Manual.pdf" Then
                 File.Delete(fout)
             End If
         Next

@@ -17,4 +17,29 @@ Public Class StartTests
             Next
         Next
     End Sub
+
+    <Fact>
+    Public Sub StartDeletesOnlyOldReportsFromAProgramFolderNamedAfterIt()
+        ' the program installed in "Quick Anchor ..." with a user's own PDF beside it, started on its own
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "Quick Anchor " & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        For Each f In IO.Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory)
+            IO.File.Copy(f, IO.Path.Combine(dir, IO.Path.GetFileName(f)))
+        Next
+        Dim report = IO.Path.Combine(dir, "Quick Anchor Report 1.pdf"), own = IO.Path.Combine(dir, "notes.pdf")
+        IO.File.WriteAllText(report, "") : IO.File.WriteAllText(own, "")
+        Using p = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(dir, "WindowsApplication1.exe") & """") With {.UseShellExecute = False, .WorkingDirectory = dir})
+            Dim t = Stopwatch.StartNew()
+            While IO.File.Exists(report) And t.Elapsed.TotalSeconds < 60
+                Threading.Thread.Sleep(200)
+            End While
+            Threading.Thread.Sleep(1000)
+            p.Kill()
+            p.WaitForExit()
+        End Using
+        Dim stale = IO.File.Exists(report), kept = IO.File.Exists(own)
+        IO.Directory.Delete(dir, True)
+        Assert.False(stale)
+        Assert.True(kept)
+    End Sub
 End Class
