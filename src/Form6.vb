@@ -18,8 +18,8 @@ Public Class Form6
             Text5.Enabled = False
             PictureBox1.Enabled = False
         End If
-        ' The main form stays disabled while this dialog is open. It is enabled again on
-        ' Deactivate or on OK.
+        ' The main form stays disabled while this dialog is open. It is enabled again when the
+        ' dialog closes or on OK.
         Form1.Enabled = False
 
         PictureBox1.Enabled = True
@@ -37,7 +37,7 @@ Public Class Form6
         Calculate()
     End Sub
 
-    Private Sub Form6_Unload(sender As Object, e As EventArgs) Handles MyBase.Deactivate
+    Private Sub Form6_Unload(sender As Object, e As EventArgs) Handles MyBase.FormClosed
         Form1.Enabled = True
     End Sub
 
@@ -163,9 +163,9 @@ Public Class Form6
         If nt = 0 Then Exit Sub
         If F = 0 Then Exit Sub
 
-        ' indexthread is 1 only right after the user types in Text3. The typed count is then kept
-        ' instead of the table value, and the flag is cleared below so the next pass uses the
-        ' table again.
+        ' indexthread is 1 only right after the user types in Text3 or Text4. The typed count is
+        ' then kept instead of the table value, and the flag is cleared below so the next pass
+        ' uses the table again.
         If indexthread <> 1 Then
             If Combo2.Text = "Coarse Thread" Then
                 If Combo1.Text = "1/4" Then nt = 20
@@ -227,7 +227,8 @@ Public Class Form6
         End If
         Text2.Text = Format$(Area, "##0.000")
 
-        ' indexF works like indexthread. A head size typed into Text4 survives one pass.
+        ' indexF works like indexthread. A head size typed into Text4 survives one pass, also
+        ' when the user types in Text3.
         If indexF <> 1 Then
             If Combo3.Text = "Hex" Then
                 If Combo1.Text = "1/4" Then F = 0.425
@@ -320,12 +321,14 @@ Public Class Form6
         ' Val reads only the leading number, so "12abc" gives 12 and "" gives 0.
         nt = Val(Text3.Text)
         indexthread = 1
+        indexF = 1
         Calculate()
     End Sub
 
     Private Sub Text4_TextChanged(sender As Object, e As EventArgs) Handles Text4.TextChanged
         F = Val(Text4.Text)
         indexF = 1
+        indexthread = 1
         Calculate()
     End Sub
 End Class

@@ -59,4 +59,17 @@ Public Class InputFormsTests
         Assert.False(loadsForm.Sustain_GroupBox.Enabled)
         loadsForm.Hide()
     End Sub
+
+    <Fact>
+    Public Sub CalculatorKeepsATypedThreadCountAndHeadSizeTogether()
+        Forms.AnchorProperties.AnchorType_Combo.Text = "Headed Bolt"
+        Using calc As New Form6()
+            calc.Combo1.Text = "1/2"
+            calc.Text3.Text = "11"
+            calc.Text4.Text = "0.9"
+            Assert.Equal({"11", "0.9"}, {calc.Text3.Text, calc.Text4.Text})
+            calc.Text3.Text = "12"
+            Assert.Equal({"12", "0.9"}, {calc.Text3.Text, calc.Text4.Text})
+        End Using
+    End Sub
 End Class
