@@ -56,6 +56,8 @@ Partial Public Class AnchorProperties
             rodlistitems(rodlistitems.Length - 1) = dr("SteelFamily").ToString
 
         Loop
+        dr.Close()
+        con.Close()
 
         loaded = 1
         AnchorList.SelectedItems.Clear()

@@ -21,8 +21,9 @@ Public Class CodePreferences
     Private Sub Code_Combo_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Code_Combo.SelectedIndexChanged
         code = Code_Combo.Text
 
-        ' A new bold font is applied to LC_Combo, not Code_Combo, each time the edition changes.
-        Dim CodeBoldFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
+        ' One bold font, made at the first change, is applied to LC_Combo, not Code_Combo, each
+        ' time the edition changes.
+        Static CodeBoldFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
         LC_Combo.Font = CodeBoldFont
 
         ' Editions 05 and 08 force the overstrength factor to 2.5 and lock the box. Setting the

@@ -266,6 +266,8 @@ Partial Public Class Form1
 
         caption = "ya"
         g.DrawString(caption, uautafont, Brushes.Black, 510 * dpiRATIO, 40 * dpiRATIO)
+        boldfont.Dispose()
+        uautafont.Dispose()
 
     End Sub
 End Class

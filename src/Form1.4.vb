@@ -30,6 +30,10 @@ Partial Public Class Form1
         panel13gr.DrawString("p", Font3, Brushes.Black, 525 * dpiRATIO, 70 * dpiRATIO)
         panel13gr.DrawString("l", Font5, Brushes.Black, 514 * dpiRATIO, 100 * dpiRATIO)
         panel13gr.DrawString("a", Font3, Brushes.Black, 525 * dpiRATIO, 108 * dpiRATIO)
+        Font2.Dispose()
+        Font3.Dispose()
+        Font4.Dispose()
+        Font5.Dispose()
     End Sub
     Private Sub Panel14_Paint(sender As Object, e As PaintEventArgs)
         Dim panel13gr = e.Graphics

@@ -325,6 +325,7 @@ Partial Public Class Form1
 
             ' A new bitmap is made on each call so it matches the current size of the picture box.
             pic = New Bitmap(Arrange_Picture.Width, Arrange_Picture.Height)
+            If g IsNot Nothing Then g.Dispose()
             g = Graphics.FromImage(pic)
 
             g.TextRenderingHint = Drawing.Text.TextRenderingHint.SingleBitPerPixelGridFit
@@ -350,6 +351,7 @@ Partial Public Class Form1
             transmatrix.RotateAt(angle * 180 / Math.PI, New Point(Arrange_Picture.Width / 2, Arrange_Picture.Height / 2))
 
             g.Transform = transmatrix
+            transmatrix.Dispose()
 
             ' Draw order sets what stays visible: concrete first, plate over it, then load marker,
             ' grid, dimensions, and bolts on top.
@@ -693,7 +695,9 @@ Partial Public Class Form1
             End If
 
 
+            Dim oldpic As Image = Arrange_Picture.Image
             Arrange_Picture.Image = pic
+            If oldpic IsNot Nothing Then oldpic.Dispose()
 
         End If
 

@@ -31,6 +31,8 @@ Partial Public Class Form1
 
         gr.DrawString("c", gr_font, Brushes.Black, 242 * dpiRATIO, 49 * dpiRATIO)
         gr.DrawString("B", gr_fontarrange, Brushes.Black, 251 * dpiRATIO, 57 * dpiRATIO)
+        gr_font.Dispose()
+        gr_fontarrange.Dispose()
     End Sub
 
     Private Sub BasePlate_CheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BasePlate_CheckBox.CheckedChanged
@@ -154,7 +156,7 @@ Partial Public Class Form1
         For Each iteration As Object In MenuBarTable.Controls
             If TypeOf iteration Is ToolStrip Then
                 Dim obj As ToolStrip = iteration
-                For Each iteration2 As Object In obj.Controls
+                For Each iteration2 As Object In obj.Items
                     If TypeOf iteration2 Is ToolStripButton Then
                         Dim tsb As ToolStripButton = iteration2
                         tsb.Margin = New Padding(margin_value, 0, margin_value, 0)

@@ -11,6 +11,8 @@ Module PublicFunctions
 
 
         FileOpen(3, filepath, OpenMode.Input)
+        ' A line that fails to load closes file number 3 at LoadFailed and passes its error on.
+        On Error GoTo LoadFailed
 
         While EOF(3) = False
 
@@ -371,6 +373,10 @@ Module PublicFunctions
         ' Called without a file number, FileClose closes every open file, including number 3.
         FileClose()
 
+        Exit Sub
+LoadFailed:
+        FileClose(3)
+        Throw Err.GetException()
     End Sub
 
     ''' <summary>

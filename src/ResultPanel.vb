@@ -16,6 +16,7 @@ Public Class ResultPanel
         ' changing the font moves every heading to its right.
         strt = Space(7) & "Manufacturer" & Space(17) & "Family" & Space(20) & "D, in" & Space(13) & "Hef, in" & Space(10) & "T Ratio" & Space(10) & "Vx Ratio" & Space(8) & "Vy Ratio" & Space(7) & "Interaction" & Space(13) & "Report"
         e.Graphics.DrawString(strt, fo, Brushes.Black, New Point(0, 4))
+        fo.Dispose()
 
     End Sub
 

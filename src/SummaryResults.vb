@@ -192,6 +192,7 @@ Public Class SummaryResults
         ' strht still holds the height measured for the last drawn row. It stays 0 when no section
         ' was drawn.
         g.DrawLine(bluepen, XLOC0, YLOC0, XLOC0, YLOC0 + dY / 2 + strht - 2)
+        bluepen.Dispose()
         strlen = (g.MeasureString("Concrete Splitting", textfont2).Width)
         g.DrawString("Concrete Splitting", textfont2, Brushes.Black, 0, YLOC0)
         ' Only the exact text "OK" is drawn green. Any other value, empty included, is drawn red.
