@@ -38,10 +38,13 @@ Public Class InputFormsTests
         Assert.Equal(2.5, CDbl(omega))
         Assert.False(c.Overstrength_Box.Enabled)
 
+        ' 318-05 locks the anchor reinforcement boxes; a later edition opens them again
+        c.Code_Combo.Text = "ACI 318-05"
         c.Code_Combo.Text = "ACI 318-14"
         Assert.Equal({"ACI 318 Section 5.3"}, c.LC_Combo.Items.Cast(Of String)())
         Assert.Equal("ACI 318 Section 5.3", LC)
         Assert.True(c.Overstrength_Box.Enabled)
+        Assert.True(Forms.MaterialProperties.D529_Box.Enabled And Forms.MaterialProperties.D629y_Box.Enabled)
     End Sub
 
     <Fact>
@@ -55,5 +58,18 @@ Public Class InputFormsTests
         loadsForm.Show()
         Assert.False(loadsForm.Sustain_GroupBox.Enabled)
         loadsForm.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub CalculatorKeepsATypedThreadCountAndHeadSizeTogether()
+        Forms.AnchorProperties.AnchorType_Combo.Text = "Headed Bolt"
+        Using calc As New Form6()
+            calc.Combo1.Text = "1/2"
+            calc.Text3.Text = "11"
+            calc.Text4.Text = "0.9"
+            Assert.Equal({"11", "0.9"}, {calc.Text3.Text, calc.Text4.Text})
+            calc.Text3.Text = "12"
+            Assert.Equal({"12", "0.9"}, {calc.Text3.Text, calc.Text4.Text})
+        End Using
     End Sub
 End Class
