@@ -6,7 +6,7 @@ Public Class FailureModeTests
         Dim f = WindowsApplication1.My.MyProject.Forms
         f.AnchorProperties.AnchorType_Combo.Text = anchorType
         f.MaterialProperties.ConCrack_Combo.Text = "Yes"
-        f.MaterialProperties.Tension_Combo.Text = "No"
+        f.MaterialProperties.Tension_Combo.Text = "No" : f.MaterialProperties.Grout_Combo.Text = "No"
         f.MaterialProperties.EdgeOption1.Checked = True
         indexb = If(anchorType = "Adhesive", 4, 1)
         WriteOutput = 0

@@ -34,7 +34,7 @@ Public Class StartTests
                 Threading.Thread.Sleep(200)
             End While
             Threading.Thread.Sleep(1000)
-            p.Kill()
+            If Not p.HasExited Then p.Kill()
             p.WaitForExit()
         End Using
         Dim stale = IO.File.Exists(report), kept = IO.File.Exists(own)
