@@ -47,6 +47,23 @@ Module Ductility
             End If
         End If
 
+        ' The total shear is taken on the side named by x_sh_dir, and the negative side is negated
+        ' so the value is positive. If x_sh_dir is neither "positive" nor "negative", q_tot_x
+        ' stays 0.
+        Dim q_tot_x As Single
+        If ConcShNew.x_sh_dir = "positive" Then
+            q_tot_x = Vxpos_tot
+        ElseIf ConcShNew.x_sh_dir = "negative" Then
+            q_tot_x = -Vxneg_tot
+        End If
+
+        Dim q_tot_y As Single
+        If ConcShNew.y_sh_dir = "positive" Then
+            q_tot_y = Vypos_tot
+        ElseIf ConcShNew.y_sh_dir = "negative" Then
+            q_tot_y = -Vyneg_tot
+        End If
+
         If ifshearx = True Then
             If indexsteel = 1 And Vsax = shearx Then
                 H14 = 1
@@ -54,7 +71,7 @@ Module Ductility
             If Vuxatt > 1 And shearx / Vuxatt >= 1 Then
                 H15 = 1
             End If
-            If 0.4 * shearx >= If(ConcShNew.x_sh_dir = "positive", Vxpos_tot, -Vxneg_tot) Then
+            If 0.4 * shearx >= q_tot_x Then
                 H16 = 1
             End If
             If H14 + H15 + H16 = 0 Then
@@ -69,7 +86,7 @@ Module Ductility
             If Vuyatt > 1 And sheary / Vuyatt >= 1 Then
                 H18 = 1
             End If
-            If 0.4 * sheary >= If(ConcShNew.y_sh_dir = "positive", Vypos_tot, -Vyneg_tot) Then
+            If 0.4 * sheary >= q_tot_y Then
                 H19 = 1
             End If
             If H17 + H18 + H19 = 0 Then
@@ -182,23 +199,6 @@ Module Ductility
 
 
             Call Output.NewLine(doc, page, gfx, 2)
-        End If
-
-        ' The total shear is taken on the side named by x_sh_dir, and the negative side is negated
-        ' so the value is positive. If x_sh_dir is neither "positive" nor "negative", q_tot_x
-        ' stays 0.
-        Dim q_tot_x As Single
-        If ConcShNew.x_sh_dir = "positive" Then
-            q_tot_x = Vxpos_tot
-        ElseIf ConcShNew.x_sh_dir = "negative" Then
-            q_tot_x = -Vxneg_tot
-        End If
-
-        Dim q_tot_y As Single
-        If ConcShNew.y_sh_dir = "positive" Then
-            q_tot_y = Vypos_tot
-        ElseIf ConcShNew.y_sh_dir = "negative" Then
-            q_tot_y = -Vyneg_tot
         End If
 
         If ifshearx = True Then
