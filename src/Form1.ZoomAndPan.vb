@@ -36,14 +36,14 @@ Partial Public Class Form1
         Font5.Dispose()
     End Sub
     Private Sub Panel14_Paint(sender As Object, e As PaintEventArgs)
-        Dim panel13gr = e.Graphics
+        Dim panel14gr = e.Graphics
 
         Dim Font5 As Font = New Font("Symbol", 12, FontStyle.Regular)
         Dim Font6 As Font = New Font("Microsoft Sans Serif", 8, FontStyle.Regular)
-        panel13gr.DrawString("t", Font5, Brushes.Black, 425 * dpiRATIO, 150 * dpiRATIO)
-        panel13gr.DrawString("uncr", Font6, Brushes.Black, 435 * dpiRATIO, 158 * dpiRATIO)
-        panel13gr.DrawString("t", Font5, Brushes.Black, 565 * dpiRATIO, 150 * dpiRATIO)
-        panel13gr.DrawString("cr", Font6, Brushes.Black, 575 * dpiRATIO, 158 * dpiRATIO)
+        panel14gr.DrawString("t", Font5, Brushes.Black, 425 * dpiRATIO, 150 * dpiRATIO)
+        panel14gr.DrawString("uncr", Font6, Brushes.Black, 435 * dpiRATIO, 158 * dpiRATIO)
+        panel14gr.DrawString("t", Font5, Brushes.Black, 565 * dpiRATIO, 150 * dpiRATIO)
+        panel14gr.DrawString("cr", Font6, Brushes.Black, 575 * dpiRATIO, 158 * dpiRATIO)
     End Sub
     Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         'We end up here if clicking the "X" button on the window or Alt+F4 or rt click in notif icon opens close
