@@ -111,11 +111,11 @@ Partial Public Class Form1
         Splitting.ShowDialog()
     End Sub
 
-    Private Sub ToolStrip1_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStrip2.MouseEnter
+    Private Sub ToolStrip2_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStrip2.MouseEnter
         Label1.BackColor = Color.FromArgb(231, 97, 33)
     End Sub
 
-    Private Sub ToolStrip2_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStrip4.MouseEnter
+    Private Sub ToolStrip4_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStrip4.MouseEnter
         Label2.BackColor = Color.FromArgb(231, 97, 33)
     End Sub
 
@@ -123,29 +123,29 @@ Partial Public Class Form1
         Label3.BackColor = Color.FromArgb(231, 97, 33)
     End Sub
 
-    Private Sub ToolStrip4_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStrip6.MouseEnter
+    Private Sub ToolStrip6_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStrip6.MouseEnter
         Label4.BackColor = Color.FromArgb(231, 97, 33)
     End Sub
 
-    Private Sub ToolStrip5_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStrip7.MouseEnter
+    Private Sub ToolStrip7_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStrip7.MouseEnter
         Label6.BackColor = Color.FromArgb(231, 97, 33)
     End Sub
-    Private Sub ToolStrip1_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStrip2.MouseLeave
+    Private Sub ToolStrip2_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStrip2.MouseLeave
         Label1.BackColor = Color.FromArgb(165, 115, 71)
     End Sub
 
-    Private Sub ToolStrip2_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStrip4.MouseLeave
+    Private Sub ToolStrip4_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStrip4.MouseLeave
         Label2.BackColor = Color.FromArgb(165, 115, 71)
     End Sub
     Private Sub ToolStrip3_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStrip3.MouseLeave
         Label3.BackColor = Color.FromArgb(165, 115, 71)
     End Sub
 
-    Private Sub ToolStrip4_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStrip6.MouseLeave
+    Private Sub ToolStrip6_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStrip6.MouseLeave
         Label4.BackColor = Color.FromArgb(165, 115, 71)
     End Sub
 
-    Private Sub ToolStrip5_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStrip7.MouseLeave
+    Private Sub ToolStrip7_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStrip7.MouseLeave
         Label6.BackColor = Color.FromArgb(165, 115, 71)
     End Sub
     Private Sub AdjustToolStripMargin()
