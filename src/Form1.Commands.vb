@@ -64,7 +64,7 @@ Partial Public Class Form1
     ''' NROW*NCOL-(NROW-2)*(NCOL-2) = 2*(NROW+NCOL)-4 anchors (10 gives 3 x 4). "0" resets the
     ''' layout to the default drawing.
     ''' </summary>
-    Friend Sub Text1_Validating(sender As Object, e As EventArgs) Handles AnchorNo_Box.Validating
+    Friend Sub AnchorNo_Box_Validating(sender As Object, e As EventArgs) Handles AnchorNo_Box.Validating
         Dim n As Integer = Val(AnchorNo_Box.Text)
         Dim r As Integer
         If AnchorNo_Box.Text = "0" Then
@@ -115,7 +115,7 @@ Partial Public Class Form1
         indexchange = 1
         ' A pick by the user fits rows and columns to the new type; openfile sets the type before
         ' the counts it reads.
-        If Grid_Combo.Focused Then Text1_Validating(sender, e) Else initial_image()
+        If Grid_Combo.Focused Then AnchorNo_Box_Validating(sender, e) Else initial_image()
     End Sub
 
     Private Sub Combo_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Grid_Combo.KeyPress, AnchorType_Combo.KeyPress, ConCrack_Combo.KeyPress, ConType_Combo.KeyPress, Grout_Combo.KeyPress, Shear_Combo.KeyPress, Tension_Combo.KeyPress

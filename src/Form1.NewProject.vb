@@ -27,7 +27,7 @@ Partial Public Class Form1
         End If
 
         AnchorNo_Box.Text = "0"
-        Text1_Validating(sender, e)
+        AnchorNo_Box_Validating(sender, e)
         initial_image()
 
         ' Index 0 is the front of the z-order, so Controls(0) below is Arrange_Picture.

@@ -11,7 +11,7 @@ Public Class MainWindowTests
     Public Sub GridCountGivesRowsAndColumns()
         Dim f = Main()
         f.AnchorNo_Box.Text = "12"
-        f.Text1_Validating(f.AnchorNo_Box, EventArgs.Empty)
+        f.AnchorNo_Box_Validating(f.AnchorNo_Box, EventArgs.Empty)
         Assert.Equal("3", f.Row_Box.Text)
         Assert.Equal("4", f.Column_Box.Text)
         Assert.False(f.Sx_Box.ReadOnly)
@@ -22,7 +22,7 @@ Public Class MainWindowTests
         Dim f = Main()
         f.Grid_Combo.Text = "Perimeter"
         f.AnchorNo_Box.Text = "10"
-        f.Text1_Validating(f.AnchorNo_Box, EventArgs.Empty)
+        f.AnchorNo_Box_Validating(f.AnchorNo_Box, EventArgs.Empty)
         Assert.Equal("3", f.Row_Box.Text)
         Assert.Equal("4", f.Column_Box.Text)
     End Sub
@@ -31,10 +31,10 @@ Public Class MainWindowTests
     Public Sub ZeroResetsTheLayout()
         Dim f = Main()
         f.AnchorNo_Box.Text = "6"
-        f.Text1_Validating(f.AnchorNo_Box, EventArgs.Empty)
+        f.AnchorNo_Box_Validating(f.AnchorNo_Box, EventArgs.Empty)
         f.Sx_Box.Text = "4"
         f.AnchorNo_Box.Text = "0"
-        f.Text1_Validating(f.AnchorNo_Box, EventArgs.Empty)
+        f.AnchorNo_Box_Validating(f.AnchorNo_Box, EventArgs.Empty)
         Assert.Equal("", f.Row_Box.Text)
         Assert.Equal("", f.Sx_Box.Text)
         Assert.True(f.Sx_Box.ReadOnly)
@@ -44,7 +44,7 @@ Public Class MainWindowTests
     Public Sub LeavingASpacingBoxRedrawsWithTheTypedValue()
         Dim f = Main()
         f.AnchorNo_Box.Text = "4"
-        f.Text1_Validating(f.AnchorNo_Box, EventArgs.Empty)
+        f.AnchorNo_Box_Validating(f.AnchorNo_Box, EventArgs.Empty)
         Dim before = f.Arrange_Picture.Image
         indexchange = 0
         f.Sx_Box.Text = "7.5"

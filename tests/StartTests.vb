@@ -4,7 +4,7 @@ Public Class StartTests
         Dim f = WindowsApplication1.My.MyProject.Forms.Form1
         f.Grid_Combo.Text = "Grid"
         f.AnchorNo_Box.Text = "0"
-        f.Text1_Validating(f.AnchorNo_Box, EventArgs.Empty)
+        f.AnchorNo_Box_Validating(f.AnchorNo_Box, EventArgs.Empty)
         f.Form1_Load(f, EventArgs.Empty)
         Dim pic = TryCast(f.Arrange_Picture.Image, Bitmap)
         Assert.NotNull(pic)
