@@ -5,7 +5,7 @@ Partial Public Class Form1
         ' A new run from the Run button lists its rows afresh.
         WriteOutput = 0
         panelclearindex = 0
-        RunToolStripMenuItem1_Click(sender, e)
+        RunAnalysis(sender, e)
     End Sub
 
     ''' <summary>
@@ -13,7 +13,7 @@ Partial Public Class Form1
     ''' AnchorList product, lists a result row per check and shows the results. Called with
     ''' WriteOutput = 1 (the report buttons), it also writes both reports.
     ''' </summary>
-    Public Sub RunToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub RunAnalysis(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If run_ok = False Then
             MessageBox.Show("A valid license is required to run the analysis.", "License")
             Exit Sub

@@ -21,9 +21,9 @@ Partial Public Class Form1
 
         End If
         ' Set before the run call so the flag is already in place while
-        ' RunToolStripMenuItem1_Click executes.
+        ' RunAnalysis executes.
         run_Done = True
-        RunToolStripMenuItem1_Click(sender, e)
+        RunAnalysis(sender, e)
         ' Highlighting happens after the run, so earlier light blue labels go back to white and
         ' only the clicked label ends up light blue.
         For Each x1 As Control In ResultPanel.QresultMain_Panel.Controls
@@ -54,7 +54,7 @@ Partial Public Class Form1
         End If
         run_Done = True
 
-        RunToolStripMenuItem1_Click(sender, e)
+        RunAnalysis(sender, e)
 
 
     End Sub
@@ -71,7 +71,7 @@ Partial Public Class Form1
             AnchorProperties.AnchorList.SelectedIndex = CType(sender, Button).Tag - 1
         End If
         simprun_Done = True
-        RunToolStripMenuItem1_Click(sender, e)
+        RunAnalysis(sender, e)
 
     End Sub
     Private Sub interpolate(x1, y1, x2, y2, x, y)
