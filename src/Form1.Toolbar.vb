@@ -8,7 +8,7 @@ Imports PdfSharp.Drawing
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub AnchorLocation_Panel_Paint_1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles AnchorLocation_Panel.Paint
+    Private Sub AnchorLocation_Panel_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles AnchorLocation_Panel.Paint
         Dim gr As Graphics = e.Graphics
         Dim gr_font As New Font("Noto Sans", 10, FontStyle.Regular)
         Dim gr_fontarrange As New Font("Noto Sans", 8, FontStyle.Regular)
