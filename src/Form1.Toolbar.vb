@@ -253,8 +253,7 @@ Partial Public Class Form1
     Private Sub ToolStripButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton11.Click
         ' The manual is expected in the application folder and opens in the default PDF viewer.
         ' Process.Start throws if the file is not there.
-        Dim manual_location = appPath & "\QuickAnchor_v4_Manual.pdf"
-        Process.Start(manual_location)
+        Process.Start(appPath & "\QuickAnchor_v4_Manual.pdf")
     End Sub
     Private Sub Form1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If Asc(e.KeyChar) = 27 Then 'Key Esc
