@@ -153,12 +153,12 @@ Partial Public Class Form1
         ' gives 10, 680 gives 5, and 1020 gives 7.5, which rounds to even as 8 when stored in the
         ' Integer.
         Dim margin_value As Integer = 10 * MenuBarTable.Width / 1360
-        For Each iteration As Object In MenuBarTable.Controls
-            If TypeOf iteration Is ToolStrip Then
-                Dim obj As ToolStrip = iteration
-                For Each iteration2 As Object In obj.Items
-                    If TypeOf iteration2 Is ToolStripButton Then
-                        Dim tsb As ToolStripButton = iteration2
+        For Each barControl As Object In MenuBarTable.Controls
+            If TypeOf barControl Is ToolStrip Then
+                Dim strip As ToolStrip = barControl
+                For Each stripItem As Object In strip.Items
+                    If TypeOf stripItem Is ToolStripButton Then
+                        Dim tsb As ToolStripButton = stripItem
                         tsb.Margin = New Padding(margin_value, 0, margin_value, 0)
                     End If
                 Next
