@@ -250,8 +250,8 @@ Partial Public Class Form1
 
 
         Dim g As Graphics = e.Graphics
-        Dim boldfont As New Font("Microsoft Sans Sarif", 10, FontStyle.Bold)
-        Dim uautafont As New Font("Microsoft Sans Sarif", 8, FontStyle.Bold)
+        Dim boldfont As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
+        Dim uautafont As New Font("Microsoft Sans Serif", 8, FontStyle.Bold)
 
 
         Dim caption As String
