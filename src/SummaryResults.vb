@@ -14,7 +14,7 @@ Public Class SummaryResults
     Dim barlen As Single
     Dim SCALER As Integer
     Dim dY As Single
-    Private Sub Form2_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub SummaryResults_Load(sender As Object, e As EventArgs) Handles Me.Load
 
 
     End Sub
