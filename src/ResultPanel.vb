@@ -6,7 +6,7 @@ Public Class ResultPanel
         DoubleBufferedForm(Me, True)
         DoubleBufferedRichText(RTF1, True)
     End Sub
-    Private Sub QresultTop_Panel_Paint_1(sender As Object, e As PaintEventArgs) Handles QresultTop_Panel.Paint
+    Private Sub QresultTop_Panel_Paint(sender As Object, e As PaintEventArgs) Handles QresultTop_Panel.Paint
         QresultTop_Panel.Visible = True
 
         Dim fo As New Font("Segoe UI", 9, FontStyle.Bold)
