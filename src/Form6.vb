@@ -37,7 +37,7 @@ Public Class Form6
         Calculate()
     End Sub
 
-    Private Sub Form6_Unload(sender As Object, e As EventArgs) Handles MyBase.FormClosed
+    Private Sub Form6_FormClosed(sender As Object, e As EventArgs) Handles MyBase.FormClosed
         Form1.Enabled = True
     End Sub
 
