@@ -168,9 +168,9 @@ skip_to_next_anchor:
         If withoverstrength = 0 Then
             'Negated, because Nuseism should be positive, but Fax in N saved as negative
             Dim Nu As Double = -Nuseism
-            Dim Muy As Double = Muxseism + Nu * PRECCY
-            Dim Mux As Double = Muyseism + Nu * PRECCX
-            Find_e1_e2_e3(dblPLY, dblPLX, Nu, Muy, Mux, cncConcrete, anchAllAnchors, strSteel1, e_1, e_2, e_3, e_4, A_factor, B_factor, D_factor)
+            Dim Mux As Double = Muxseism + Nu * PRECCY
+            Dim Muy As Double = Muyseism + Nu * PRECCX
+            Find_e1_e2_e3(dblPLY, dblPLX, Nu, Mux, Muy, cncConcrete, anchAllAnchors, strSteel1, e_1, e_2, e_3, e_4, A_factor, B_factor, D_factor)
 
             If CompAbort = True Then
                 Exit Sub
@@ -205,8 +205,8 @@ skip_to_next_anchor:
         B_factor = 0
         D_factor = 0
         Dim Nu_Field As Double = -Nutot
-        Dim Muy_Field As Double = Muxtot + Nu_Field * PRECCY
-        Dim Mux_Field As Double = Muytot + Nu_Field * PRECCX
+        Dim Mux_Field As Double = Muxtot + Nu_Field * PRECCY
+        Dim Muy_Field As Double = Muytot + Nu_Field * PRECCX
         sngV_rx = Vuxtot
         sngV_ry = Vuytot
         If N > 1 Then
@@ -216,7 +216,7 @@ skip_to_next_anchor:
         Else
             sngM_rz = 0
         End If
-        Find_e1_e2_e3(dblPLY, dblPLX, Nu_Field, Muy_Field, Mux_Field, cncConcrete, anchAllAnchors, strSteel1, e_1, e_2, e_3, e_4, A_factor, B_factor, D_factor)
+        Find_e1_e2_e3(dblPLY, dblPLX, Nu_Field, Mux_Field, Muy_Field, cncConcrete, anchAllAnchors, strSteel1, e_1, e_2, e_3, e_4, A_factor, B_factor, D_factor)
         If CompAbort = True Then
             Exit Sub
         End If
