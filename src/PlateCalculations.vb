@@ -1099,7 +1099,7 @@ skip_to_next_anchor:
     ''' </summary>
     Public Sub calcualte_A_N()
         Dim I As Integer
-        Dim tmpRaiz As Double = Math.Max(SX, SY)
+        Dim smax As Double = Math.Max(SX, SY)
         If My.Forms.AnchorProperties.AnchorType_Combo.Text = "Adhesive" Then
             ' Categories 1 and 2 use fixed values, cut to 40% when SDCat is "C or higher".
             ' Category 3 takes tuncrp as entered.
@@ -1183,15 +1183,15 @@ skip_to_next_anchor:
         ' is, so NEW_hef = Max(13.3, largest spacing / 3). When neither test holds, NEW_hef stays
         ' H.
         If CA_ARR(4) / 1.5 < H Then
-            NEW_hef = Math.Max(CA_ARR(4) / 1.5, tmpRaiz / 3)
+            NEW_hef = Math.Max(CA_ARR(4) / 1.5, smax / 3)
         ElseIf CA_ARR(3) / 1.5 < H Then
-            NEW_hef = Math.Max(CA_ARR(3) / 1.5, tmpRaiz / 3)
+            NEW_hef = Math.Max(CA_ARR(3) / 1.5, smax / 3)
         Else
             NEW_hef = H
         End If
 
-        Dim tmpVar As Double = 0.1
-        Dim tmpVarX As Double = tmpVar
+        Dim cellSizeY As Double = 0.1
+        Dim cellSizeX As Double = cellSizeY
 
         ' For both layouts, slot 1 is row 1, column 1 and the last slot is the last row, last
         ' column, so these are the lowest-left and highest-right anchors. The rectangle is the
@@ -1219,7 +1219,7 @@ skip_to_next_anchor:
             ' in the 1.5·NEW_hef square of any tension anchor. AnchorPointsCheck marks counted
             ' cells so overlapping squares are not added twice. Example: a span of 24 gives 241,
             ' so the indices run 0 to 241.
-            Dim V_Max_multiplier As Integer = CInt(Math.Max(V_x_ancorb - V_x_ancora, V_y_ancorb - V_y_ancora) / tmpVarX + 1)
+            Dim V_Max_multiplier As Integer = CInt(Math.Max(V_x_ancorb - V_x_ancora, V_y_ancorb - V_y_ancora) / cellSizeX + 1)
             Dim AnchorPointsCheck(V_Max_multiplier, V_Max_multiplier, 1) As Integer
 
             ANC_A_NC = 0
@@ -1227,14 +1227,14 @@ skip_to_next_anchor:
                 If anchAllAnchors(j).intension Then
                     Dim multX As Integer = 1
                     Dim multY As Integer = 1
-                    For Vx = V_x_ancora To V_x_ancorb - tmpVarX / 2 Step tmpVarX
-                        For Vy = V_y_ancora To V_y_ancorb - tmpVar / 2 Step tmpVar
+                    For Vx = V_x_ancora To V_x_ancorb - cellSizeX / 2 Step cellSizeX
+                        For Vy = V_y_ancora To V_y_ancorb - cellSizeY / 2 Step cellSizeY
                             If Not AnchorPointsCheck(multX - 1, multY - 1, 0) = 1 Then
                                 ' The lower bound is exclusive and the upper bound inclusive, so a
                                 ' centre on a shared boundary is counted once.
-                                If Vx + tmpVarX / 2 <= anchAllAnchors(j).x + 1.5 * NEW_hef And Vx + tmpVarX / 2 > anchAllAnchors(j).x - 1.5 * NEW_hef Then
-                                    If Vy + tmpVar / 2 <= anchAllAnchors(j).y + 1.5 * NEW_hef And Vy + tmpVar / 2 > anchAllAnchors(j).y - 1.5 * NEW_hef Then
-                                        ANC_A_NC = ANC_A_NC + (tmpVarX * tmpVar)
+                                If Vx + cellSizeX / 2 <= anchAllAnchors(j).x + 1.5 * NEW_hef And Vx + cellSizeX / 2 > anchAllAnchors(j).x - 1.5 * NEW_hef Then
+                                    If Vy + cellSizeY / 2 <= anchAllAnchors(j).y + 1.5 * NEW_hef And Vy + cellSizeY / 2 > anchAllAnchors(j).y - 1.5 * NEW_hef Then
+                                        ANC_A_NC = ANC_A_NC + (cellSizeX * cellSizeY)
                                         AnchorPointsCheck(multX - 1, multY - 1, 0) = 1
                                     End If
                                 End If
@@ -1249,19 +1249,19 @@ skip_to_next_anchor:
 
             ' The bond area uses the same raster with WA_min in place of 1.5·NEW_hef. ReDim
             ' without Preserve clears the marks.
-            V_Max_multiplier = CInt(Math.Max(V_x_ancorb_n - V_x_ancora_n, V_y_ancorb_n - V_y_ancora_n) / tmpVarX + 1)
+            V_Max_multiplier = CInt(Math.Max(V_x_ancorb_n - V_x_ancora_n, V_y_ancorb_n - V_y_ancora_n) / cellSizeX + 1)
             ReDim AnchorPointsCheck(V_Max_multiplier, V_Max_multiplier, 1)
             ANC_A_NA = 0
             For j = 1 To anchAllAnchors.Count - 1
                 If anchAllAnchors(j).intension Then
                     Dim multX As Integer = 1
                     Dim multY As Integer = 1
-                    For Vx = V_x_ancora_n To V_x_ancorb_n - tmpVarX / 2 Step tmpVarX
-                        For Vy = V_y_ancora_n To V_y_ancorb_n - tmpVar / 2 Step tmpVar
+                    For Vx = V_x_ancora_n To V_x_ancorb_n - cellSizeX / 2 Step cellSizeX
+                        For Vy = V_y_ancora_n To V_y_ancorb_n - cellSizeY / 2 Step cellSizeY
                             If Not AnchorPointsCheck(multX - 1, multY - 1, 0) = 1 Then
-                                If Vx + tmpVarX / 2 <= anchAllAnchors(j).x + WA_min And Vx + tmpVarX / 2 > anchAllAnchors(j).x - WA_min Then
-                                    If Vy + tmpVar / 2 <= anchAllAnchors(j).y + WA_min And Vy + tmpVar / 2 > anchAllAnchors(j).y - WA_min Then
-                                        ANC_A_NA = ANC_A_NA + (tmpVarX * tmpVar)
+                                If Vx + cellSizeX / 2 <= anchAllAnchors(j).x + WA_min And Vx + cellSizeX / 2 > anchAllAnchors(j).x - WA_min Then
+                                    If Vy + cellSizeY / 2 <= anchAllAnchors(j).y + WA_min And Vy + cellSizeY / 2 > anchAllAnchors(j).y - WA_min Then
+                                        ANC_A_NA = ANC_A_NA + (cellSizeX * cellSizeY)
                                         AnchorPointsCheck(multX - 1, multY - 1, 0) = 1
                                     End If
                                 End If
