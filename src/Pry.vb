@@ -32,15 +32,15 @@ Public Module Pry
         Dim Adjust As Integer
         Dim VsignX As Integer = 1
         Dim VsignY As Integer = 1
-        Dim Nup As Integer, Nneg As Integer
-        Dim ybase As Single = 0
-        Dim xcbase As Single = 0
+        Dim Nloadedx As Integer, Nloadedy As Integer
+        Dim xsum As Single = 0
+        Dim ysum As Single = 0
         Dim D1x As Single, D2x As Single, D1y As Single, D2y As Single
-        Dim ymaxp As Single, ymaxn As Single, xminp As Single, xminn As Single
+        Dim xmax As Single, ymax As Single, xmin As Single, ymin As Single
         Dim arrayct(4) As Single
-        ' smallx is the larger of SX and SY. One third of it is the lower bound for ha2effx and
+        ' smax is the larger of SX and SY. One third of it is the lower bound for ha2effx and
         ' ha2effy.
-        Dim smallx As Single = Math.Max(SX, SY)
+        Dim smax As Single = Math.Max(SX, SY)
         ' Side of the square grid cell used to measure projected areas numerically. Each cell adds
         ' ESX * ESY = 0.01 to an area, so areas come out as multiples of that amount. The grid
         ' arrays grow with the inverse square of this value: halving it quadruples memory use and
@@ -110,13 +110,13 @@ Public Module Pry
                 Vuytotal = Math.Max(D1y, Math.Abs(D2y))
             End If
 
-            Nup = 0 : Nneg = 0
-            ybase = 0 : xcbase = 0
+            Nloadedx = 0 : Nloadedy = 0
+            xsum = 0 : ysum = 0
 
             ' Sentinels for the max and min search. They assume loaded anchor coordinates lie
             ' between -1000 and 1000. With no loaded anchor they stay as set and enter arrayct
             ' unchanged.
-            ymaxp = -1000 : ymaxn = -1000 : xminp = 1000 : xminn = 1000
+            xmax = -1000 : ymax = -1000 : xmin = 1000 : ymin = 1000
 
             If axy = 1 Then
                 ' VsignX follows the sign of Vuxtot, which is a different variable from Vuxtotal
@@ -129,24 +129,24 @@ Public Module Pry
                 For I = 1 To anchAllAnchors.Count - 1
                     anchAllAnchors(I).V_x = VsignX * anchAllAnchors(I).V_x 'Change direction of V so that it is always (+)
                     If anchAllAnchors(I).V_x > 0 Then
-                        Nup = Nup + 1
-                        ybase = ybase + anchAllAnchors(I).x
-                        xcbase = xcbase + anchAllAnchors(I).y
-                        If anchAllAnchors(I).x >= ymaxp Then ymaxp = anchAllAnchors(I).x
-                        If anchAllAnchors(I).y >= ymaxn Then ymaxn = anchAllAnchors(I).y
-                        If anchAllAnchors(I).x < xminp Then xminp = anchAllAnchors(I).x
-                        If anchAllAnchors(I).y < xminn Then xminn = anchAllAnchors(I).y
+                        Nloadedx = Nloadedx + 1
+                        xsum = xsum + anchAllAnchors(I).x
+                        ysum = ysum + anchAllAnchors(I).y
+                        If anchAllAnchors(I).x >= xmax Then xmax = anchAllAnchors(I).x
+                        If anchAllAnchors(I).y >= ymax Then ymax = anchAllAnchors(I).y
+                        If anchAllAnchors(I).x < xmin Then xmin = anchAllAnchors(I).x
+                        If anchAllAnchors(I).y < ymin Then ymin = anchAllAnchors(I).y
                     End If
                 Next I
 
                 ' One edge distance per side, measured from the outermost loaded anchor. Half of
                 ' PLY or PLX appears in each term, so anchor coordinates are measured from the
-                ' centre of that extent. Despite the names, ymaxn holds the largest y and xminn
-                ' the smallest y, while ymaxp and xminp hold the largest and smallest x.
-                arrayct(0) = PLY / 2 + PLCTOP - ymaxn
-                arrayct(1) = PLY / 2 + PLCBOTTOM + xminn
-                arrayct(2) = PLX / 2 + PLCRIGHT - ymaxp
-                arrayct(3) = PLX / 2 + PLCLEFT + xminp
+                ' centre of that extent. ymax holds the largest y and ymin
+                ' the smallest y, while xmax and xmin hold the largest and smallest x.
+                arrayct(0) = PLY / 2 + PLCTOP - ymax
+                arrayct(1) = PLY / 2 + PLCBOTTOM + ymin
+                arrayct(2) = PLX / 2 + PLCRIGHT - xmax
+                arrayct(3) = PLX / 2 + PLCLEFT + xmin
                 ' arrayct has five slots (upper bound 4) but only four are written, so the sort
                 ' also places the fifth value. When that slot is zero and all four distances are
                 ' positive, index 1 holds the smallest distance and indexes 3 and 4 hold the two
@@ -156,14 +156,14 @@ Public Module Pry
                 ca1xneg = arrayct(1)
 
                 ' The reduced depth is tested first against the largest distance divided by 1.5,
-                ' then against the second largest. It never falls below smallx / 3, and when both
+                ' then against the second largest. It never falls below smax / 3, and when both
                 ' tests fail the full H is used. Example: with H = 10 and a largest distance of
-                ' 12, 12 / 1.5 = 8 < 10. With SX = 6 and SY = 9, smallx = 9 and the floor is 3, so
+                ' 12, 12 / 1.5 = 8 < 10. With SX = 6 and SY = 9, smax = 9 and the floor is 3, so
                 ' ha2effx = 8.
                 If arrayct(4) / 1.5 < H Then
-                    ha2effx = Math.Max(arrayct(4) / 1.5, smallx / 3)
+                    ha2effx = Math.Max(arrayct(4) / 1.5, smax / 3)
                 ElseIf arrayct(3) / 1.5 < H Then
-                    ha2effx = Math.Max(arrayct(3) / 1.5, smallx / 3)
+                    ha2effx = Math.Max(arrayct(3) / 1.5, smax / 3)
                 Else
                     ha2effx = H
                 End If
@@ -244,10 +244,10 @@ Public Module Pry
                     Next I
                 End If
                 ' Mean y of the loaded anchors, used as the lever-arm origin for the X
-                ' eccentricity. If no anchor has positive V_x, Nup and xcbase are both zero and
+                ' eccentricity. If no anchor has positive V_x, Nloadedx and ysum are both zero and
                 ' the Single division gives NaN rather than raising an error. In that case the
                 ' eccentricity loop adds nothing, so ycent is never read.
-                ycent = xcbase / Nup
+                ycent = ysum / Nloadedx
             End If
 
             If axy = 2 Then
@@ -256,29 +256,29 @@ Public Module Pry
                 For I = 1 To anchAllAnchors.Count - 1
                     anchAllAnchors(I).V_y = VsignY * anchAllAnchors(I).V_y 'Change direction of V so that it is always (+)
                     If anchAllAnchors(I).V_y > 0 Then
-                        Nneg = Nneg + 1
-                        ybase = ybase + anchAllAnchors(I).x
-                        xcbase = xcbase + anchAllAnchors(I).y
-                        If anchAllAnchors(I).x >= ymaxp Then ymaxp = anchAllAnchors(I).x
-                        If anchAllAnchors(I).y >= ymaxn Then ymaxn = anchAllAnchors(I).y
-                        If anchAllAnchors(I).x < xminp Then xminp = anchAllAnchors(I).x
-                        If anchAllAnchors(I).y < xminn Then xminn = anchAllAnchors(I).y
+                        Nloadedy = Nloadedy + 1
+                        xsum = xsum + anchAllAnchors(I).x
+                        ysum = ysum + anchAllAnchors(I).y
+                        If anchAllAnchors(I).x >= xmax Then xmax = anchAllAnchors(I).x
+                        If anchAllAnchors(I).y >= ymax Then ymax = anchAllAnchors(I).y
+                        If anchAllAnchors(I).x < xmin Then xmin = anchAllAnchors(I).x
+                        If anchAllAnchors(I).y < ymin Then ymin = anchAllAnchors(I).y
                     End If
                 Next I
 
-                arrayct(0) = PLY / 2 + PLCTOP - ymaxn
-                arrayct(1) = PLY / 2 + PLCBOTTOM + xminn
-                arrayct(2) = PLX / 2 + PLCRIGHT - ymaxp
-                arrayct(3) = PLX / 2 + PLCLEFT + xminp
+                arrayct(0) = PLY / 2 + PLCTOP - ymax
+                arrayct(1) = PLY / 2 + PLCBOTTOM + ymin
+                arrayct(2) = PLX / 2 + PLCRIGHT - xmax
+                arrayct(3) = PLX / 2 + PLCLEFT + xmin
                 ' The X pass's sort may have left its largest distance in the fifth slot.
                 arrayct(4) = 0
                 Array.Sort(arrayct)
                 ca1yneg = arrayct(1)
 
                 If arrayct(4) / 1.5 < H Then
-                    ha2effy = Math.Max(arrayct(4) / 1.5, smallx / 3)
+                    ha2effy = Math.Max(arrayct(4) / 1.5, smax / 3)
                 ElseIf arrayct(3) / 1.5 < H Then
-                    ha2effy = Math.Max(arrayct(3) / 1.5, smallx / 3)
+                    ha2effy = Math.Max(arrayct(3) / 1.5, smax / 3)
                 Else
                     ha2effy = H
                 End If
@@ -335,7 +335,7 @@ Public Module Pry
                 End If
                 ' Mean x of the anchors loaded in Y. With no such anchor it is NaN, but the
                 ' eccentricity loop then never reads it.
-                xcent = ybase / Nneg
+                xcent = xsum / Nloadedy
             End If
 
             'Eccentricity of the shear load
