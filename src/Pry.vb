@@ -49,7 +49,7 @@ Public Module Pry
         Dim ESY As Single = ESX
         Dim TEMPbgx1 As Single, TEMPbgx2 As Single, TEMPbgy1 As Single, TEMPbgy2 As Single
         Dim CXLEFTbx As Single, CXRIGHTbx As Single, CYBOTTOMbx As Single, CYTOPbx As Single
-        Dim x1 As Integer, x2 As Integer, Assistvar As Integer
+        Dim gridsize As Integer, gridcol As Integer, gridrow As Integer
         Dim xg As Single, yg As Single
         Dim Srx As Single
         Dim CDMIN As Single
@@ -182,14 +182,14 @@ Public Module Pry
                 CYTOPbx = anchAllAnchors(anchAllAnchors.Count - 1).y + Math.Min(CDMIN, CYTOP)
 
                 'x-direction projected area of the group
-                x1 = Math.Max(TEMPbgx2 - TEMPbgx1, TEMPbgy2 - TEMPbgy1) / ESX + 1
-                ' x1 is the number of cells along the longer side of the box plus one, converted
-                ' to Integer with rounding. Dim takes upper bounds, so each side gets x1 + 1
-                ' slots, enough for the zero-based indexes x2 - 1 and Assistvar - 1. Example: a 30
+                gridsize = Math.Max(TEMPbgx2 - TEMPbgx1, TEMPbgy2 - TEMPbgy1) / ESX + 1
+                ' gridsize is the number of cells along the longer side of the box plus one, converted
+                ' to Integer with rounding. Dim takes upper bounds, so each side gets gridsize + 1
+                ' slots, enough for the zero-based indexes gridcol - 1 and gridrow - 1. Example: a 30
                 ' in. side gives 30 / 0.1 + 1 = 301, so the array is 302 × 302 × 2 Integers. Only
                 ' layer 0 of the last dimension is used. The Dim runs again on each pass, so the
                 ' grid starts all zero every time.
-                Dim Projarea(x1, x1, 1) As Integer
+                Dim Projarea(gridsize, gridsize, 1) As Integer
                 areatempx = 0
                 ' Each loaded anchor marks the cells whose centres fall inside its square of
                 ' half-side 1.5 * ha2effx. The Projarea flag lets a cell count only once, so the
@@ -197,48 +197,48 @@ Public Module Pry
                 ' the union of all squares, clipped to the box.
                 For I = 1 To anchAllAnchors.Count - 1
                     If anchAllAnchors(I).V_x > 0 Then
-                        x2 = 1
-                        Assistvar = 1
+                        gridcol = 1
+                        gridrow = 1
                         ' The loop stops half a cell short of the far bound, so rounding that
                         ' builds up in the Single step cannot add a column or row beyond the box.
-                        ' x2 and Assistvar are one-based column and row counters. They are reset
+                        ' gridcol and gridrow are one-based column and row counters. They are reset
                         ' for each anchor so that all anchors address the same grid.
                         For xg = TEMPbgx1 To TEMPbgx2 - ESX / 2 Step ESX
                             For yg = TEMPbgy1 To TEMPbgy2 - ESY / 2 Step ESY
-                                If Projarea(x2 - 1, Assistvar - 1, 0) <> 1 Then
+                                If Projarea(gridcol - 1, gridrow - 1, 0) <> 1 Then
                                     ' In a single-line If, every colon-separated statement after
                                     ' the inner Then belongs to it. So the area is added and the
                                     ' cell flagged only when both the x test and the y test pass.
                                     ' Each range is half-open, open at the low side and closed at
                                     ' the high side, so a cell centre exactly on a square's border
                                     ' counts only on the high side.
-                                    If xg + ESX / 2 <= anchAllAnchors(I).x + 1.5 * ha2effx And xg + ESX / 2 > anchAllAnchors(I).x - 1.5 * ha2effx Then If yg + ESY / 2 <= anchAllAnchors(I).y + 1.5 * ha2effx And yg + ESY / 2 > anchAllAnchors(I).y - 1.5 * ha2effx Then areatempx = areatempx + ESX * ESY : Projarea(x2 - 1, Assistvar - 1, 0) = 1
+                                    If xg + ESX / 2 <= anchAllAnchors(I).x + 1.5 * ha2effx And xg + ESX / 2 > anchAllAnchors(I).x - 1.5 * ha2effx Then If yg + ESY / 2 <= anchAllAnchors(I).y + 1.5 * ha2effx And yg + ESY / 2 > anchAllAnchors(I).y - 1.5 * ha2effx Then areatempx = areatempx + ESX * ESY : Projarea(gridcol - 1, gridrow - 1, 0) = 1
                                 End If
-                                Assistvar = Assistvar + 1
+                                gridrow = gridrow + 1
                             Next yg
-                            Assistvar = 1
-                            x2 = x2 + 1
+                            gridrow = 1
+                            gridcol = gridcol + 1
                         Next xg
                     End If
                 Next I
                 ' The same union-of-squares count as above, with half-side CDMIN; it feeds only
                 ' Nagx.
                 If indexb = 4 Then
-                    x1 = Math.Max(CXRIGHTbx - CXLEFTbx, CYTOPbx - CYBOTTOMbx) / ESX + 1
-                    Dim PRARX(x1, x1, 1) As Integer
+                    gridsize = Math.Max(CXRIGHTbx - CXLEFTbx, CYTOPbx - CYBOTTOMbx) / ESX + 1
+                    Dim PRARX(gridsize, gridsize, 1) As Integer
                     areatemp2x = 0
                     For I = 1 To anchAllAnchors.Count - 1
                         If anchAllAnchors(I).V_x > 0 Then
-                            x2 = 1
-                            Assistvar = 1
+                            gridcol = 1
+                            gridrow = 1
                             For xg = CXLEFTbx To CXRIGHTbx - ESX / 2 Step ESX
                                 For yg = CYBOTTOMbx To CYTOPbx - ESY / 2 Step ESY
-                                    If PRARX(x2 - 1, Assistvar - 1, 0) <> 1 Then
-                                        If xg + ESX / 2 <= anchAllAnchors(I).x + CDMIN And xg + ESX / 2 > anchAllAnchors(I).x - CDMIN Then If yg + ESY / 2 <= anchAllAnchors(I).y + CDMIN And yg + ESY / 2 > anchAllAnchors(I).y - CDMIN Then areatemp2x = areatemp2x + ESX * ESY : PRARX(x2 - 1, Assistvar - 1, 0) = 1
+                                    If PRARX(gridcol - 1, gridrow - 1, 0) <> 1 Then
+                                        If xg + ESX / 2 <= anchAllAnchors(I).x + CDMIN And xg + ESX / 2 > anchAllAnchors(I).x - CDMIN Then If yg + ESY / 2 <= anchAllAnchors(I).y + CDMIN And yg + ESY / 2 > anchAllAnchors(I).y - CDMIN Then areatemp2x = areatemp2x + ESX * ESY : PRARX(gridcol - 1, gridrow - 1, 0) = 1
                                     End If
-                                    Assistvar = Assistvar + 1
+                                    gridrow = gridrow + 1
                                 Next yg
-                                Assistvar = 1 : x2 = x2 + 1
+                                gridrow = 1 : gridcol = gridcol + 1
                             Next xg
                         End If
                     Next I
@@ -294,41 +294,41 @@ Public Module Pry
                 CYTOPbx = anchAllAnchors(anchAllAnchors.Count - 1).y + Math.Min(CDMIN, CYTOP)
 
                 'y-direction projected area of the group
-                x1 = Math.Max(TEMPbgx2 - TEMPbgx1, TEMPbgy2 - TEMPbgy1) / ESX + 1
-                Dim Projareay(x1, x1, 1) As Integer
+                gridsize = Math.Max(TEMPbgx2 - TEMPbgx1, TEMPbgy2 - TEMPbgy1) / ESX + 1
+                Dim Projareay(gridsize, gridsize, 1) As Integer
                 areatempy = 0
                 For I = 1 To anchAllAnchors.Count - 1
                     If anchAllAnchors(I).V_y > 0 Then
-                        x2 = 1
-                        Assistvar = 1
+                        gridcol = 1
+                        gridrow = 1
                         For xg = TEMPbgx1 To TEMPbgx2 - ESX / 2 Step ESX
                             For yg = TEMPbgy1 To TEMPbgy2 - ESY / 2 Step ESY
-                                If Projareay(x2 - 1, Assistvar - 1, 0) <> 1 Then
-                                    If xg + ESX / 2 <= anchAllAnchors(I).x + 1.5 * ha2effy And xg + ESX / 2 > anchAllAnchors(I).x - 1.5 * ha2effy Then If yg + ESY / 2 <= anchAllAnchors(I).y + 1.5 * ha2effy And yg + ESY / 2 > anchAllAnchors(I).y - 1.5 * ha2effy Then areatempy = areatempy + ESX * ESY : Projareay(x2 - 1, Assistvar - 1, 0) = 1
+                                If Projareay(gridcol - 1, gridrow - 1, 0) <> 1 Then
+                                    If xg + ESX / 2 <= anchAllAnchors(I).x + 1.5 * ha2effy And xg + ESX / 2 > anchAllAnchors(I).x - 1.5 * ha2effy Then If yg + ESY / 2 <= anchAllAnchors(I).y + 1.5 * ha2effy And yg + ESY / 2 > anchAllAnchors(I).y - 1.5 * ha2effy Then areatempy = areatempy + ESX * ESY : Projareay(gridcol - 1, gridrow - 1, 0) = 1
                                 End If
-                                Assistvar = Assistvar + 1
+                                gridrow = gridrow + 1
                             Next yg
-                            Assistvar = 1
-                            x2 = x2 + 1
+                            gridrow = 1
+                            gridcol = gridcol + 1
                         Next xg
                     End If
                 Next I
                 If indexb = 4 Then
-                    x1 = Math.Max(CXRIGHTbx - CXLEFTbx, CYTOPbx - CYBOTTOMbx) / ESX + 1
-                    Dim PRARY(x1, x1, 1) As Integer
+                    gridsize = Math.Max(CXRIGHTbx - CXLEFTbx, CYTOPbx - CYBOTTOMbx) / ESX + 1
+                    Dim PRARY(gridsize, gridsize, 1) As Integer
                     areatemp2y = 0
                     For I = 1 To anchAllAnchors.Count - 1
                         If anchAllAnchors(I).V_y > 0 Then
-                            x2 = 1
-                            Assistvar = 1
+                            gridcol = 1
+                            gridrow = 1
                             For xg = CXLEFTbx To CXRIGHTbx - ESX / 2 Step ESX
                                 For yg = CYBOTTOMbx To CYTOPbx - ESY / 2 Step ESY
-                                    If PRARY(x2 - 1, Assistvar - 1, 0) <> 1 Then
-                                        If xg + ESX / 2 <= anchAllAnchors(I).x + CDMIN And xg + ESX / 2 > anchAllAnchors(I).x - CDMIN Then If yg + ESY / 2 <= anchAllAnchors(I).y + CDMIN And yg + ESY / 2 > anchAllAnchors(I).y - CDMIN Then areatemp2y = areatemp2y + ESX * ESY : PRARY(x2 - 1, Assistvar - 1, 0) = 1
+                                    If PRARY(gridcol - 1, gridrow - 1, 0) <> 1 Then
+                                        If xg + ESX / 2 <= anchAllAnchors(I).x + CDMIN And xg + ESX / 2 > anchAllAnchors(I).x - CDMIN Then If yg + ESY / 2 <= anchAllAnchors(I).y + CDMIN And yg + ESY / 2 > anchAllAnchors(I).y - CDMIN Then areatemp2y = areatemp2y + ESX * ESY : PRARY(gridcol - 1, gridrow - 1, 0) = 1
                                     End If
-                                    Assistvar = Assistvar + 1
+                                    gridrow = gridrow + 1
                                 Next yg
-                                Assistvar = 1 : x2 = x2 + 1
+                                gridrow = 1 : gridcol = gridcol + 1
                             Next xg
                         End If
                     Next I
