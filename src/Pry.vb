@@ -16,12 +16,12 @@ Public Module Pry
         Dim eVx As Single, eVy As Single
         Dim ha2effx As Single, ha2effy As Single
         Dim areatempx As Single, areatempy As Single, areatemp2x As Single, areatemp2y As Single
-        Dim ncpgx As Single, ncpgy As Single
-        Dim ca1cx As Single, ca1cy As Single
-        Dim Vbgx As Single, cac2 As Single
-        Dim ec1cx As Single, ec1cy As Single
-        Dim ed2cx As Single, ed2cy As Single
-        Dim ca1cxPRIME As Single, ca1cyPRIME As Single
+        Dim Nbx As Single, Nby As Single
+        Dim ANcox As Single, ANcoy As Single
+        Dim Nba As Single, ANao As Single
+        Dim ecNx As Single, ecNy As Single
+        Dim edNx As Single, edNy As Single
+        Dim cpNx As Single, cpNy As Single
         Dim ecNax As Single, ecNay As Single
         Dim edNax As Single, edNay As Single
         Dim cpNax As Single, cpNay As Single
@@ -364,23 +364,23 @@ Public Module Pry
                 ' Example: kc = 24, lamba = 1, Fc = 4000 and ha2effx = 8 give 24 × 63.25 × 22.63 /
                 ' 1000 = 34.35.
                 If (AnchorProperties.AnchorType_Combo.Text = "Headed Stud" Or AnchorProperties.AnchorType_Combo.Text = "Headed Bolt") And (ha2effx >= 11 And ha2effx <= 25) Then
-                    ncpgx = (16 * lamba * Fc ^ 0.5 * ha2effx ^ 1.67) / 1000
+                    Nbx = (16 * lamba * Fc ^ 0.5 * ha2effx ^ 1.67) / 1000
                 Else
-                    ncpgx = (kc * lamba * Fc ^ 0.5 * ha2effx ^ 1.5) / 1000
+                    Nbx = (kc * lamba * Fc ^ 0.5 * ha2effx ^ 1.5) / 1000
                 End If
             Else
                 If (AnchorProperties.AnchorType_Combo.Text = "Headed Stud" Or AnchorProperties.AnchorType_Combo.Text = "Headed Bolt") And (ha2effy >= 11 And ha2effy <= 25) Then
-                    ncpgy = (16 * lamba * Fc ^ 0.5 * ha2effy ^ 1.67) / 1000
+                    Nby = (16 * lamba * Fc ^ 0.5 * ha2effy ^ 1.67) / 1000
                 Else
-                    ncpgy = (kc * lamba * Fc ^ 0.5 * ha2effy ^ 1.5) / 1000
+                    Nby = (kc * lamba * Fc ^ 0.5 * ha2effy ^ 1.5) / 1000
                 End If
             End If
 
-            ' Area of one anchor's full square, (3 * ha2effx)². So areatempx / ca1cx is 1 for a
+            ' Area of one anchor's full square, (3 * ha2effx)². So areatempx / ANcox is 1 for a
             ' single anchor clear of every edge. Example: ha2effx = 8 gives 9 × 64 = 576, which
             ' matches a 24 × 24 square.
-            If axy = 1 Then ca1cx = 9 * ha2effx ^ 2
-            If axy = 2 Then ca1cy = 9 * ha2effy ^ 2
+            If axy = 1 Then ANcox = 9 * ha2effx ^ 2
+            If axy = 2 Then ANcoy = 9 * ha2effy ^ 2
 
             ' Only the text "No" selects tuncr; any other crack option keeps tcr.
             tao = tcr 'critical bond stress
@@ -388,23 +388,23 @@ Public Module Pry
             ' The bond term uses the full H, not the reduced ha2effx or ha2effy. It does not
             ' depend on direction and serves both passes. Example: lambabond = 1, tao = 1000, D =
             ' 0.5 and H = 6 give 1000 × 3.14159 × 0.5 × 6 / 1000 = 9.42.
-            Vbgx = (lambabond * tao * 3.14159 * D * H) / 1000
+            Nba = (lambabond * tao * 3.14159 * D * H) / 1000
             ' Area of one anchor's full bond square, (2 * CDMIN)², which divides areatemp2x and
             ' areatemp2y. Example: CDMIN = 5 gives 100.
-            cac2 = 4 * CDMIN ^ 2
+            ANao = 4 * CDMIN ^ 2
 
             ' These factors start at 1 on each pass and keep that value unless the conditions
             ' below change them. edNax and edNay are not reset here. They are read only when
             ' indexb = 4, and in that case they are assigned below before use.
             If axy = 1 Then
-                ec1cx = 1
+                ecNx = 1
                 ecNax = 1
-                ca1cxPRIME = 1
+                cpNx = 1
                 cpNax = 1
             Else
-                ec1cy = 1
+                ecNy = 1
                 ecNay = 1
-                ca1cyPRIME = 1
+                cpNy = 1
                 cpNay = 1
             End If
 
@@ -412,10 +412,10 @@ Public Module Pry
                 ' Abs makes the sign of the offset irrelevant. Example: eVx = 1.5 and ha2effx = 8
                 ' give 1 / (1 + 3 / 24) = 0.889. With CDMIN = 5, the bond factor is 1 / (1 + 1.5 /
                 ' 5) = 0.769.
-                ec1cx = Math.Min(1 / (1 + 2 * Math.Abs(eVx) / (3 * ha2effx)), 1.0)
+                ecNx = Math.Min(1 / (1 + 2 * Math.Abs(eVx) / (3 * ha2effx)), 1.0)
                 If indexb = 4 Then ecNax = Math.Min(1 / (1 + Math.Abs(eVx) / CDMIN), 1.0)
             Else
-                ec1cy = Math.Min(1 / (1 + 2 * Math.Abs(eVy) / (3 * ha2effy)), 1.0)
+                ecNy = Math.Min(1 / (1 + 2 * Math.Abs(eVy) / (3 * ha2effy)), 1.0)
                 If indexb = 4 Then ecNay = Math.Min(1 / (1 + Math.Abs(eVy) / CDMIN), 1.0)
             End If
 
@@ -423,10 +423,10 @@ Public Module Pry
                 ' The edge factor reaches its cap of 1 once ca1xneg is at least 1.5 * ha2effx, or
                 ' at least CDMIN for the bond term. Example: ca1xneg = 4 and ha2effx = 8 give 0.7
                 ' + 0.3 × 4 / 12 = 0.8.
-                ed2cx = Math.Min(0.7 + 0.3 * (ca1xneg / (1.5 * ha2effx)), 1)
+                edNx = Math.Min(0.7 + 0.3 * (ca1xneg / (1.5 * ha2effx)), 1)
                 If indexb = 4 Then edNax = Math.Min(0.7 + 0.3 * (ca1xneg / CDMIN), 1)
             Else
-                ed2cy = Math.Min(0.7 + 0.3 * (ca1yneg / (1.5 * ha2effy)), 1)
+                edNy = Math.Min(0.7 + 0.3 * (ca1yneg / (1.5 * ha2effy)), 1)
                 If indexb = 4 Then edNay = Math.Min(0.7 + 0.3 * (ca1yneg / CDMIN), 1)
             End If
 
@@ -449,34 +449,34 @@ Public Module Pry
                     If axy = 1 Then
                         ' In this single-line If, both assignments after Then run only when
                         ' ca1xneg reaches cac.
-                        If ca1xneg >= cac Then ca1cxPRIME = 1 : cpNax = 1
+                        If ca1xneg >= cac Then cpNx = 1 : cpNax = 1
                         If ca1xneg < cac Then
-                            ca1cxPRIME = Math.Max(ca1xneg, 1.5 * ha2effx) / cac
+                            cpNx = Math.Max(ca1xneg, 1.5 * ha2effx) / cac
                             If indexb = 4 Then cpNax = Math.Max(ca1xneg, CDMIN) / cac
                         End If
                     Else
-                        If ca1yneg >= cac Then ca1cyPRIME = 1 : cpNay = 1
+                        If ca1yneg >= cac Then cpNy = 1 : cpNay = 1
                         If ca1yneg < cac Then
-                            ca1cyPRIME = Math.Max(ca1yneg, 1.5 * ha2effy) / cac
+                            cpNy = Math.Max(ca1yneg, 1.5 * ha2effy) / cac
                             If indexb = 4 Then cpNay = Math.Max(ca1yneg, CDMIN) / cac
                         End If
                     End If
                 End If
-            Else : ca1cxPRIME = 1 : ca1cyPRIME = 1
+            Else : cpNx = 1 : cpNy = 1
             End If
 
             'Concrete breakout strength and bond strength used for pryout
             If axy = 1 Then
                 ' Example with the figures above and a splitting factor of 1: (576 / 576) × 0.8 ×
                 ' 0.889 × 1 × 1 × 34.35 = 24.4.
-                Vcpgx = areatempx / ca1cx * ed2cx * ec1cx * CHIcn * ca1cxPRIME * ncpgx
+                Vcpgx = areatempx / ANcox * edNx * ecNx * CHIcn * cpNx * Nbx
                 ' Worked through with the bond figures above: (100 / 100) × 1 × 1 × 1 × 9.42 =
                 ' 9.42.
-                If indexb = 4 Then Nagx = areatemp2x / cac2 * edNax * ecNax * cpNax * Vbgx
+                If indexb = 4 Then Nagx = areatemp2x / ANao * edNax * ecNax * cpNax * Nba
             End If
             If axy = 2 Then
-                Vcpgy = areatempy / ca1cy * ed2cy * ec1cy * CHIcn * ca1cyPRIME * ncpgy
-                If indexb = 4 Then Nagy = areatemp2y / cac2 * edNay * ecNay * cpNay * Vbgx
+                Vcpgy = areatempy / ANcoy * edNy * ecNy * CHIcn * cpNy * Nby
+                If indexb = 4 Then Nagy = areatemp2y / ANao * edNay * ecNay * cpNay * Nba
             End If
 
             ' These three editions overwrite PHIseis with 1.0 before it scales the strength. The
@@ -738,9 +738,9 @@ Public Module Pry
                             Call Output.NewLine(doc, page, gfx, 1)
                         End If
                         Call Output.shift_x(115)
-                        Call Output.reg(doc, page, gfx, "= (" & Format(areatempx, "############0.00") & "/" & Format(ca1cx, "############0.00") & ")×")
-                        If N > 1 Then Call Output.reg(doc, page, gfx, Format(ec1cx, "0.00") & "×")
-                        Call Output.reg(doc, page, gfx, Format(ed2cx, "0.00") & "×" & Format(CHIcn, "0.00") & "×" & Format(ca1cxPRIME, "0.00") & "×" & Format(ncpgx, "############0.00"))
+                        Call Output.reg(doc, page, gfx, "= (" & Format(areatempx, "############0.00") & "/" & Format(ANcox, "############0.00") & ")×")
+                        If N > 1 Then Call Output.reg(doc, page, gfx, Format(ecNx, "0.00") & "×")
+                        Call Output.reg(doc, page, gfx, Format(edNx, "0.00") & "×" & Format(CHIcn, "0.00") & "×" & Format(cpNx, "0.00") & "×" & Format(Nbx, "############0.00"))
                         Call Output.NewLine(doc, page, gfx, 1)
                         Call Output.shift_x(115)
                         Call Output.reg(doc, page, gfx, "= " & Format(Vcpgx, "############0.00") & " kips")
@@ -827,9 +827,9 @@ Public Module Pry
                         Call Output.NewLine(doc, page, gfx, 1)
                     End If
                     Call Output.shift_x(115)
-                    Call Output.reg(doc, page, gfx, "= (" & Format(areatemp2x, "############0.00") & "/" & Format(cac2, "############0.00") & ")×")
+                    Call Output.reg(doc, page, gfx, "= (" & Format(areatemp2x, "############0.00") & "/" & Format(ANao, "############0.00") & ")×")
                     If N > 1 Then Call Output.reg(doc, page, gfx, Format(ecNax, "0.00") & "×")
-                    Call Output.reg(doc, page, gfx, Format(edNax, "0.00") & "×" & Format(cpNax, "0.00") & "×" & Format(Vbgx, "############0.00"))
+                    Call Output.reg(doc, page, gfx, Format(edNax, "0.00") & "×" & Format(cpNax, "0.00") & "×" & Format(Nba, "############0.00"))
                     Call Output.NewLine(doc, page, gfx, 1)
                     Call Output.shift_x(115)
                     Call Output.reg(doc, page, gfx, "= " & Format(Nagx, "############0.00") & " kips")
@@ -860,9 +860,9 @@ Public Module Pry
                             Call Output.NewLine(doc, page, gfx, 1)
                         End If
                         Call Output.shift_x(115)
-                        Call Output.reg(doc, page, gfx, "= (" & Format(areatempx, "############0.00") & "/" & Format(ca1cx, "############0.00") & ")×")
-                        If N > 1 Then Call Output.reg(doc, page, gfx, Format(ec1cx, "0.00") & "×")
-                        Call Output.reg(doc, page, gfx, Format(ed2cx, "0.00") & "×" & Format(CHIcn, "0.00") & "×" & Format(ca1cxPRIME, "0.00") & "×" & Format(ncpgx, "############0.00"))
+                        Call Output.reg(doc, page, gfx, "= (" & Format(areatempx, "############0.00") & "/" & Format(ANcox, "############0.00") & ")×")
+                        If N > 1 Then Call Output.reg(doc, page, gfx, Format(ecNx, "0.00") & "×")
+                        Call Output.reg(doc, page, gfx, Format(edNx, "0.00") & "×" & Format(CHIcn, "0.00") & "×" & Format(cpNx, "0.00") & "×" & Format(Nbx, "############0.00"))
                         Call Output.NewLine(doc, page, gfx, 1)
                         Call Output.shift_x(115)
                         Call Output.reg(doc, page, gfx, "= " & Format(Vcpgx, "############0.00") & " kips")
@@ -961,9 +961,9 @@ Public Module Pry
                             Call Output.NewLine(doc, page, gfx, 1)
                         End If
                         Call Output.shift_x(115)
-                        Call Output.reg(doc, page, gfx, "= (" & Format(areatempy, "############0.00") & "/" & Format(ca1cy, "############0.00") & ")×")
-                        If N > 1 Then Call Output.reg(doc, page, gfx, Format(ec1cy, "0.00") & "×")
-                        Call Output.reg(doc, page, gfx, Format(ed2cy, "0.00") & "×" & Format(CHIcn, "0.00") & "×" & Format(ca1cyPRIME, "0.00") & "×" & Format(ncpgy, "############0.00"))
+                        Call Output.reg(doc, page, gfx, "= (" & Format(areatempy, "############0.00") & "/" & Format(ANcoy, "############0.00") & ")×")
+                        If N > 1 Then Call Output.reg(doc, page, gfx, Format(ecNy, "0.00") & "×")
+                        Call Output.reg(doc, page, gfx, Format(edNy, "0.00") & "×" & Format(CHIcn, "0.00") & "×" & Format(cpNy, "0.00") & "×" & Format(Nby, "############0.00"))
                         Call Output.NewLine(doc, page, gfx, 1)
                         Call Output.shift_x(115)
                         Call Output.reg(doc, page, gfx, "= " & Format(Vcpgy, "############0.00") & " kips")
@@ -1049,9 +1049,9 @@ Public Module Pry
                         Call Output.NewLine(doc, page, gfx, 1)
                     End If
                     Call Output.shift_x(115)
-                    Call Output.reg(doc, page, gfx, "= (" & Format(areatemp2y, "############0.00") & "/" & Format(cac2, "############0.00") & ")×")
+                    Call Output.reg(doc, page, gfx, "= (" & Format(areatemp2y, "############0.00") & "/" & Format(ANao, "############0.00") & ")×")
                     If N > 1 Then Call Output.reg(doc, page, gfx, Format(ecNay, "0.00") & "×")
-                    Call Output.reg(doc, page, gfx, Format(edNay, "0.00") & "×" & Format(cpNay, "0.00") & "×" & Format(Vbgx, "############0.00"))
+                    Call Output.reg(doc, page, gfx, Format(edNay, "0.00") & "×" & Format(cpNay, "0.00") & "×" & Format(Nba, "############0.00"))
                     Call Output.NewLine(doc, page, gfx, 1)
                     Call Output.shift_x(115)
                     Call Output.reg(doc, page, gfx, "= " & Format(Nagy, "############0.00") & " kips")
@@ -1082,9 +1082,9 @@ Public Module Pry
                             Call Output.NewLine(doc, page, gfx, 1)
                         End If
                         Call Output.shift_x(115)
-                        Call Output.reg(doc, page, gfx, "= (" & Format(areatempy, "############0.00") & "/" & Format(ca1cy, "############0.00") & ")×")
-                        If N > 1 Then Call Output.reg(doc, page, gfx, Format(ec1cy, "0.00") & "×")
-                        Call Output.reg(doc, page, gfx, Format(ed2cy, "0.00") & "×" & Format(CHIcn, "0.00") & "×" & Format(ca1cyPRIME, "0.00") & "×" & Format(ncpgy, "############0.00"))
+                        Call Output.reg(doc, page, gfx, "= (" & Format(areatempy, "############0.00") & "/" & Format(ANcoy, "############0.00") & ")×")
+                        If N > 1 Then Call Output.reg(doc, page, gfx, Format(ecNy, "0.00") & "×")
+                        Call Output.reg(doc, page, gfx, Format(edNy, "0.00") & "×" & Format(CHIcn, "0.00") & "×" & Format(cpNy, "0.00") & "×" & Format(Nby, "############0.00"))
                         Call Output.NewLine(doc, page, gfx, 1)
                         Call Output.shift_x(115)
                         Call Output.reg(doc, page, gfx, "= " & Format(Vcpgy, "############0.00") & " kips")
