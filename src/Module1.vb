@@ -185,7 +185,7 @@ Public Module Module1
     ''' disposes them.
     ''' </summary>
     Public lbl_company As Label = New Label()
-    Public arialBold As System.Drawing.Font = New Font("Segoe UI Semibold", 10, FontStyle.Bold)
+    Public semiboldFont As System.Drawing.Font = New Font("Segoe UI Semibold", 10, FontStyle.Bold)
     ''' <summary>
     ''' This set belongs to the full report and the simp_ set to the short one. Keeping them
     ''' separate lets drawing on one leave the other untouched.
