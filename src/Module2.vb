@@ -6,7 +6,7 @@ Module Module2
         util_duct(1) = 0
         If code = "ACI 318-05" And PHIseis = 0.75 Then
             ' Ase times Futa gives lbs, and dividing by 1000 gives kips. With PHIst = 0.75, Ase =
-            ' 0.334 and Futa = 58000, Tsa = 14.53 kips.
+            ' 0.334 and Futa = 58000, Tsa = 0.75 × 14.53 = 10.90 kips.
             Tsa = PHIseis * PHIst * Ase * Futa / 1000
         Else
             Tsa = PHIst * Ase * Futa / 1000
