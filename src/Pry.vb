@@ -16,12 +16,12 @@ Public Module Pry
         Dim eVx As Single, eVy As Single
         Dim ha2effx As Single, ha2effy As Single
         Dim areatempx As Single, areatempy As Single, areatemp2x As Single, areatemp2y As Single
-        Dim ncpgx As Single, ncpgy As Single
-        Dim ca1cx As Single, ca1cy As Single
-        Dim Vbgx As Single, cac2 As Single
-        Dim ec1cx As Single, ec1cy As Single
-        Dim ed2cx As Single, ed2cy As Single
-        Dim ca1cxPRIME As Single, ca1cyPRIME As Single
+        Dim Nbx As Single, Nby As Single
+        Dim ANcox As Single, ANcoy As Single
+        Dim Nba As Single, ANao As Single
+        Dim ecNx As Single, ecNy As Single
+        Dim edNx As Single, edNy As Single
+        Dim cpNx As Single, cpNy As Single
         Dim ecNax As Single, ecNay As Single
         Dim edNax As Single, edNay As Single
         Dim cpNax As Single, cpNay As Single
@@ -32,15 +32,15 @@ Public Module Pry
         Dim Adjust As Integer
         Dim VsignX As Integer = 1
         Dim VsignY As Integer = 1
-        Dim Nup As Integer, Nneg As Integer
-        Dim ybase As Single = 0
-        Dim xcbase As Single = 0
+        Dim Nloadedx As Integer, Nloadedy As Integer
+        Dim xsum As Single = 0
+        Dim ysum As Single = 0
         Dim D1x As Single, D2x As Single, D1y As Single, D2y As Single
-        Dim ymaxp As Single, ymaxn As Single, xminp As Single, xminn As Single
+        Dim xmax As Single, ymax As Single, xmin As Single, ymin As Single
         Dim arrayct(4) As Single
-        ' smallx is the larger of SX and SY. One third of it is the lower bound for ha2effx and
+        ' smax is the larger of SX and SY. One third of it is the lower bound for ha2effx and
         ' ha2effy.
-        Dim smallx As Single = Math.Max(SX, SY)
+        Dim smax As Single = Math.Max(SX, SY)
         ' Side of the square grid cell used to measure projected areas numerically. Each cell adds
         ' ESX * ESY = 0.01 to an area, so areas come out as multiples of that amount. The grid
         ' arrays grow with the inverse square of this value: halving it quadruples memory use and
@@ -49,7 +49,7 @@ Public Module Pry
         Dim ESY As Single = ESX
         Dim TEMPbgx1 As Single, TEMPbgx2 As Single, TEMPbgy1 As Single, TEMPbgy2 As Single
         Dim CXLEFTbx As Single, CXRIGHTbx As Single, CYBOTTOMbx As Single, CYTOPbx As Single
-        Dim x1 As Integer, x2 As Integer, Assistvar As Integer
+        Dim gridsize As Integer, gridcol As Integer, gridrow As Integer
         Dim xg As Single, yg As Single
         Dim Srx As Single
         Dim CDMIN As Single
@@ -110,13 +110,13 @@ Public Module Pry
                 Vuytotal = Math.Max(D1y, Math.Abs(D2y))
             End If
 
-            Nup = 0 : Nneg = 0
-            ybase = 0 : xcbase = 0
+            Nloadedx = 0 : Nloadedy = 0
+            xsum = 0 : ysum = 0
 
             ' Sentinels for the max and min search. They assume loaded anchor coordinates lie
             ' between -1000 and 1000. With no loaded anchor they stay as set and enter arrayct
             ' unchanged.
-            ymaxp = -1000 : ymaxn = -1000 : xminp = 1000 : xminn = 1000
+            xmax = -1000 : ymax = -1000 : xmin = 1000 : ymin = 1000
 
             If axy = 1 Then
                 ' VsignX follows the sign of Vuxtot, which is a different variable from Vuxtotal
@@ -129,24 +129,24 @@ Public Module Pry
                 For I = 1 To anchAllAnchors.Count - 1
                     anchAllAnchors(I).V_x = VsignX * anchAllAnchors(I).V_x 'Change direction of V so that it is always (+)
                     If anchAllAnchors(I).V_x > 0 Then
-                        Nup = Nup + 1
-                        ybase = ybase + anchAllAnchors(I).x
-                        xcbase = xcbase + anchAllAnchors(I).y
-                        If anchAllAnchors(I).x >= ymaxp Then ymaxp = anchAllAnchors(I).x
-                        If anchAllAnchors(I).y >= ymaxn Then ymaxn = anchAllAnchors(I).y
-                        If anchAllAnchors(I).x < xminp Then xminp = anchAllAnchors(I).x
-                        If anchAllAnchors(I).y < xminn Then xminn = anchAllAnchors(I).y
+                        Nloadedx = Nloadedx + 1
+                        xsum = xsum + anchAllAnchors(I).x
+                        ysum = ysum + anchAllAnchors(I).y
+                        If anchAllAnchors(I).x >= xmax Then xmax = anchAllAnchors(I).x
+                        If anchAllAnchors(I).y >= ymax Then ymax = anchAllAnchors(I).y
+                        If anchAllAnchors(I).x < xmin Then xmin = anchAllAnchors(I).x
+                        If anchAllAnchors(I).y < ymin Then ymin = anchAllAnchors(I).y
                     End If
                 Next I
 
                 ' One edge distance per side, measured from the outermost loaded anchor. Half of
                 ' PLY or PLX appears in each term, so anchor coordinates are measured from the
-                ' centre of that extent. Despite the names, ymaxn holds the largest y and xminn
-                ' the smallest y, while ymaxp and xminp hold the largest and smallest x.
-                arrayct(0) = PLY / 2 + PLCTOP - ymaxn
-                arrayct(1) = PLY / 2 + PLCBOTTOM + xminn
-                arrayct(2) = PLX / 2 + PLCRIGHT - ymaxp
-                arrayct(3) = PLX / 2 + PLCLEFT + xminp
+                ' centre of that extent. ymax holds the largest y and ymin
+                ' the smallest y, while xmax and xmin hold the largest and smallest x.
+                arrayct(0) = PLY / 2 + PLCTOP - ymax
+                arrayct(1) = PLY / 2 + PLCBOTTOM + ymin
+                arrayct(2) = PLX / 2 + PLCRIGHT - xmax
+                arrayct(3) = PLX / 2 + PLCLEFT + xmin
                 ' arrayct has five slots (upper bound 4) but only four are written, so the sort
                 ' also places the fifth value. When that slot is zero and all four distances are
                 ' positive, index 1 holds the smallest distance and indexes 3 and 4 hold the two
@@ -156,14 +156,14 @@ Public Module Pry
                 ca1xneg = arrayct(1)
 
                 ' The reduced depth is tested first against the largest distance divided by 1.5,
-                ' then against the second largest. It never falls below smallx / 3, and when both
+                ' then against the second largest. It never falls below smax / 3, and when both
                 ' tests fail the full H is used. Example: with H = 10 and a largest distance of
-                ' 12, 12 / 1.5 = 8 < 10. With SX = 6 and SY = 9, smallx = 9 and the floor is 3, so
+                ' 12, 12 / 1.5 = 8 < 10. With SX = 6 and SY = 9, smax = 9 and the floor is 3, so
                 ' ha2effx = 8.
                 If arrayct(4) / 1.5 < H Then
-                    ha2effx = Math.Max(arrayct(4) / 1.5, smallx / 3)
+                    ha2effx = Math.Max(arrayct(4) / 1.5, smax / 3)
                 ElseIf arrayct(3) / 1.5 < H Then
-                    ha2effx = Math.Max(arrayct(3) / 1.5, smallx / 3)
+                    ha2effx = Math.Max(arrayct(3) / 1.5, smax / 3)
                 Else
                     ha2effx = H
                 End If
@@ -182,14 +182,14 @@ Public Module Pry
                 CYTOPbx = anchAllAnchors(anchAllAnchors.Count - 1).y + Math.Min(CDMIN, CYTOP)
 
                 'x-direction projected area of the group
-                x1 = Math.Max(TEMPbgx2 - TEMPbgx1, TEMPbgy2 - TEMPbgy1) / ESX + 1
-                ' x1 is the number of cells along the longer side of the box plus one, converted
-                ' to Integer with rounding. Dim takes upper bounds, so each side gets x1 + 1
-                ' slots, enough for the zero-based indexes x2 - 1 and Assistvar - 1. Example: a 30
+                gridsize = Math.Max(TEMPbgx2 - TEMPbgx1, TEMPbgy2 - TEMPbgy1) / ESX + 1
+                ' gridsize is the number of cells along the longer side of the box plus one, converted
+                ' to Integer with rounding. Dim takes upper bounds, so each side gets gridsize + 1
+                ' slots, enough for the zero-based indexes gridcol - 1 and gridrow - 1. Example: a 30
                 ' in. side gives 30 / 0.1 + 1 = 301, so the array is 302 × 302 × 2 Integers. Only
                 ' layer 0 of the last dimension is used. The Dim runs again on each pass, so the
                 ' grid starts all zero every time.
-                Dim Projarea(x1, x1, 1) As Integer
+                Dim Projarea(gridsize, gridsize, 1) As Integer
                 areatempx = 0
                 ' Each loaded anchor marks the cells whose centres fall inside its square of
                 ' half-side 1.5 * ha2effx. The Projarea flag lets a cell count only once, so the
@@ -197,57 +197,57 @@ Public Module Pry
                 ' the union of all squares, clipped to the box.
                 For I = 1 To anchAllAnchors.Count - 1
                     If anchAllAnchors(I).V_x > 0 Then
-                        x2 = 1
-                        Assistvar = 1
+                        gridcol = 1
+                        gridrow = 1
                         ' The loop stops half a cell short of the far bound, so rounding that
                         ' builds up in the Single step cannot add a column or row beyond the box.
-                        ' x2 and Assistvar are one-based column and row counters. They are reset
+                        ' gridcol and gridrow are one-based column and row counters. They are reset
                         ' for each anchor so that all anchors address the same grid.
                         For xg = TEMPbgx1 To TEMPbgx2 - ESX / 2 Step ESX
                             For yg = TEMPbgy1 To TEMPbgy2 - ESY / 2 Step ESY
-                                If Projarea(x2 - 1, Assistvar - 1, 0) <> 1 Then
+                                If Projarea(gridcol - 1, gridrow - 1, 0) <> 1 Then
                                     ' In a single-line If, every colon-separated statement after
                                     ' the inner Then belongs to it. So the area is added and the
                                     ' cell flagged only when both the x test and the y test pass.
                                     ' Each range is half-open, open at the low side and closed at
                                     ' the high side, so a cell centre exactly on a square's border
                                     ' counts only on the high side.
-                                    If xg + ESX / 2 <= anchAllAnchors(I).x + 1.5 * ha2effx And xg + ESX / 2 > anchAllAnchors(I).x - 1.5 * ha2effx Then If yg + ESY / 2 <= anchAllAnchors(I).y + 1.5 * ha2effx And yg + ESY / 2 > anchAllAnchors(I).y - 1.5 * ha2effx Then areatempx = areatempx + ESX * ESY : Projarea(x2 - 1, Assistvar - 1, 0) = 1
+                                    If xg + ESX / 2 <= anchAllAnchors(I).x + 1.5 * ha2effx And xg + ESX / 2 > anchAllAnchors(I).x - 1.5 * ha2effx Then If yg + ESY / 2 <= anchAllAnchors(I).y + 1.5 * ha2effx And yg + ESY / 2 > anchAllAnchors(I).y - 1.5 * ha2effx Then areatempx = areatempx + ESX * ESY : Projarea(gridcol - 1, gridrow - 1, 0) = 1
                                 End If
-                                Assistvar = Assistvar + 1
+                                gridrow = gridrow + 1
                             Next yg
-                            Assistvar = 1
-                            x2 = x2 + 1
+                            gridrow = 1
+                            gridcol = gridcol + 1
                         Next xg
                     End If
                 Next I
                 ' The same union-of-squares count as above, with half-side CDMIN; it feeds only
                 ' Nagx.
                 If indexb = 4 Then
-                    x1 = Math.Max(CXRIGHTbx - CXLEFTbx, CYTOPbx - CYBOTTOMbx) / ESX + 1
-                    Dim PRARX(x1, x1, 1) As Integer
+                    gridsize = Math.Max(CXRIGHTbx - CXLEFTbx, CYTOPbx - CYBOTTOMbx) / ESX + 1
+                    Dim PRARX(gridsize, gridsize, 1) As Integer
                     areatemp2x = 0
                     For I = 1 To anchAllAnchors.Count - 1
                         If anchAllAnchors(I).V_x > 0 Then
-                            x2 = 1
-                            Assistvar = 1
+                            gridcol = 1
+                            gridrow = 1
                             For xg = CXLEFTbx To CXRIGHTbx - ESX / 2 Step ESX
                                 For yg = CYBOTTOMbx To CYTOPbx - ESY / 2 Step ESY
-                                    If PRARX(x2 - 1, Assistvar - 1, 0) <> 1 Then
-                                        If xg + ESX / 2 <= anchAllAnchors(I).x + CDMIN And xg + ESX / 2 > anchAllAnchors(I).x - CDMIN Then If yg + ESY / 2 <= anchAllAnchors(I).y + CDMIN And yg + ESY / 2 > anchAllAnchors(I).y - CDMIN Then areatemp2x = areatemp2x + ESX * ESY : PRARX(x2 - 1, Assistvar - 1, 0) = 1
+                                    If PRARX(gridcol - 1, gridrow - 1, 0) <> 1 Then
+                                        If xg + ESX / 2 <= anchAllAnchors(I).x + CDMIN And xg + ESX / 2 > anchAllAnchors(I).x - CDMIN Then If yg + ESY / 2 <= anchAllAnchors(I).y + CDMIN And yg + ESY / 2 > anchAllAnchors(I).y - CDMIN Then areatemp2x = areatemp2x + ESX * ESY : PRARX(gridcol - 1, gridrow - 1, 0) = 1
                                     End If
-                                    Assistvar = Assistvar + 1
+                                    gridrow = gridrow + 1
                                 Next yg
-                                Assistvar = 1 : x2 = x2 + 1
+                                gridrow = 1 : gridcol = gridcol + 1
                             Next xg
                         End If
                     Next I
                 End If
                 ' Mean y of the loaded anchors, used as the lever-arm origin for the X
-                ' eccentricity. If no anchor has positive V_x, Nup and xcbase are both zero and
+                ' eccentricity. If no anchor has positive V_x, Nloadedx and ysum are both zero and
                 ' the Single division gives NaN rather than raising an error. In that case the
                 ' eccentricity loop adds nothing, so ycent is never read.
-                ycent = xcbase / Nup
+                ycent = ysum / Nloadedx
             End If
 
             If axy = 2 Then
@@ -256,29 +256,29 @@ Public Module Pry
                 For I = 1 To anchAllAnchors.Count - 1
                     anchAllAnchors(I).V_y = VsignY * anchAllAnchors(I).V_y 'Change direction of V so that it is always (+)
                     If anchAllAnchors(I).V_y > 0 Then
-                        Nneg = Nneg + 1
-                        ybase = ybase + anchAllAnchors(I).x
-                        xcbase = xcbase + anchAllAnchors(I).y
-                        If anchAllAnchors(I).x >= ymaxp Then ymaxp = anchAllAnchors(I).x
-                        If anchAllAnchors(I).y >= ymaxn Then ymaxn = anchAllAnchors(I).y
-                        If anchAllAnchors(I).x < xminp Then xminp = anchAllAnchors(I).x
-                        If anchAllAnchors(I).y < xminn Then xminn = anchAllAnchors(I).y
+                        Nloadedy = Nloadedy + 1
+                        xsum = xsum + anchAllAnchors(I).x
+                        ysum = ysum + anchAllAnchors(I).y
+                        If anchAllAnchors(I).x >= xmax Then xmax = anchAllAnchors(I).x
+                        If anchAllAnchors(I).y >= ymax Then ymax = anchAllAnchors(I).y
+                        If anchAllAnchors(I).x < xmin Then xmin = anchAllAnchors(I).x
+                        If anchAllAnchors(I).y < ymin Then ymin = anchAllAnchors(I).y
                     End If
                 Next I
 
-                arrayct(0) = PLY / 2 + PLCTOP - ymaxn
-                arrayct(1) = PLY / 2 + PLCBOTTOM + xminn
-                arrayct(2) = PLX / 2 + PLCRIGHT - ymaxp
-                arrayct(3) = PLX / 2 + PLCLEFT + xminp
+                arrayct(0) = PLY / 2 + PLCTOP - ymax
+                arrayct(1) = PLY / 2 + PLCBOTTOM + ymin
+                arrayct(2) = PLX / 2 + PLCRIGHT - xmax
+                arrayct(3) = PLX / 2 + PLCLEFT + xmin
                 ' The X pass's sort may have left its largest distance in the fifth slot.
                 arrayct(4) = 0
                 Array.Sort(arrayct)
                 ca1yneg = arrayct(1)
 
                 If arrayct(4) / 1.5 < H Then
-                    ha2effy = Math.Max(arrayct(4) / 1.5, smallx / 3)
+                    ha2effy = Math.Max(arrayct(4) / 1.5, smax / 3)
                 ElseIf arrayct(3) / 1.5 < H Then
-                    ha2effy = Math.Max(arrayct(3) / 1.5, smallx / 3)
+                    ha2effy = Math.Max(arrayct(3) / 1.5, smax / 3)
                 Else
                     ha2effy = H
                 End If
@@ -294,48 +294,48 @@ Public Module Pry
                 CYTOPbx = anchAllAnchors(anchAllAnchors.Count - 1).y + Math.Min(CDMIN, CYTOP)
 
                 'y-direction projected area of the group
-                x1 = Math.Max(TEMPbgx2 - TEMPbgx1, TEMPbgy2 - TEMPbgy1) / ESX + 1
-                Dim Projareay(x1, x1, 1) As Integer
+                gridsize = Math.Max(TEMPbgx2 - TEMPbgx1, TEMPbgy2 - TEMPbgy1) / ESX + 1
+                Dim Projareay(gridsize, gridsize, 1) As Integer
                 areatempy = 0
                 For I = 1 To anchAllAnchors.Count - 1
                     If anchAllAnchors(I).V_y > 0 Then
-                        x2 = 1
-                        Assistvar = 1
+                        gridcol = 1
+                        gridrow = 1
                         For xg = TEMPbgx1 To TEMPbgx2 - ESX / 2 Step ESX
                             For yg = TEMPbgy1 To TEMPbgy2 - ESY / 2 Step ESY
-                                If Projareay(x2 - 1, Assistvar - 1, 0) <> 1 Then
-                                    If xg + ESX / 2 <= anchAllAnchors(I).x + 1.5 * ha2effy And xg + ESX / 2 > anchAllAnchors(I).x - 1.5 * ha2effy Then If yg + ESY / 2 <= anchAllAnchors(I).y + 1.5 * ha2effy And yg + ESY / 2 > anchAllAnchors(I).y - 1.5 * ha2effy Then areatempy = areatempy + ESX * ESY : Projareay(x2 - 1, Assistvar - 1, 0) = 1
+                                If Projareay(gridcol - 1, gridrow - 1, 0) <> 1 Then
+                                    If xg + ESX / 2 <= anchAllAnchors(I).x + 1.5 * ha2effy And xg + ESX / 2 > anchAllAnchors(I).x - 1.5 * ha2effy Then If yg + ESY / 2 <= anchAllAnchors(I).y + 1.5 * ha2effy And yg + ESY / 2 > anchAllAnchors(I).y - 1.5 * ha2effy Then areatempy = areatempy + ESX * ESY : Projareay(gridcol - 1, gridrow - 1, 0) = 1
                                 End If
-                                Assistvar = Assistvar + 1
+                                gridrow = gridrow + 1
                             Next yg
-                            Assistvar = 1
-                            x2 = x2 + 1
+                            gridrow = 1
+                            gridcol = gridcol + 1
                         Next xg
                     End If
                 Next I
                 If indexb = 4 Then
-                    x1 = Math.Max(CXRIGHTbx - CXLEFTbx, CYTOPbx - CYBOTTOMbx) / ESX + 1
-                    Dim PRARY(x1, x1, 1) As Integer
+                    gridsize = Math.Max(CXRIGHTbx - CXLEFTbx, CYTOPbx - CYBOTTOMbx) / ESX + 1
+                    Dim PRARY(gridsize, gridsize, 1) As Integer
                     areatemp2y = 0
                     For I = 1 To anchAllAnchors.Count - 1
                         If anchAllAnchors(I).V_y > 0 Then
-                            x2 = 1
-                            Assistvar = 1
+                            gridcol = 1
+                            gridrow = 1
                             For xg = CXLEFTbx To CXRIGHTbx - ESX / 2 Step ESX
                                 For yg = CYBOTTOMbx To CYTOPbx - ESY / 2 Step ESY
-                                    If PRARY(x2 - 1, Assistvar - 1, 0) <> 1 Then
-                                        If xg + ESX / 2 <= anchAllAnchors(I).x + CDMIN And xg + ESX / 2 > anchAllAnchors(I).x - CDMIN Then If yg + ESY / 2 <= anchAllAnchors(I).y + CDMIN And yg + ESY / 2 > anchAllAnchors(I).y - CDMIN Then areatemp2y = areatemp2y + ESX * ESY : PRARY(x2 - 1, Assistvar - 1, 0) = 1
+                                    If PRARY(gridcol - 1, gridrow - 1, 0) <> 1 Then
+                                        If xg + ESX / 2 <= anchAllAnchors(I).x + CDMIN And xg + ESX / 2 > anchAllAnchors(I).x - CDMIN Then If yg + ESY / 2 <= anchAllAnchors(I).y + CDMIN And yg + ESY / 2 > anchAllAnchors(I).y - CDMIN Then areatemp2y = areatemp2y + ESX * ESY : PRARY(gridcol - 1, gridrow - 1, 0) = 1
                                     End If
-                                    Assistvar = Assistvar + 1
+                                    gridrow = gridrow + 1
                                 Next yg
-                                Assistvar = 1 : x2 = x2 + 1
+                                gridrow = 1 : gridcol = gridcol + 1
                             Next xg
                         End If
                     Next I
                 End If
                 ' Mean x of the anchors loaded in Y. With no such anchor it is NaN, but the
                 ' eccentricity loop then never reads it.
-                xcent = ybase / Nneg
+                xcent = xsum / Nloadedy
             End If
 
             'Eccentricity of the shear load
@@ -364,23 +364,23 @@ Public Module Pry
                 ' Example: kc = 24, lamba = 1, Fc = 4000 and ha2effx = 8 give 24 × 63.25 × 22.63 /
                 ' 1000 = 34.35.
                 If (AnchorProperties.AnchorType_Combo.Text = "Headed Stud" Or AnchorProperties.AnchorType_Combo.Text = "Headed Bolt") And (ha2effx >= 11 And ha2effx <= 25) Then
-                    ncpgx = (16 * lamba * Fc ^ 0.5 * ha2effx ^ 1.67) / 1000
+                    Nbx = (16 * lamba * Fc ^ 0.5 * ha2effx ^ 1.67) / 1000
                 Else
-                    ncpgx = (kc * lamba * Fc ^ 0.5 * ha2effx ^ 1.5) / 1000
+                    Nbx = (kc * lamba * Fc ^ 0.5 * ha2effx ^ 1.5) / 1000
                 End If
             Else
                 If (AnchorProperties.AnchorType_Combo.Text = "Headed Stud" Or AnchorProperties.AnchorType_Combo.Text = "Headed Bolt") And (ha2effy >= 11 And ha2effy <= 25) Then
-                    ncpgy = (16 * lamba * Fc ^ 0.5 * ha2effy ^ 1.67) / 1000
+                    Nby = (16 * lamba * Fc ^ 0.5 * ha2effy ^ 1.67) / 1000
                 Else
-                    ncpgy = (kc * lamba * Fc ^ 0.5 * ha2effy ^ 1.5) / 1000
+                    Nby = (kc * lamba * Fc ^ 0.5 * ha2effy ^ 1.5) / 1000
                 End If
             End If
 
-            ' Area of one anchor's full square, (3 * ha2effx)². So areatempx / ca1cx is 1 for a
+            ' Area of one anchor's full square, (3 * ha2effx)². So areatempx / ANcox is 1 for a
             ' single anchor clear of every edge. Example: ha2effx = 8 gives 9 × 64 = 576, which
             ' matches a 24 × 24 square.
-            If axy = 1 Then ca1cx = 9 * ha2effx ^ 2
-            If axy = 2 Then ca1cy = 9 * ha2effy ^ 2
+            If axy = 1 Then ANcox = 9 * ha2effx ^ 2
+            If axy = 2 Then ANcoy = 9 * ha2effy ^ 2
 
             ' Only the text "No" selects tuncr; any other crack option keeps tcr.
             tao = tcr 'critical bond stress
@@ -388,23 +388,23 @@ Public Module Pry
             ' The bond term uses the full H, not the reduced ha2effx or ha2effy. It does not
             ' depend on direction and serves both passes. Example: lambabond = 1, tao = 1000, D =
             ' 0.5 and H = 6 give 1000 × 3.14159 × 0.5 × 6 / 1000 = 9.42.
-            Vbgx = (lambabond * tao * 3.14159 * D * H) / 1000
+            Nba = (lambabond * tao * 3.14159 * D * H) / 1000
             ' Area of one anchor's full bond square, (2 * CDMIN)², which divides areatemp2x and
             ' areatemp2y. Example: CDMIN = 5 gives 100.
-            cac2 = 4 * CDMIN ^ 2
+            ANao = 4 * CDMIN ^ 2
 
             ' These factors start at 1 on each pass and keep that value unless the conditions
             ' below change them. edNax and edNay are not reset here. They are read only when
             ' indexb = 4, and in that case they are assigned below before use.
             If axy = 1 Then
-                ec1cx = 1
+                ecNx = 1
                 ecNax = 1
-                ca1cxPRIME = 1
+                cpNx = 1
                 cpNax = 1
             Else
-                ec1cy = 1
+                ecNy = 1
                 ecNay = 1
-                ca1cyPRIME = 1
+                cpNy = 1
                 cpNay = 1
             End If
 
@@ -412,10 +412,10 @@ Public Module Pry
                 ' Abs makes the sign of the offset irrelevant. Example: eVx = 1.5 and ha2effx = 8
                 ' give 1 / (1 + 3 / 24) = 0.889. With CDMIN = 5, the bond factor is 1 / (1 + 1.5 /
                 ' 5) = 0.769.
-                ec1cx = Math.Min(1 / (1 + 2 * Math.Abs(eVx) / (3 * ha2effx)), 1.0)
+                ecNx = Math.Min(1 / (1 + 2 * Math.Abs(eVx) / (3 * ha2effx)), 1.0)
                 If indexb = 4 Then ecNax = Math.Min(1 / (1 + Math.Abs(eVx) / CDMIN), 1.0)
             Else
-                ec1cy = Math.Min(1 / (1 + 2 * Math.Abs(eVy) / (3 * ha2effy)), 1.0)
+                ecNy = Math.Min(1 / (1 + 2 * Math.Abs(eVy) / (3 * ha2effy)), 1.0)
                 If indexb = 4 Then ecNay = Math.Min(1 / (1 + Math.Abs(eVy) / CDMIN), 1.0)
             End If
 
@@ -423,10 +423,10 @@ Public Module Pry
                 ' The edge factor reaches its cap of 1 once ca1xneg is at least 1.5 * ha2effx, or
                 ' at least CDMIN for the bond term. Example: ca1xneg = 4 and ha2effx = 8 give 0.7
                 ' + 0.3 × 4 / 12 = 0.8.
-                ed2cx = Math.Min(0.7 + 0.3 * (ca1xneg / (1.5 * ha2effx)), 1)
+                edNx = Math.Min(0.7 + 0.3 * (ca1xneg / (1.5 * ha2effx)), 1)
                 If indexb = 4 Then edNax = Math.Min(0.7 + 0.3 * (ca1xneg / CDMIN), 1)
             Else
-                ed2cy = Math.Min(0.7 + 0.3 * (ca1yneg / (1.5 * ha2effy)), 1)
+                edNy = Math.Min(0.7 + 0.3 * (ca1yneg / (1.5 * ha2effy)), 1)
                 If indexb = 4 Then edNay = Math.Min(0.7 + 0.3 * (ca1yneg / CDMIN), 1)
             End If
 
@@ -449,34 +449,34 @@ Public Module Pry
                     If axy = 1 Then
                         ' In this single-line If, both assignments after Then run only when
                         ' ca1xneg reaches cac.
-                        If ca1xneg >= cac Then ca1cxPRIME = 1 : cpNax = 1
+                        If ca1xneg >= cac Then cpNx = 1 : cpNax = 1
                         If ca1xneg < cac Then
-                            ca1cxPRIME = Math.Max(ca1xneg, 1.5 * ha2effx) / cac
+                            cpNx = Math.Max(ca1xneg, 1.5 * ha2effx) / cac
                             If indexb = 4 Then cpNax = Math.Max(ca1xneg, CDMIN) / cac
                         End If
                     Else
-                        If ca1yneg >= cac Then ca1cyPRIME = 1 : cpNay = 1
+                        If ca1yneg >= cac Then cpNy = 1 : cpNay = 1
                         If ca1yneg < cac Then
-                            ca1cyPRIME = Math.Max(ca1yneg, 1.5 * ha2effy) / cac
+                            cpNy = Math.Max(ca1yneg, 1.5 * ha2effy) / cac
                             If indexb = 4 Then cpNay = Math.Max(ca1yneg, CDMIN) / cac
                         End If
                     End If
                 End If
-            Else : ca1cxPRIME = 1 : ca1cyPRIME = 1
+            Else : cpNx = 1 : cpNy = 1
             End If
 
             'Concrete breakout strength and bond strength used for pryout
             If axy = 1 Then
                 ' Example with the figures above and a splitting factor of 1: (576 / 576) × 0.8 ×
                 ' 0.889 × 1 × 1 × 34.35 = 24.4.
-                Vcpgx = areatempx / ca1cx * ed2cx * ec1cx * CHIcn * ca1cxPRIME * ncpgx
+                Vcpgx = areatempx / ANcox * edNx * ecNx * CHIcn * cpNx * Nbx
                 ' Worked through with the bond figures above: (100 / 100) × 1 × 1 × 1 × 9.42 =
                 ' 9.42.
-                If indexb = 4 Then Nagx = areatemp2x / cac2 * edNax * ecNax * cpNax * Vbgx
+                If indexb = 4 Then Nagx = areatemp2x / ANao * edNax * ecNax * cpNax * Nba
             End If
             If axy = 2 Then
-                Vcpgy = areatempy / ca1cy * ed2cy * ec1cy * CHIcn * ca1cyPRIME * ncpgy
-                If indexb = 4 Then Nagy = areatemp2y / cac2 * edNay * ecNay * cpNay * Vbgx
+                Vcpgy = areatempy / ANcoy * edNy * ecNy * CHIcn * cpNy * Nby
+                If indexb = 4 Then Nagy = areatemp2y / ANao * edNay * ecNay * cpNay * Nba
             End If
 
             ' These three editions overwrite PHIseis with 1.0 before it scales the strength. The
@@ -738,9 +738,9 @@ Public Module Pry
                             Call Output.NewLine(doc, page, gfx, 1)
                         End If
                         Call Output.shift_x(115)
-                        Call Output.reg(doc, page, gfx, "= (" & Format(areatempx, "############0.00") & "/" & Format(ca1cx, "############0.00") & ")×")
-                        If N > 1 Then Call Output.reg(doc, page, gfx, Format(ec1cx, "0.00") & "×")
-                        Call Output.reg(doc, page, gfx, Format(ed2cx, "0.00") & "×" & Format(CHIcn, "0.00") & "×" & Format(ca1cxPRIME, "0.00") & "×" & Format(ncpgx, "############0.00"))
+                        Call Output.reg(doc, page, gfx, "= (" & Format(areatempx, "############0.00") & "/" & Format(ANcox, "############0.00") & ")×")
+                        If N > 1 Then Call Output.reg(doc, page, gfx, Format(ecNx, "0.00") & "×")
+                        Call Output.reg(doc, page, gfx, Format(edNx, "0.00") & "×" & Format(CHIcn, "0.00") & "×" & Format(cpNx, "0.00") & "×" & Format(Nbx, "############0.00"))
                         Call Output.NewLine(doc, page, gfx, 1)
                         Call Output.shift_x(115)
                         Call Output.reg(doc, page, gfx, "= " & Format(Vcpgx, "############0.00") & " kips")
@@ -827,9 +827,9 @@ Public Module Pry
                         Call Output.NewLine(doc, page, gfx, 1)
                     End If
                     Call Output.shift_x(115)
-                    Call Output.reg(doc, page, gfx, "= (" & Format(areatemp2x, "############0.00") & "/" & Format(cac2, "############0.00") & ")×")
+                    Call Output.reg(doc, page, gfx, "= (" & Format(areatemp2x, "############0.00") & "/" & Format(ANao, "############0.00") & ")×")
                     If N > 1 Then Call Output.reg(doc, page, gfx, Format(ecNax, "0.00") & "×")
-                    Call Output.reg(doc, page, gfx, Format(edNax, "0.00") & "×" & Format(cpNax, "0.00") & "×" & Format(Vbgx, "############0.00"))
+                    Call Output.reg(doc, page, gfx, Format(edNax, "0.00") & "×" & Format(cpNax, "0.00") & "×" & Format(Nba, "############0.00"))
                     Call Output.NewLine(doc, page, gfx, 1)
                     Call Output.shift_x(115)
                     Call Output.reg(doc, page, gfx, "= " & Format(Nagx, "############0.00") & " kips")
@@ -860,9 +860,9 @@ Public Module Pry
                             Call Output.NewLine(doc, page, gfx, 1)
                         End If
                         Call Output.shift_x(115)
-                        Call Output.reg(doc, page, gfx, "= (" & Format(areatempx, "############0.00") & "/" & Format(ca1cx, "############0.00") & ")×")
-                        If N > 1 Then Call Output.reg(doc, page, gfx, Format(ec1cx, "0.00") & "×")
-                        Call Output.reg(doc, page, gfx, Format(ed2cx, "0.00") & "×" & Format(CHIcn, "0.00") & "×" & Format(ca1cxPRIME, "0.00") & "×" & Format(ncpgx, "############0.00"))
+                        Call Output.reg(doc, page, gfx, "= (" & Format(areatempx, "############0.00") & "/" & Format(ANcox, "############0.00") & ")×")
+                        If N > 1 Then Call Output.reg(doc, page, gfx, Format(ecNx, "0.00") & "×")
+                        Call Output.reg(doc, page, gfx, Format(edNx, "0.00") & "×" & Format(CHIcn, "0.00") & "×" & Format(cpNx, "0.00") & "×" & Format(Nbx, "############0.00"))
                         Call Output.NewLine(doc, page, gfx, 1)
                         Call Output.shift_x(115)
                         Call Output.reg(doc, page, gfx, "= " & Format(Vcpgx, "############0.00") & " kips")
@@ -961,9 +961,9 @@ Public Module Pry
                             Call Output.NewLine(doc, page, gfx, 1)
                         End If
                         Call Output.shift_x(115)
-                        Call Output.reg(doc, page, gfx, "= (" & Format(areatempy, "############0.00") & "/" & Format(ca1cy, "############0.00") & ")×")
-                        If N > 1 Then Call Output.reg(doc, page, gfx, Format(ec1cy, "0.00") & "×")
-                        Call Output.reg(doc, page, gfx, Format(ed2cy, "0.00") & "×" & Format(CHIcn, "0.00") & "×" & Format(ca1cyPRIME, "0.00") & "×" & Format(ncpgy, "############0.00"))
+                        Call Output.reg(doc, page, gfx, "= (" & Format(areatempy, "############0.00") & "/" & Format(ANcoy, "############0.00") & ")×")
+                        If N > 1 Then Call Output.reg(doc, page, gfx, Format(ecNy, "0.00") & "×")
+                        Call Output.reg(doc, page, gfx, Format(edNy, "0.00") & "×" & Format(CHIcn, "0.00") & "×" & Format(cpNy, "0.00") & "×" & Format(Nby, "############0.00"))
                         Call Output.NewLine(doc, page, gfx, 1)
                         Call Output.shift_x(115)
                         Call Output.reg(doc, page, gfx, "= " & Format(Vcpgy, "############0.00") & " kips")
@@ -1049,9 +1049,9 @@ Public Module Pry
                         Call Output.NewLine(doc, page, gfx, 1)
                     End If
                     Call Output.shift_x(115)
-                    Call Output.reg(doc, page, gfx, "= (" & Format(areatemp2y, "############0.00") & "/" & Format(cac2, "############0.00") & ")×")
+                    Call Output.reg(doc, page, gfx, "= (" & Format(areatemp2y, "############0.00") & "/" & Format(ANao, "############0.00") & ")×")
                     If N > 1 Then Call Output.reg(doc, page, gfx, Format(ecNay, "0.00") & "×")
-                    Call Output.reg(doc, page, gfx, Format(edNay, "0.00") & "×" & Format(cpNay, "0.00") & "×" & Format(Vbgx, "############0.00"))
+                    Call Output.reg(doc, page, gfx, Format(edNay, "0.00") & "×" & Format(cpNay, "0.00") & "×" & Format(Nba, "############0.00"))
                     Call Output.NewLine(doc, page, gfx, 1)
                     Call Output.shift_x(115)
                     Call Output.reg(doc, page, gfx, "= " & Format(Nagy, "############0.00") & " kips")
@@ -1082,9 +1082,9 @@ Public Module Pry
                             Call Output.NewLine(doc, page, gfx, 1)
                         End If
                         Call Output.shift_x(115)
-                        Call Output.reg(doc, page, gfx, "= (" & Format(areatempy, "############0.00") & "/" & Format(ca1cy, "############0.00") & ")×")
-                        If N > 1 Then Call Output.reg(doc, page, gfx, Format(ec1cy, "0.00") & "×")
-                        Call Output.reg(doc, page, gfx, Format(ed2cy, "0.00") & "×" & Format(CHIcn, "0.00") & "×" & Format(ca1cyPRIME, "0.00") & "×" & Format(ncpgy, "############0.00"))
+                        Call Output.reg(doc, page, gfx, "= (" & Format(areatempy, "############0.00") & "/" & Format(ANcoy, "############0.00") & ")×")
+                        If N > 1 Then Call Output.reg(doc, page, gfx, Format(ecNy, "0.00") & "×")
+                        Call Output.reg(doc, page, gfx, Format(edNy, "0.00") & "×" & Format(CHIcn, "0.00") & "×" & Format(cpNy, "0.00") & "×" & Format(Nby, "############0.00"))
                         Call Output.NewLine(doc, page, gfx, 1)
                         Call Output.shift_x(115)
                         Call Output.reg(doc, page, gfx, "= " & Format(Vcpgy, "############0.00") & " kips")
