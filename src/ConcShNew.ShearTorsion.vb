@@ -53,8 +53,8 @@ Partial Public Module ConcShNew
         ' Slot 0 stays unused and anchors occupy 1 to i1_max, which is why every loop runs to
         ' Count - 1.
         ReDim anchshearBO(i1_max)
-        Dim Vx_sum As Single
-        Dim Vy_sum As Single
+        Dim x_sum As Single
+        Dim y_sum As Single
         Dim IND As Integer
         Dim Tu_avail As Single
         Dim Xcg_1, Ycg_1, sum_xa, Xcg_n_max, Xcg_n_min, Ycg_n_max, Ycg_n_min As Single
@@ -86,19 +86,19 @@ Partial Public Module ConcShNew
                 Next
             Next
         End If
-        Vx_sum = 0.0
-        Vy_sum = 0.0
+        x_sum = 0.0
+        y_sum = 0.0
         N_start = 0
-        ' Each anchor first takes an equal share of the direct shear. Vx_sum and Vy_sum sum
+        ' Each anchor first takes an equal share of the direct shear. x_sum and y_sum sum
         ' coordinates here, not loads, to find the group centroid.
         For IND = 1 To anchshearBO.Count - 1
             anchshearBO(IND).V_x = VX / (anchshearBO.Count - 1)
             anchshearBO(IND).V_y = VY / (anchshearBO.Count - 1)
-            Vx_sum = Vx_sum + anchshearBO(IND).x
-            Vy_sum = Vy_sum + anchshearBO(IND).y
+            x_sum = x_sum + anchshearBO(IND).x
+            y_sum = y_sum + anchshearBO(IND).y
         Next
-        Xcg_1 = Vx_sum / (anchshearBO.Count - 1)
-        Ycg_1 = Vy_sum / (anchshearBO.Count - 1)
+        Xcg_1 = x_sum / (anchshearBO.Count - 1)
+        Ycg_1 = y_sum / (anchshearBO.Count - 1)
         ' Moment of the shear about the group centroid, counterclockwise positive. VX acting at
         ' height eccnytemp adds -VX*(eccnytemp - Ycg_1), and VY acting at eccnxtemp adds
         ' +VY*(eccnxtemp - Xcg_1). Only the shear in the checked direction enters.
@@ -124,8 +124,8 @@ Partial Public Module ConcShNew
         Xcg_n_min = 1000
         Ycg_n_max = -1000
         Ycg_n_min = 1000
-        Vx_sum = 0.0
-        Vy_sum = 0.0
+        x_sum = 0.0
+        y_sum = 0.0
         Vx_max_temp = 0.0
         Vy_max_temp = 0.0
         For IND = 1 To anchshearBO.Count - 1
@@ -156,8 +156,8 @@ Partial Public Module ConcShNew
                 If (anchshearBO(IND).V_x >= 0) Then
                     V_applied = V_applied + anchshearBO(IND).V_x
                     N_start = N_start + 1
-                    Vx_sum = Vx_sum + anchshearBO(IND).x
-                    Vy_sum = Vy_sum + anchshearBO(IND).y
+                    x_sum = x_sum + anchshearBO(IND).x
+                    y_sum = y_sum + anchshearBO(IND).y
                     If (anchshearBO(IND).x >= Xcg_n_max) Then Xcg_n_max = anchshearBO(IND).x
                     If (anchshearBO(IND).x < Xcg_n_min) Then Xcg_n_min = anchshearBO(IND).x
                     If (anchshearBO(IND).y >= Ycg_n_max) Then Ycg_n_max = anchshearBO(IND).y
@@ -171,8 +171,8 @@ Partial Public Module ConcShNew
                 If (anchshearBO(IND).V_x < 0) Then
                     V_applied = V_applied + anchshearBO(IND).V_x
                     N_start = N_start + 1
-                    Vx_sum = Vx_sum + anchshearBO(IND).x
-                    Vy_sum = Vy_sum + anchshearBO(IND).y
+                    x_sum = x_sum + anchshearBO(IND).x
+                    y_sum = y_sum + anchshearBO(IND).y
                     If (anchshearBO(IND).x >= Xcg_n_max) Then Xcg_n_max = anchshearBO(IND).x
                     If (anchshearBO(IND).x < Xcg_n_min) Then Xcg_n_min = anchshearBO(IND).x
                     If (anchshearBO(IND).y >= Ycg_n_max) Then Ycg_n_max = anchshearBO(IND).y
@@ -184,8 +184,8 @@ Partial Public Module ConcShNew
                 If (anchshearBO(IND).V_y >= 0) Then
                     V_applied = V_applied + anchshearBO(IND).V_y
                     N_start = N_start + 1
-                    Vx_sum = Vx_sum + anchshearBO(IND).x
-                    Vy_sum = Vy_sum + anchshearBO(IND).y
+                    x_sum = x_sum + anchshearBO(IND).x
+                    y_sum = y_sum + anchshearBO(IND).y
                     If (anchshearBO(IND).x >= Xcg_n_max) Then Xcg_n_max = anchshearBO(IND).x
                     If (anchshearBO(IND).x < Xcg_n_min) Then Xcg_n_min = anchshearBO(IND).x
                     If (anchshearBO(IND).y >= Ycg_n_max) Then Ycg_n_max = anchshearBO(IND).y
@@ -197,8 +197,8 @@ Partial Public Module ConcShNew
                 If (anchshearBO(IND).V_y < 0) Then
                     V_applied = V_applied + anchshearBO(IND).V_y
                     N_start = N_start + 1
-                    Vx_sum = Vx_sum + anchshearBO(IND).x
-                    Vy_sum = Vy_sum + anchshearBO(IND).y
+                    x_sum = x_sum + anchshearBO(IND).x
+                    y_sum = y_sum + anchshearBO(IND).y
                     If (anchshearBO(IND).x >= Xcg_n_max) Then Xcg_n_max = anchshearBO(IND).x
                     If (anchshearBO(IND).x < Xcg_n_min) Then Xcg_n_min = anchshearBO(IND).x
                     If (anchshearBO(IND).y >= Ycg_n_max) Then Ycg_n_max = anchshearBO(IND).y
@@ -216,8 +216,8 @@ Partial Public Module ConcShNew
 
         ' The centroid is now that of the loaded set only, and sum_xa is reused as the moment of
         ' the loaded shear about it.
-        Xcg_1 = Vx_sum / N_start
-        Ycg_1 = Vy_sum / N_start
+        Xcg_1 = x_sum / N_start
+        Ycg_1 = y_sum / N_start
         sum_xa = 0.0
         V_line = 0.0
         V_line21 = 0.0
