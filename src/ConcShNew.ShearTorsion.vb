@@ -225,17 +225,17 @@ Partial Public Module ConcShNew
         NLine2 = 0
         NLine11 = 0
         NLine12 = 0
-        Dim Xc1_n_max, Xc1_n_min, Yc1_n_max, Yc1_n_min, Xc2_n_max, Xc2_n_min As Single
-        Xc1_n_max = -1000
-        Xc1_n_min = 1000
-        Yc1_n_max = -1000
-        Yc1_n_min = 1000
-        Xc2_n_max = -1000
-        Xc2_n_min = 1000
+        Dim front_max, front_min, side1_max, side1_min, side2_max, side2_min As Single
+        front_max = -1000
+        front_min = 1000
+        side1_max = -1000
+        side1_min = 1000
+        side2_max = -1000
+        side2_min = 1000
         ' The front line is the outermost loaded row in the load direction: the largest x for xpos
         ' and the smallest for xneg, and likewise for y. The side lines are the loaded rows at the
-        ' two extremes across it. For y directions the Xc1, Yc1 and Xc2 pairs hold the other
-        ' coordinate than their names show.
+        ' two extremes across it. The front, side1 and side2 pairs hold the extent of each line
+        ' along it.
         For IND = 1 To anchshearBO.Count - 1
             If (direction = "xpos") Then
                 If (anchshearBO(IND).V_x >= 0) Then
@@ -243,20 +243,20 @@ Partial Public Module ConcShNew
                     If (anchshearBO(IND).x = Xcg_n_max) Then
                         NLine2 = NLine2 + 1
                         V_line = V_line + anchshearBO(IND).V_x
-                        If (anchshearBO(IND).y >= Xc1_n_max) Then Xc1_n_max = anchshearBO(IND).y
-                        If (anchshearBO(IND).y < Xc1_n_min) Then Xc1_n_min = anchshearBO(IND).y
+                        If (anchshearBO(IND).y >= front_max) Then front_max = anchshearBO(IND).y
+                        If (anchshearBO(IND).y < front_min) Then front_min = anchshearBO(IND).y
                     End If
                     If (anchshearBO(IND).y = Ycg_n_max) Then
                         NLine11 = NLine11 + 1
                         V_line21 = V_line21 + anchshearBO(IND).V_x
-                        If (anchshearBO(IND).x >= Yc1_n_max) Then Yc1_n_max = anchshearBO(IND).x
-                        If (anchshearBO(IND).x < Yc1_n_min) Then Yc1_n_min = anchshearBO(IND).x
+                        If (anchshearBO(IND).x >= side1_max) Then side1_max = anchshearBO(IND).x
+                        If (anchshearBO(IND).x < side1_min) Then side1_min = anchshearBO(IND).x
                     End If
                     If (anchshearBO(IND).y = Ycg_n_min) Then
                         NLine12 = NLine12 + 1
                         V_line22 = V_line22 + anchshearBO(IND).V_x
-                        If (anchshearBO(IND).x >= Xc2_n_max) Then Xc2_n_max = anchshearBO(IND).x
-                        If (anchshearBO(IND).x < Xc2_n_min) Then Xc2_n_min = anchshearBO(IND).x
+                        If (anchshearBO(IND).x >= side2_max) Then side2_max = anchshearBO(IND).x
+                        If (anchshearBO(IND).x < side2_min) Then side2_min = anchshearBO(IND).x
                     End If
                 End If
             End If
@@ -266,20 +266,20 @@ Partial Public Module ConcShNew
                     If (anchshearBO(IND).x = Xcg_n_min) Then
                         NLine2 = NLine2 + 1
                         V_line = V_line + anchshearBO(IND).V_x
-                        If (anchshearBO(IND).y >= Xc1_n_max) Then Xc1_n_max = anchshearBO(IND).y
-                        If (anchshearBO(IND).y < Xc1_n_min) Then Xc1_n_min = anchshearBO(IND).y
+                        If (anchshearBO(IND).y >= front_max) Then front_max = anchshearBO(IND).y
+                        If (anchshearBO(IND).y < front_min) Then front_min = anchshearBO(IND).y
                     End If
                     If (anchshearBO(IND).y = Ycg_n_max) Then
                         NLine11 = NLine11 + 1
                         V_line21 = V_line21 + anchshearBO(IND).V_x
-                        If (anchshearBO(IND).x >= Yc1_n_max) Then Yc1_n_max = anchshearBO(IND).x
-                        If (anchshearBO(IND).x < Yc1_n_min) Then Yc1_n_min = anchshearBO(IND).x
+                        If (anchshearBO(IND).x >= side1_max) Then side1_max = anchshearBO(IND).x
+                        If (anchshearBO(IND).x < side1_min) Then side1_min = anchshearBO(IND).x
                     End If
                     If (anchshearBO(IND).y = Ycg_n_min) Then
                         NLine12 = NLine12 + 1
                         V_line22 = V_line22 + anchshearBO(IND).V_x
-                        If (anchshearBO(IND).x >= Xc2_n_max) Then Xc2_n_max = anchshearBO(IND).x
-                        If (anchshearBO(IND).x < Xc2_n_min) Then Xc2_n_min = anchshearBO(IND).x
+                        If (anchshearBO(IND).x >= side2_max) Then side2_max = anchshearBO(IND).x
+                        If (anchshearBO(IND).x < side2_min) Then side2_min = anchshearBO(IND).x
                     End If
                 End If
             End If
@@ -289,20 +289,20 @@ Partial Public Module ConcShNew
                     If (anchshearBO(IND).y = Ycg_n_max) Then
                         NLine2 = NLine2 + 1
                         V_line = V_line + anchshearBO(IND).V_y
-                        If (anchshearBO(IND).x >= Xc1_n_max) Then Xc1_n_max = anchshearBO(IND).x
-                        If (anchshearBO(IND).x < Xc1_n_min) Then Xc1_n_min = anchshearBO(IND).x
+                        If (anchshearBO(IND).x >= front_max) Then front_max = anchshearBO(IND).x
+                        If (anchshearBO(IND).x < front_min) Then front_min = anchshearBO(IND).x
                     End If
                     If (anchshearBO(IND).x = Xcg_n_max) Then
                         NLine11 = NLine11 + 1
                         V_line21 = V_line21 + anchshearBO(IND).V_y
-                        If (anchshearBO(IND).y >= Yc1_n_max) Then Yc1_n_max = anchshearBO(IND).y
-                        If (anchshearBO(IND).y < Yc1_n_min) Then Yc1_n_min = anchshearBO(IND).y
+                        If (anchshearBO(IND).y >= side1_max) Then side1_max = anchshearBO(IND).y
+                        If (anchshearBO(IND).y < side1_min) Then side1_min = anchshearBO(IND).y
                     End If
                     If (anchshearBO(IND).x = Xcg_n_min) Then
                         NLine12 = NLine12 + 1
                         V_line22 = V_line22 + anchshearBO(IND).V_y
-                        If (anchshearBO(IND).y >= Xc2_n_max) Then Xc2_n_max = anchshearBO(IND).y
-                        If (anchshearBO(IND).y < Xc2_n_min) Then Xc2_n_min = anchshearBO(IND).y
+                        If (anchshearBO(IND).y >= side2_max) Then side2_max = anchshearBO(IND).y
+                        If (anchshearBO(IND).y < side2_min) Then side2_min = anchshearBO(IND).y
                     End If
                 End If
             End If
@@ -312,20 +312,20 @@ Partial Public Module ConcShNew
                     If (anchshearBO(IND).y = Ycg_n_min) Then
                         NLine2 = NLine2 + 1
                         V_line = V_line + anchshearBO(IND).V_y
-                        If (anchshearBO(IND).x >= Xc1_n_max) Then Xc1_n_max = anchshearBO(IND).x
-                        If (anchshearBO(IND).x < Xc1_n_min) Then Xc1_n_min = anchshearBO(IND).x
+                        If (anchshearBO(IND).x >= front_max) Then front_max = anchshearBO(IND).x
+                        If (anchshearBO(IND).x < front_min) Then front_min = anchshearBO(IND).x
                     End If
                     If (anchshearBO(IND).x = Xcg_n_max) Then
                         NLine11 = NLine11 + 1
                         V_line21 = V_line21 + anchshearBO(IND).V_y
-                        If (anchshearBO(IND).y >= Yc1_n_max) Then Yc1_n_max = anchshearBO(IND).y
-                        If (anchshearBO(IND).y < Yc1_n_min) Then Yc1_n_min = anchshearBO(IND).y
+                        If (anchshearBO(IND).y >= side1_max) Then side1_max = anchshearBO(IND).y
+                        If (anchshearBO(IND).y < side1_min) Then side1_min = anchshearBO(IND).y
                     End If
                     If (anchshearBO(IND).x = Xcg_n_min) Then
                         NLine12 = NLine12 + 1
                         V_line22 = V_line22 + anchshearBO(IND).V_y
-                        If (anchshearBO(IND).y >= Xc2_n_max) Then Xc2_n_max = anchshearBO(IND).y
-                        If (anchshearBO(IND).y < Xc2_n_min) Then Xc2_n_min = anchshearBO(IND).y
+                        If (anchshearBO(IND).y >= side2_max) Then side2_max = anchshearBO(IND).y
+                        If (anchshearBO(IND).y < side2_min) Then side2_min = anchshearBO(IND).y
                     End If
                 End If
             End If
@@ -339,9 +339,9 @@ Partial Public Module ConcShNew
         S2 = 0.0 : S11 = 0.0 : S12 = 0.0
         ' Spacing is the line length over the number of gaps, and the test skips single-anchor
         ' lines, whose length is zero. Example: anchors from -6 to 6 with NLine2=4 give S2=4.
-        If (Xc1_n_max - Xc1_n_min <> 0.0) Then S2 = Math.Abs(Xc1_n_max - Xc1_n_min) / (NLine2 - 1)
-        If (Yc1_n_max - Yc1_n_min <> 0.0) Then S11 = Math.Abs(Yc1_n_max - Yc1_n_min) / (NLine11 - 1)
-        If (Xc2_n_max - Xc2_n_min <> 0.0) Then S12 = Math.Abs(Xc2_n_max - Xc2_n_min) / (NLine12 - 1)
+        If (front_max - front_min <> 0.0) Then S2 = Math.Abs(front_max - front_min) / (NLine2 - 1)
+        If (side1_max - side1_min <> 0.0) Then S11 = Math.Abs(side1_max - side1_min) / (NLine11 - 1)
+        If (side2_max - side2_min <> 0.0) Then S12 = Math.Abs(side2_max - side2_min) / (NLine12 - 1)
 
         If (direction = "xpos" Or direction = "xneg") Then
             If (direction = "xpos") Then
@@ -352,18 +352,18 @@ Partial Public Module ConcShNew
             Else
                 CA11 = VX_Applied / 2 + PLCLEFT + Xcg_n_min
             End If
-            CA21 = VY_Applied / 2 + PLCTOP - Xc1_n_max
-            CA22 = VY_Applied / 2 + PLCBOTTOM + Xc1_n_min
+            CA21 = VY_Applied / 2 + PLCTOP - front_max
+            CA22 = VY_Applied / 2 + PLCBOTTOM + front_min
             ' When both side-line spacings reach CA11, each side line gets its own edge distances.
             ' A side line with one anchor has spacing 0, so this test fails unless CA11 is 0 or
             ' less. In that case the shear is redistributed over the front line alone.
             If (Math.Min(S11, S12) >= CA11) Then
                 P1CA11 = VY_Applied / 2 + PLCTOP - Ycg_n_max
-                P1CA21 = VX_Applied / 2 + PLCRIGHT - Yc1_n_max
-                P1CA22 = VX_Applied / 2 + PLCLEFT + Yc1_n_min
+                P1CA21 = VX_Applied / 2 + PLCRIGHT - side1_max
+                P1CA22 = VX_Applied / 2 + PLCLEFT + side1_min
                 P2CA11 = VY_Applied / 2 + PLCBOTTOM + Ycg_n_min
-                P2CA21 = VX_Applied / 2 + PLCRIGHT - Xc2_n_max
-                P2CA22 = VX_Applied / 2 + PLCLEFT + Xc2_n_min
+                P2CA21 = VX_Applied / 2 + PLCRIGHT - side2_max
+                P2CA22 = VX_Applied / 2 + PLCLEFT + side2_min
             Else
                 Dim sel_ind, SelX, SelY As Single
                 Dim n_tot As Integer
@@ -519,15 +519,15 @@ Partial Public Module ConcShNew
             Else
                 CA11 = VY_Applied / 2 + PLCBOTTOM + Ycg_n_min
             End If
-            CA21 = VX_Applied / 2 + PLCRIGHT - Xc1_n_max
-            CA22 = VX_Applied / 2 + PLCLEFT + Xc1_n_min
+            CA21 = VX_Applied / 2 + PLCRIGHT - front_max
+            CA22 = VX_Applied / 2 + PLCLEFT + front_min
             If (Math.Min(S11, S12) >= CA11) Then
                 P1CA11 = VX_Applied / 2 + PLCRIGHT - Xcg_n_max
-                P1CA21 = VY_Applied / 2 + PLCTOP - Yc1_n_max
-                P1CA22 = VY_Applied / 2 + PLCBOTTOM + Yc1_n_min
+                P1CA21 = VY_Applied / 2 + PLCTOP - side1_max
+                P1CA22 = VY_Applied / 2 + PLCBOTTOM + side1_min
                 P2CA11 = VX_Applied / 2 + PLCLEFT + Xcg_n_min
-                P2CA21 = VY_Applied / 2 + PLCTOP - Xc2_n_max
-                P2CA22 = VY_Applied / 2 + PLCBOTTOM + Xc2_n_min
+                P2CA21 = VY_Applied / 2 + PLCTOP - side2_max
+                P2CA22 = VY_Applied / 2 + PLCBOTTOM + side2_min
             Else
                 ' Mirrors the x case, so SelY holds the front line y and SelX the equal share per
                 ' anchor.
