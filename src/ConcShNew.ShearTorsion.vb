@@ -365,29 +365,29 @@ Partial Public Module ConcShNew
                 P2CA21 = VX_Applied / 2 + PLCRIGHT - side2_max
                 P2CA22 = VX_Applied / 2 + PLCLEFT + side2_min
             Else
-                Dim sel_ind, SelX, SelY As Single
+                Dim n_active, front_x, share As Single
                 Dim n_tot As Integer
                 If (direction = "xpos") Then
-                    SelX = Xcg_n_max
+                    front_x = Xcg_n_max
                 Else
-                    SelX = Xcg_n_min
+                    front_x = Xcg_n_min
                 End If
-                ' SelY holds the equal share per anchor from the first pass, so V_x - SelY is the
+                ' share is the equal share per anchor from the first pass, so V_x - share is the
                 ' torsional part of each front anchor.
                 n_tot = anchshearBO.Count - 1
-                SelY = VX / n_tot
+                share = VX / n_tot
                 Dim I As Integer
                 Dim list As New List(Of Integer)
                 Dim activeDict As Dictionary(Of Integer, Boolean)
                 For I = 1 To n_tot
-                    ' Front line anchors are matched within 0.001 of SelX.
-                    If Math.Abs(anchshearBO(I).x - SelX) < 0.001 Then list.Add(I)
+                    ' Front line anchors are matched within 0.001 of front_x.
+                    If Math.Abs(anchshearBO(I).x - front_x) < 0.001 Then list.Add(I)
                 Next
                 activeDict = New Dictionary(Of Integer, Boolean)
                 For Each idx In list
                     activeDict(idx) = True
                 Next
-                sel_ind = list.Count
+                n_active = list.Count
                 Dim changed As Boolean
                 changed = False
                 Dim r As Integer
@@ -397,21 +397,21 @@ Partial Public Module ConcShNew
                 ' Spreads VX over the still active front anchors and adds each one's torsional
                 ' part. Anchors that then point against the load are dropped, and this repeats
                 ' until a round drops none, for at most 10 rounds. The average is fixed within a
-                ' round. Example: VX=9 over 9 anchors gives SelY=1. A front anchor with V_x=-3.5
+                ' round. Example: VX=9 over 9 anchors gives share=1. A front anchor with V_x=-3.5
                 ' has -4.5 of torsion, so with 3 active it gets -1.5 and is dropped; with 2 active
                 ' it gets 0 and stays.
                 Do While Not changed And r < maxIter
                     r = r + 1
                     changed = True
-                    If (sel_ind < 1) Then Exit Do
+                    If (n_active < 1) Then Exit Do
                     Dim AverShearly As Single
-                    AverShearly = VX / sel_ind
+                    AverShearly = VX / n_active
                     Dim removedThisRound As Boolean
                     removedThisRound = False
                     For Each idx In list
                         If (activeDict(idx)) Then
                             Dim Vxi As Single
-                            Vxi = (anchshearBO(idx).V_x - SelY)
+                            Vxi = (anchshearBO(idx).V_x - share)
                             Dim diiy As Single
                             diiy = AverShearly + Vxi
                             Dim condButYes As Boolean
@@ -423,7 +423,7 @@ Partial Public Module ConcShNew
                             End If
                             If condButYes = False Then
                                 activeDict(idx) = False
-                                sel_ind = sel_ind - 1
+                                n_active = n_active - 1
                                 removedThisRound = True
                             End If
                         End If
@@ -432,11 +432,11 @@ Partial Public Module ConcShNew
                 Loop
                 ' With no front anchor left, the front line carries nothing and the side factors
                 ' are set to 1.
-                If (sel_ind < 1) Then
+                If (n_active < 1) Then
                     gfactor = 0.0 : gfactor21 = 1 : gfactor22 = 1 : eccn = 0
                 Else
                     Dim AverShearly1 As Single
-                    AverShearly1 = VX / sel_ind
+                    AverShearly1 = VX / n_active
                     Dim VxList As Single = 0.0
                     Dim VxShear As Single = 0.0
                     Dim x_n_min, x_n_max, Com_y As Single
@@ -445,7 +445,7 @@ Partial Public Module ConcShNew
                     For Each idx In list
                         If (activeDict(idx)) Then
                             Dim Vxi As Single
-                            Vxi = (anchshearBO(idx).V_x - SelY)
+                            Vxi = (anchshearBO(idx).V_x - share)
                             Dim Vxii As Single
                             Vxii = AverShearly1 + Vxi
                             c_gravy_x_y(idx) = Vxii
@@ -453,7 +453,7 @@ Partial Public Module ConcShNew
                             VxShear = VxShear + Vxii
                         End If
                     Next
-                    Com_y = VxList / sel_ind
+                    Com_y = VxList / n_active
                     If Math.Abs(VX) > 0 Then
                         gfactor = Math.Abs(VxShear / VX)
                     Else
@@ -504,12 +504,12 @@ Partial Public Module ConcShNew
                 S11 = 0
                 S12 = 0
                 P1CA11 = CA21
-                P1CA21 = VX_Applied / 2 + PLCRIGHT - SelX
+                P1CA21 = VX_Applied / 2 + PLCRIGHT - front_x
                 ' Makes P1CA21 and P1CA22 add up to VX_Applied + PLCLEFT + PLCRIGHT. Example:
                 ' 20+10+10=40 with P1CA21=14 gives P1CA22=26.
                 P1CA22 = VX_Applied + PLCLEFT + PLCRIGHT - P1CA21
                 P2CA11 = CA22
-                P2CA21 = VX_Applied / 2 + PLCRIGHT - SelX
+                P2CA21 = VX_Applied / 2 + PLCRIGHT - front_x
                 P2CA22 = VX_Applied + PLCLEFT + PLCRIGHT - P2CA21
             End If
         End If
@@ -529,28 +529,28 @@ Partial Public Module ConcShNew
                 P2CA21 = VY_Applied / 2 + PLCTOP - side2_max
                 P2CA22 = VY_Applied / 2 + PLCBOTTOM + side2_min
             Else
-                ' Mirrors the x case, so SelY holds the front line y and SelX the equal share per
+                ' Mirrors the x case, so front_y holds the front line y and share the equal share per
                 ' anchor.
-                Dim sel_ind, SelX, SelY As Single
+                Dim n_active, share, front_y As Single
                 Dim n_tot As Integer
                 If (direction = "ypos") Then
-                    SelY = Ycg_n_max
+                    front_y = Ycg_n_max
                 Else
-                    SelY = Ycg_n_min
+                    front_y = Ycg_n_min
                 End If
                 n_tot = anchshearBO.Count - 1
-                SelX = VY / n_tot
+                share = VY / n_tot
                 Dim I As Integer
                 Dim list As New List(Of Integer)
                 Dim activeDict As Dictionary(Of Integer, Boolean)
                 For I = 1 To n_tot
-                    If Math.Abs(anchshearBO(I).y - SelY) < 0.001 Then list.Add(I)
+                    If Math.Abs(anchshearBO(I).y - front_y) < 0.001 Then list.Add(I)
                 Next
                 activeDict = New Dictionary(Of Integer, Boolean)
                 For Each idx In list
                     activeDict(idx) = True
                 Next
-                sel_ind = list.Count
+                n_active = list.Count
                 Dim changed As Boolean
                 changed = False
                 Dim r As Integer
@@ -560,15 +560,15 @@ Partial Public Module ConcShNew
                 Do While Not changed And r < maxIter
                     r = r + 1
                     changed = True
-                    If (sel_ind < 1) Then Exit Do
+                    If (n_active < 1) Then Exit Do
                     Dim AverShearly As Single
-                    AverShearly = VY / sel_ind
+                    AverShearly = VY / n_active
                     Dim removedThisRound As Boolean
                     removedThisRound = False
                     For Each idx In list
                         If (activeDict(idx)) Then
                             Dim Vxi As Single
-                            Vxi = (anchshearBO(idx).V_y - SelX)
+                            Vxi = (anchshearBO(idx).V_y - share)
                             Dim diiy As Single
                             diiy = AverShearly + Vxi
                             Dim condButYes As Boolean
@@ -580,18 +580,18 @@ Partial Public Module ConcShNew
                             End If
                             If condButYes = False Then
                                 activeDict(idx) = False
-                                sel_ind = sel_ind - 1
+                                n_active = n_active - 1
                                 removedThisRound = True
                             End If
                         End If
                     Next
                     If (removedThisRound = True) Then changed = False
                 Loop
-                If (sel_ind < 1) Then
+                If (n_active < 1) Then
                     gfactor = 0.0 : gfactor21 = 1 : gfactor22 = 1 : eccn = 0
                 Else
                     Dim AverShearly1 As Single
-                    AverShearly1 = VY / sel_ind
+                    AverShearly1 = VY / n_active
                     Dim VxList As Single = 0.0
                     Dim VxShear As Single = 0.0
                     Dim x_n_min, x_n_max, Com_x As Single
@@ -600,7 +600,7 @@ Partial Public Module ConcShNew
                     For Each idx In list
                         If (activeDict(idx)) Then
                             Dim Vxi As Single
-                            Vxi = (anchshearBO(idx).V_y - SelX)
+                            Vxi = (anchshearBO(idx).V_y - share)
                             Dim Vxii As Single
                             Vxii = AverShearly1 + Vxi
                             c_gravy_x_y(idx) = Vxii
@@ -608,7 +608,7 @@ Partial Public Module ConcShNew
                             VxShear = VxShear + Vxii
                         End If
                     Next
-                    Com_x = VxList / sel_ind
+                    Com_x = VxList / n_active
                     If Math.Abs(VY) > 0 Then
                         gfactor = Math.Abs(VxShear / VY)
                     Else
@@ -656,11 +656,11 @@ Partial Public Module ConcShNew
                 S11 = 0
                 S12 = 0
                 P1CA11 = CA21
-                P1CA21 = VY_Applied / 2 + PLCTOP - SelY
+                P1CA21 = VY_Applied / 2 + PLCTOP - front_y
                 ' P1CA21 and P1CA22 add up to VY_Applied + PLCTOP + PLCBOTTOM.
                 P1CA22 = VY_Applied + PLCTOP + PLCBOTTOM - P1CA21
                 P2CA11 = CA22
-                P2CA21 = VY_Applied / 2 + PLCTOP - SelY
+                P2CA21 = VY_Applied / 2 + PLCTOP - front_y
                 P2CA22 = VY_Applied + PLCTOP + PLCBOTTOM - P2CA21
             End If
         End If
