@@ -388,8 +388,8 @@ Partial Public Module ConcShNew
                     activeDict(idx) = True
                 Next
                 n_active = list.Count
-                Dim changed As Boolean
-                changed = False
+                Dim settled As Boolean
+                settled = False
                 Dim r As Integer
                 r = 0
                 Dim maxIter As Integer
@@ -400,100 +400,100 @@ Partial Public Module ConcShNew
                 ' round. Example: VX=9 over 9 anchors gives share=1. A front anchor with V_x=-3.5
                 ' has -4.5 of torsion, so with 3 active it gets -1.5 and is dropped; with 2 active
                 ' it gets 0 and stays.
-                Do While Not changed And r < maxIter
+                Do While Not settled And r < maxIter
                     r = r + 1
-                    changed = True
+                    settled = True
                     If (n_active < 1) Then Exit Do
-                    Dim AverShearly As Single
-                    AverShearly = VX / n_active
+                    Dim avg_shear As Single
+                    avg_shear = VX / n_active
                     Dim removedThisRound As Boolean
                     removedThisRound = False
                     For Each idx In list
                         If (activeDict(idx)) Then
-                            Dim Vxi As Single
-                            Vxi = (anchshearBO(idx).V_x - share)
-                            Dim diiy As Single
-                            diiy = AverShearly + Vxi
-                            Dim condButYes As Boolean
-                            condButYes = False
-                            If direction = "xpos" And diiy >= 0 Then
-                                condButYes = True
-                            ElseIf (direction = "xneg") And diiy < 0 Then
-                                condButYes = True
+                            Dim torsion_part As Single
+                            torsion_part = (anchshearBO(idx).V_x - share)
+                            Dim V_redist As Single
+                            V_redist = avg_shear + torsion_part
+                            Dim keeps As Boolean
+                            keeps = False
+                            If direction = "xpos" And V_redist >= 0 Then
+                                keeps = True
+                            ElseIf (direction = "xneg") And V_redist < 0 Then
+                                keeps = True
                             End If
-                            If condButYes = False Then
+                            If keeps = False Then
                                 activeDict(idx) = False
                                 n_active = n_active - 1
                                 removedThisRound = True
                             End If
                         End If
                     Next
-                    If (removedThisRound = True) Then changed = False
+                    If (removedThisRound = True) Then settled = False
                 Loop
                 ' With no front anchor left, the front line carries nothing and the side factors
                 ' are set to 1.
                 If (n_active < 1) Then
                     gfactor = 0.0 : gfactor21 = 1 : gfactor22 = 1 : eccn = 0
                 Else
-                    Dim AverShearly1 As Single
-                    AverShearly1 = VX / n_active
-                    Dim VxList As Single = 0.0
-                    Dim VxShear As Single = 0.0
-                    Dim x_n_min, x_n_max, Com_y As Single
-                    Dim c_gravy_x_y As Dictionary(Of Integer, Single)
-                    c_gravy_x_y = New Dictionary(Of Integer, Single)
+                    Dim avg_shear1 As Single
+                    avg_shear1 = VX / n_active
+                    Dim coord_sum As Single = 0.0
+                    Dim redist_sum As Single = 0.0
+                    Dim line_max, line_min, Com_y As Single
+                    Dim anchor_V As Dictionary(Of Integer, Single)
+                    anchor_V = New Dictionary(Of Integer, Single)
                     For Each idx In list
                         If (activeDict(idx)) Then
-                            Dim Vxi As Single
-                            Vxi = (anchshearBO(idx).V_x - share)
-                            Dim Vxii As Single
-                            Vxii = AverShearly1 + Vxi
-                            c_gravy_x_y(idx) = Vxii
-                            VxList = VxList + anchshearBO(idx).y
-                            VxShear = VxShear + Vxii
+                            Dim torsion_part As Single
+                            torsion_part = (anchshearBO(idx).V_x - share)
+                            Dim V_redist As Single
+                            V_redist = avg_shear1 + torsion_part
+                            anchor_V(idx) = V_redist
+                            coord_sum = coord_sum + anchshearBO(idx).y
+                            redist_sum = redist_sum + V_redist
                         End If
                     Next
-                    Com_y = VxList / n_active
+                    Com_y = coord_sum / n_active
                     If Math.Abs(VX) > 0 Then
-                        gfactor = Math.Abs(VxShear / VX)
+                        gfactor = Math.Abs(redist_sum / VX)
                     Else
                         gfactor = 1
                     End If
-                    ' x_n_min ends as the largest y and x_n_max as the smallest. VxList21
+                    ' line_max ends as the largest y and line_min as the smallest. V_side21
                     ' therefore holds the load at the largest y, which matches gfactor21 from the
                     ' side line at Ycg_n_max.
-                    x_n_min = -10 ^ 30
-                    x_n_max = 10 ^ 30
+                    line_max = -10 ^ 30
+                    line_min = 10 ^ 30
                     For Each idx In list
                         If (activeDict(idx)) Then
-                            If anchshearBO(idx).y > x_n_min Then x_n_min = anchshearBO(idx).y
-                            If anchshearBO(idx).y < x_n_max Then x_n_max = anchshearBO(idx).y
+                            If anchshearBO(idx).y > line_max Then line_max = anchshearBO(idx).y
+                            If anchshearBO(idx).y < line_min Then line_min = anchshearBO(idx).y
                         End If
                     Next
-                    Dim VxList21 As Single
-                    Dim VxList22 As Single
-                    VxList21 = 0.0
-                    VxList22 = 0.0
+                    Dim V_side21 As Single
+                    Dim V_side22 As Single
+                    V_side21 = 0.0
+                    V_side22 = 0.0
                     For Each idx In list
                         If (activeDict(idx)) Then
-                            If (Math.Abs(anchshearBO(idx).y - x_n_min) < 0.001) Then VxList21 = VxList21 + c_gravy_x_y(idx)
-                            If (Math.Abs(anchshearBO(idx).y - x_n_max) < 0.001) Then VxList22 = VxList22 + c_gravy_x_y(idx)
+                            If (Math.Abs(anchshearBO(idx).y - line_max) < 0.001) Then V_side21 = V_side21 + anchor_V(idx)
+                            If (Math.Abs(anchshearBO(idx).y - line_min) < 0.001) Then V_side22 = V_side22 + anchor_V(idx)
                         End If
                     Next
                     If Math.Abs(VX) > 0 Then
-                        gfactor21 = Math.Abs(VxList21 / VX)
-                        gfactor22 = Math.Abs(VxList22 / VX)
+                        gfactor21 = Math.Abs(V_side21 / VX)
+                        gfactor22 = Math.Abs(V_side22 / VX)
                     Else
                         gfactor21 = 1
                         gfactor22 = 1
                     End If
                     ' Lever arm of the redistributed loads about their mean y.
-                    Dim DummyX_lever As Single = 0.0
+                    Dim moment_sum As Single = 0.0
                     For Each idx In list
-                        If (activeDict(idx)) Then DummyX_lever = DummyX_lever + (c_gravy_x_y(idx) * (anchshearBO(idx).y - Com_y))
+                        If (activeDict(idx)) Then moment_sum = moment_sum + (anchor_V(idx) * (anchshearBO(idx).y - Com_y))
                     Next
-                    If (VxShear <> 0) Then
-                        eccn = DummyX_lever / VxShear
+                    If (redist_sum <> 0) Then
+                        eccn = moment_sum / redist_sum
                     Else
                         eccn = 0
                     End If
@@ -551,102 +551,102 @@ Partial Public Module ConcShNew
                     activeDict(idx) = True
                 Next
                 n_active = list.Count
-                Dim changed As Boolean
-                changed = False
+                Dim settled As Boolean
+                settled = False
                 Dim r As Integer
                 r = 0
                 Dim maxIter As Integer
                 maxIter = 10
-                Do While Not changed And r < maxIter
+                Do While Not settled And r < maxIter
                     r = r + 1
-                    changed = True
+                    settled = True
                     If (n_active < 1) Then Exit Do
-                    Dim AverShearly As Single
-                    AverShearly = VY / n_active
+                    Dim avg_shear As Single
+                    avg_shear = VY / n_active
                     Dim removedThisRound As Boolean
                     removedThisRound = False
                     For Each idx In list
                         If (activeDict(idx)) Then
-                            Dim Vxi As Single
-                            Vxi = (anchshearBO(idx).V_y - share)
-                            Dim diiy As Single
-                            diiy = AverShearly + Vxi
-                            Dim condButYes As Boolean
-                            condButYes = False
-                            If direction = "ypos" And diiy >= 0 Then
-                                condButYes = True
-                            ElseIf (direction = "yneg") And diiy < 0 Then
-                                condButYes = True
+                            Dim torsion_part As Single
+                            torsion_part = (anchshearBO(idx).V_y - share)
+                            Dim V_redist As Single
+                            V_redist = avg_shear + torsion_part
+                            Dim keeps As Boolean
+                            keeps = False
+                            If direction = "ypos" And V_redist >= 0 Then
+                                keeps = True
+                            ElseIf (direction = "yneg") And V_redist < 0 Then
+                                keeps = True
                             End If
-                            If condButYes = False Then
+                            If keeps = False Then
                                 activeDict(idx) = False
                                 n_active = n_active - 1
                                 removedThisRound = True
                             End If
                         End If
                     Next
-                    If (removedThisRound = True) Then changed = False
+                    If (removedThisRound = True) Then settled = False
                 Loop
                 If (n_active < 1) Then
                     gfactor = 0.0 : gfactor21 = 1 : gfactor22 = 1 : eccn = 0
                 Else
-                    Dim AverShearly1 As Single
-                    AverShearly1 = VY / n_active
-                    Dim VxList As Single = 0.0
-                    Dim VxShear As Single = 0.0
-                    Dim x_n_min, x_n_max, Com_x As Single
-                    Dim c_gravy_x_y As Dictionary(Of Integer, Single)
-                    c_gravy_x_y = New Dictionary(Of Integer, Single)
+                    Dim avg_shear1 As Single
+                    avg_shear1 = VY / n_active
+                    Dim coord_sum As Single = 0.0
+                    Dim redist_sum As Single = 0.0
+                    Dim line_max, line_min, Com_x As Single
+                    Dim anchor_V As Dictionary(Of Integer, Single)
+                    anchor_V = New Dictionary(Of Integer, Single)
                     For Each idx In list
                         If (activeDict(idx)) Then
-                            Dim Vxi As Single
-                            Vxi = (anchshearBO(idx).V_y - share)
-                            Dim Vxii As Single
-                            Vxii = AverShearly1 + Vxi
-                            c_gravy_x_y(idx) = Vxii
-                            VxList = VxList + anchshearBO(idx).x
-                            VxShear = VxShear + Vxii
+                            Dim torsion_part As Single
+                            torsion_part = (anchshearBO(idx).V_y - share)
+                            Dim V_redist As Single
+                            V_redist = avg_shear1 + torsion_part
+                            anchor_V(idx) = V_redist
+                            coord_sum = coord_sum + anchshearBO(idx).x
+                            redist_sum = redist_sum + V_redist
                         End If
                     Next
-                    Com_x = VxList / n_active
+                    Com_x = coord_sum / n_active
                     If Math.Abs(VY) > 0 Then
-                        gfactor = Math.Abs(VxShear / VY)
+                        gfactor = Math.Abs(redist_sum / VY)
                     Else
                         gfactor = 1
                     End If
-                    ' x_n_min ends as the largest x, so VxList21 matches the side line at
+                    ' line_max ends as the largest x, so V_side21 matches the side line at
                     ' Xcg_n_max.
-                    x_n_min = -10 ^ 30
-                    x_n_max = 10 ^ 30
+                    line_max = -10 ^ 30
+                    line_min = 10 ^ 30
                     For Each idx In list
                         If (activeDict(idx)) Then
-                            If anchshearBO(idx).x > x_n_min Then x_n_min = anchshearBO(idx).x
-                            If anchshearBO(idx).x < x_n_max Then x_n_max = anchshearBO(idx).x
+                            If anchshearBO(idx).x > line_max Then line_max = anchshearBO(idx).x
+                            If anchshearBO(idx).x < line_min Then line_min = anchshearBO(idx).x
                         End If
                     Next
-                    Dim VxList21 As Single
-                    Dim VxList22 As Single
-                    VxList21 = 0.0
-                    VxList22 = 0.0
+                    Dim V_side21 As Single
+                    Dim V_side22 As Single
+                    V_side21 = 0.0
+                    V_side22 = 0.0
                     For Each idx In list
                         If (activeDict(idx)) Then
-                            If (Math.Abs(anchshearBO(idx).x - x_n_min) < 0.001) Then VxList21 = VxList21 + c_gravy_x_y(idx)
-                            If (Math.Abs(anchshearBO(idx).x - x_n_max) < 0.001) Then VxList22 = VxList22 + c_gravy_x_y(idx)
+                            If (Math.Abs(anchshearBO(idx).x - line_max) < 0.001) Then V_side21 = V_side21 + anchor_V(idx)
+                            If (Math.Abs(anchshearBO(idx).x - line_min) < 0.001) Then V_side22 = V_side22 + anchor_V(idx)
                         End If
                     Next
                     If Math.Abs(VY) > 0 Then
-                        gfactor21 = Math.Abs(VxList21 / VY)
-                        gfactor22 = Math.Abs(VxList22 / VY)
+                        gfactor21 = Math.Abs(V_side21 / VY)
+                        gfactor22 = Math.Abs(V_side22 / VY)
                     Else
                         gfactor21 = 1
                         gfactor22 = 1
                     End If
-                    Dim DummyX_lever As Single = 0.0
+                    Dim moment_sum As Single = 0.0
                     For Each idx In list
-                        If (activeDict(idx)) Then DummyX_lever = DummyX_lever + (c_gravy_x_y(idx) * (anchshearBO(idx).x - Com_x))
+                        If (activeDict(idx)) Then moment_sum = moment_sum + (anchor_V(idx) * (anchshearBO(idx).x - Com_x))
                     Next
-                    If (VxShear <> 0) Then
-                        eccn = DummyX_lever / VxShear
+                    If (redist_sum <> 0) Then
+                        eccn = moment_sum / redist_sum
                     Else
                         eccn = 0
                     End If
