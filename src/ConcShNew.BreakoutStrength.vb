@@ -24,21 +24,21 @@ Partial Public Module ConcShNew
         CA1 = CA11
         CA2 = Min(CA21, CA22)
 
-        Dim x, k As Integer
-        Dim V_line1, V_line2a, V_line2b As Single
+        Dim n_limiting, k As Integer
+        Dim util_line1, util_line2a, util_line2b As Single
 
-        x = 0
+        n_limiting = 0
         ' Counts how many of the two side distances and the thickness are under 1.5 times the edge
         ' distance.
-        If CA21 < 1.5 * CA1 Then x = x + 1
-        If CA22 < 1.5 * CA1 Then x = x + 1
-        If Hc < 1.5 * CA1 Then x = x + 1
+        If CA21 < 1.5 * CA1 Then n_limiting = n_limiting + 1
+        If CA22 < 1.5 * CA1 Then n_limiting = n_limiting + 1
+        If Hc < 1.5 * CA1 Then n_limiting = n_limiting + 1
         red_ca1_per = False
         CA = CA1
         ' Only when all three are limiting is the edge distance cut down. For example, CA1 = 10,
         ' CA21 = 6, CA22 = 9, Hc = 12 and S2 = 6 give max(4, 6, 8, 2) = 8.
-        If x > 2 Then CA = Max(Max(CA21 / 1.5, CA22 / 1.5), Max(Hc / 1.5, S2 / 3))
-        If x > 2 Then red_ca1_per = True
+        If n_limiting > 2 Then CA = Max(Max(CA21 / 1.5, CA22 / 1.5), Max(Hc / 1.5, S2 / 3))
+        If n_limiting > 2 Then red_ca1_per = True
         CAper = CA
 
         'direction is perpendicular to edge
@@ -113,7 +113,7 @@ Partial Public Module ConcShNew
             VcbgF1 = PHIcv * PHIseis * Vcbper * (A1 / A1N1) * C2 * C1 * C3 * C4
         End If
 
-        V_line1 = Abs(V_line) / VcbgF1
+        util_line1 = Abs(V_line) / VcbgF1
 
 
         For k = 1 To 2
@@ -121,16 +121,16 @@ Partial Public Module ConcShNew
             ' parallel to the edge takes no eccentricity factor.
             If k = 1 Then CA1 = P1CA11 : CA2 = P1CA21 : C1 = P1CA22 : S = S11 : NLine = NLine11 Else CA1 = P2CA11 : CA2 = P2CA21 : C1 = P2CA22 : S = S12 : NLine = NLine12
 
-            x = 0
-            If CA2 < 1.5 * CA1 Then x = x + 1
-            If C1 < 1.5 * CA1 Then x = x + 1
-            If Hc < 1.5 * CA1 Then x = x + 1
+            n_limiting = 0
+            If CA2 < 1.5 * CA1 Then n_limiting = n_limiting + 1
+            If C1 < 1.5 * CA1 Then n_limiting = n_limiting + 1
+            If Hc < 1.5 * CA1 Then n_limiting = n_limiting + 1
             red_ca1_par1 = False
             red_ca1_par2 = False
             CA = CA1
-            If x > 2 Then CA = Max(Max(CA2 / 1.5, C1 / 1.5), Max(Hc / 1.5, S / 3))
-            If x > 2 And k = 1 Then red_ca1_par1 = True
-            If x > 2 And k = 2 Then red_ca1_par2 = True
+            If n_limiting > 2 Then CA = Max(Max(CA2 / 1.5, C1 / 1.5), Max(Hc / 1.5, S / 3))
+            If n_limiting > 2 And k = 1 Then red_ca1_par1 = True
+            If n_limiting > 2 And k = 2 Then red_ca1_par2 = True
 
             'For baseplate away from surface effective area is reduced
             Wpar = S * (NLine - 1) + Min(CA2, 1.5 * CA) + Min(C1, 1.5 * CA)
@@ -187,18 +187,18 @@ Partial Public Module ConcShNew
             End If
         Next
 
-        V_line2a = Abs(V_line21) / VcbgF21
-        V_line2b = Abs(V_line22) / VcbgF22
+        util_line2a = Abs(V_line21) / VcbgF21
+        util_line2b = Abs(V_line22) / VcbgF22
 
         If Vcbmin = 0 Then
             ' The capacity reported is the one on the line with the highest ratio. The
             ' perpendicular line wins a tie, and the first side line a tie of the side lines.
-            If V_line1 >= Max(V_line2a, V_line2b) Then Vcbmin = VcbgF1
-            If V_line2a > V_line1 And V_line2a >= V_line2b Then Vcbmin = VcbgF21
-            If V_line2b > Max(V_line1, V_line2a) Then Vcbmin = VcbgF22
+            If util_line1 >= Max(util_line2a, util_line2b) Then Vcbmin = VcbgF1
+            If util_line2a > util_line1 And util_line2a >= util_line2b Then Vcbmin = VcbgF21
+            If util_line2b > Max(util_line1, util_line2a) Then Vcbmin = VcbgF22
         End If
 
-        util_V = Max(V_line1, Max(V_line2a, V_line2b))
+        util_V = Max(util_line1, Max(util_line2a, util_line2b))
 
     End Sub
 
