@@ -17,7 +17,7 @@ Partial Public Module ConcShNew
         CHARVcb = "Vcb"
         If N > 1 Then CHARVcb = "Vcbg"
 
-        Vcbmin = 0
+        Vcb_gov = 0
         Dim CA1, CA2, C1, CA As Single
         Dim C2, A1, A1N1, S, Wpar, Hpar As Single
         Dim NLine As Integer
@@ -190,12 +190,12 @@ Partial Public Module ConcShNew
         util_line2a = Abs(V_line21) / VcbgF21
         util_line2b = Abs(V_line22) / VcbgF22
 
-        If Vcbmin = 0 Then
+        If Vcb_gov = 0 Then
             ' The capacity reported is the one on the line with the highest ratio. The
             ' perpendicular line wins a tie, and the first side line a tie of the side lines.
-            If util_line1 >= Max(util_line2a, util_line2b) Then Vcbmin = VcbgF1
-            If util_line2a > util_line1 And util_line2a >= util_line2b Then Vcbmin = VcbgF21
-            If util_line2b > Max(util_line1, util_line2a) Then Vcbmin = VcbgF22
+            If util_line1 >= Max(util_line2a, util_line2b) Then Vcb_gov = VcbgF1
+            If util_line2a > util_line1 And util_line2a >= util_line2b Then Vcb_gov = VcbgF21
+            If util_line2b > Max(util_line1, util_line2a) Then Vcb_gov = VcbgF22
         End If
 
         util_V = Max(util_line1, Max(util_line2a, util_line2b))

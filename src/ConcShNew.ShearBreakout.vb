@@ -57,7 +57,7 @@ Partial Public Module ConcShNew
                 If govdir(axy) = "yneg" And anchshearBO(I).V_y < 0 Then cnt = cnt + 1
             Next
             If axy = 1 Then
-                VcbgX = Vcbmin
+                VcbgX = Vcb_gov
                 util_xstrength(1) = util_V
                 If govdir(axy) = "xpos" Then x_sh_dir = "positive" Else x_sh_dir = "negative"
                 Vx_act_anchs = cnt
@@ -71,7 +71,7 @@ Partial Public Module ConcShNew
                     If anchshearBO(I).x = 0 And anchshearBO(I).y = 0 Then zero_zero_X = True
                 Next
             Else
-                VcbgY = Vcbmin
+                VcbgY = Vcb_gov
                 util_ystrength(1) = util_V
                 If govdir(axy) = "ypos" Then y_sh_dir = "positive" Else y_sh_dir = "negative"
                 Vy_act_anchs = cnt
@@ -120,7 +120,7 @@ Partial Public Module ConcShNew
                 If govdir(axy).EndsWith("neg") Then sense = "negative"
                 Output.reg(doc, page, gfx, "Governing case: shear in the " & sense & " " & dname & "-direction, breakout from anchor line " & govline(axy) & " counted from the loaded edge (" & IIf(axy = 1, Vx_act_anchs, Vy_act_anchs) & " anchors resist the shear).")
                 Output.NewLine(doc, page, gfx, 2)
-                If Vcbmin = VcbgF1 Then
+                If Vcb_gov = VcbgF1 Then
                     Output.reg(doc, page, gfx, "Shear perpendicular to the edge:")
                     Output.NewLine(doc, page, gfx, 1)
                     Output.regsubreg(doc, page, gfx, "ϕV", Mid(CHARVcb, 2))
@@ -172,7 +172,7 @@ Partial Public Module ConcShNew
                     Output.regsubreg(doc, page, gfx, "V", "b")
                     Output.NewLine(doc, page, gfx, 1)
                     Output.regsubreg(doc, page, gfx, "c", "a1")
-                    If Vcbmin = VcbgF21 Then
+                    If Vcb_gov = VcbgF21 Then
                         Output.reg(doc, page, gfx, "= " & Format(CApar1, "0.00") & " in.,")
                         Output.regsubreg(doc, page, gfx, "A", "Vc")
                         Output.reg(doc, page, gfx, "= " & Format(Wpar1 * Hpar1, "0.00") & " sq.in.,")

@@ -31,7 +31,7 @@ Partial Public Module ConcShNew
     Public Vy_max_anch_id As Integer
     Public Vx_act_anchs As Integer
     Public Vy_act_anchs As Integer
-    Public Vcbmin As Single
+    Public Vcb_gov As Single
     Public eccn As Single
     Public gfactor As Single
     Public gfactor21 As Single
