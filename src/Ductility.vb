@@ -7,15 +7,15 @@ Module Ductility
     Public Sub Check_Ductility(
                                           )
 
-        Dim H11 As Integer
-        Dim H12 As Integer
-        Dim H13 As Integer
-        Dim H14 As Integer
-        Dim H15 As Integer
-        Dim H16 As Integer
-        Dim H17 As Integer
-        Dim H18 As Integer
-        Dim H19 As Integer
+        Dim ten_opt1 As Integer
+        Dim ten_opt2 As Integer
+        Dim ten_opt3 As Integer
+        Dim shx_opt1 As Integer
+        Dim shx_opt2 As Integer
+        Dim shx_opt3 As Integer
+        Dim shy_opt1 As Integer
+        Dim shy_opt2 As Integer
+        Dim shy_opt3 As Integer
         ' The flags start at 1 (pass). A direction that is not checked because its if-flag is
         ' False therefore never counts as a failure.
         Dim ductcheckten_foc As Integer = 1
@@ -32,17 +32,17 @@ Module Ductility
             ' Steel governs only when tension holds exactly the same value as the steel strength
             ' Tsa; this is an exact equality test, not a tolerance.
             If indexsteel = 1 And Tsa = tension Then
-                H11 = 1
+                ten_opt1 = 1
             End If
             If Nuatt > 1 And tension / Nuatt >= 1 Then
-                H12 = 1
+                ten_opt2 = 1
             End If
             If 0.4 * tension >= -T_anchors Then
-                H13 = 1
+                ten_opt3 = 1
             End If
             ' A direction fails only when none of the three options is met; any single option
             ' keeps the flag at 1.
-            If H11 + H12 + H13 = 0 Then
+            If ten_opt1 + ten_opt2 + ten_opt3 = 0 Then
                 ductcheckten_foc = 0
             End If
         End If
@@ -66,30 +66,30 @@ Module Ductility
 
         If ifshearx = True Then
             If indexsteel = 1 And Vsax = shearx Then
-                H14 = 1
+                shx_opt1 = 1
             End If
             If Vuxatt > 1 And shearx / Vuxatt >= 1 Then
-                H15 = 1
+                shx_opt2 = 1
             End If
             If 0.4 * shearx >= q_tot_x Then
-                H16 = 1
+                shx_opt3 = 1
             End If
-            If H14 + H15 + H16 = 0 Then
+            If shx_opt1 + shx_opt2 + shx_opt3 = 0 Then
                 ductcheckshearx_foc = 0
             End If
         End If
 
         If ifsheary = True Then
             If indexsteel = 1 And Vsay = sheary Then
-                H17 = 1
+                shy_opt1 = 1
             End If
             If Vuyatt > 1 And sheary / Vuyatt >= 1 Then
-                H18 = 1
+                shy_opt2 = 1
             End If
             If 0.4 * sheary >= q_tot_y Then
-                H19 = 1
+                shy_opt3 = 1
             End If
-            If H17 + H18 + H19 = 0 Then
+            If shy_opt1 + shy_opt2 + shy_opt3 = 0 Then
                 ductchecksheary_foc = 0
             End If
         End If
@@ -143,10 +143,10 @@ Module Ductility
                 Call Output.reg(doc, page, gfx, "No.")
             End If
             Call Output.NewLine(doc, page, gfx)
-            If H11 = 1 Then
+            If ten_opt1 = 1 Then
                 Call Output.reg(doc, page, gfx, "Option 1 is satisfied.")
             End If
-            If H11 = 0 Then
+            If ten_opt1 = 0 Then
                 Call Output.reg(doc, page, gfx, "Option 1 is NOT satisfied")
             End If
             Call Output.NewLine(doc, page, gfx, 2)
@@ -391,14 +391,14 @@ skipdoc_duct_old:
     ''' </summary>
     Public Sub Check_Ductility_11(
                                           )
-        Dim H2 As Single
-        Dim H3 As Integer
-        Dim H4 As Integer
-        Dim H5 As Integer
-        Dim H6 As Integer
-        Dim H7 As Integer
-        Dim H8 As Integer
-        Dim H9 As Integer
+        Dim V_over As Single
+        Dim ten_opt1 As Integer
+        Dim ten_opt2 As Integer
+        Dim ten_opt3 As Integer
+        Dim shx_opt1 As Integer
+        Dim shx_opt2 As Integer
+        Dim shy_opt1 As Integer
+        Dim shy_opt2 As Integer
 
         Dim ductcheckten_foc As Integer = 1
         Dim ductcheckshearx_foc As Integer = 1
@@ -412,11 +412,11 @@ skipdoc_duct_old:
                 ' Option 1 needs ductile steel and a steel utilization util_duct(1) strictly
                 ' greater than each of util_duct(2), util_duct(3) and util_duct(4).
                 If indexsteel = 1 And util_duct(1) > Math.Max(Math.Max(util_duct(2), util_duct(3)), util_duct(4)) Then
-                    H3 = 1
+                    ten_opt1 = 1
                 End If
                 If Nuatt <> 0 Then
                     If Nuatt > 1 And tension / Nuatt >= 1 Then
-                        H4 = 1
+                        ten_opt2 = 1
                     End If
                 End If
                 ' An otension of 0 means no overstrength tension was supplied. It is then built
@@ -432,10 +432,10 @@ skipdoc_duct_old:
                 ' provided.
                 If otension > -T_anchors Then
                     If tension >= otension Then
-                        H5 = 1
+                        ten_opt3 = 1
                     End If
                 End If
-                If H3 + H4 + H5 = 0 Then
+                If ten_opt1 + ten_opt2 + ten_opt3 = 0 Then
                     ductcheckten_foc = 0
                 End If
             End If
@@ -461,23 +461,23 @@ skipdoc_duct_old:
         If ifshearx = True Then
             If Vx_anchors_seis > 0.2 Then
                 If Vuxatt > 1 And shearx / Vuxatt >= 1 Then
-                    H6 = 1
+                    shx_opt1 = 1
                 End If
                 ' The overstrength shear amplifies the seismic part by omega, adds the non-seismic
                 ' remainder, and takes the absolute value so the sign of the input does not
                 ' matter. For example, Vxseis_All = 1.5, omega = 2, Vx_anchors_seis = 0.5 and
                 ' Vx_anchors = 4 give |3 + 2| = 5 kips.
-                H2 = Math.Abs(Vxseis_All * omega + (1 - Vx_anchors_seis) * Vx_anchors)
+                V_over = Math.Abs(Vxseis_All * omega + (1 - Vx_anchors_seis) * Vx_anchors)
                 ' The overstrength shear must exceed the plain total shear q_tot_x to be used;
                 ' otherwise this option is left unmet and reported as not provided.
-                If H2 > q_tot_x Then
-                    If shearx >= H2 Then
-                        H7 = 1
+                If V_over > q_tot_x Then
+                    If shearx >= V_over Then
+                        shx_opt2 = 1
                     End If
                 End If
                 ' Only two options exist for shear, so the x-direction fails only when both are
                 ' unmet.
-                If H6 + H7 = 0 Then
+                If shx_opt1 + shx_opt2 = 0 Then
                     ductcheckshearx_foc = 0
                 End If
             End If
@@ -486,18 +486,18 @@ skipdoc_duct_old:
         If ifsheary = True Then
             If Vy_anchors_seis > 0.2 Then
                 If Vuyatt > 1 And sheary / Vuyatt >= 1 Then
-                    H8 = 1
+                    shy_opt1 = 1
                 End If
-                ' H2 is reused for the y-direction after the x-direction value is no longer
+                ' V_over is reused for the y-direction after the x-direction value is no longer
                 ' needed.
-                H2 = Math.Abs(Vyseis_All * omega + (1 - Vy_anchors_seis) * Vy_anchors)
-                If H2 > q_tot_y Then
-                    If sheary >= H2 Then
-                        H9 = 1
+                V_over = Math.Abs(Vyseis_All * omega + (1 - Vy_anchors_seis) * Vy_anchors)
+                If V_over > q_tot_y Then
+                    If sheary >= V_over Then
+                        shy_opt2 = 1
                     End If
                 End If
                 ' The y-direction fails only when both shear options are unmet.
-                If H8 + H9 = 0 Then
+                If shy_opt1 + shy_opt2 = 0 Then
                     ductchecksheary_foc = 0
                 End If
             End If
@@ -602,7 +602,7 @@ skipdoc_duct_old:
 
                 Call Output.reg(doc, page, gfx, "Option 3 - Tension strength exceeds the factored tension with overstrength.")
                 Call Output.NewLine(doc, page, gfx)
-                ' This uses the same test as the flag step, so the printed verdict matches H5 for
+                ' This uses the same test as the flag step, so the printed verdict matches ten_opt3 for
                 ' the same otension.
                 If otension <= -T_anchors Then
                     Call Output.reg(doc, page, gfx, "Overstrength factor not provided. Option 3 cannot be checked.")
@@ -668,23 +668,23 @@ skipdoc_duct_old:
                 Call Output.reg(doc, page, gfx, "Option 2 - Shear strength exceeds the factored shear with overstrength.")
                 Call Output.NewLine(doc, page, gfx)
 
-                ' H2 is recomputed with the same formula as the flag step so that the printed
-                ' value and verdict match H7.
-                H2 = Math.Abs(Vxseis_All * omega + (1 - Vx_anchors_seis) * Vx_anchors)
-                If H2 <= q_tot_x Then
+                ' V_over is recomputed with the same formula as the flag step so that the printed
+                ' value and verdict match shx_opt2.
+                V_over = Math.Abs(Vxseis_All * omega + (1 - Vx_anchors_seis) * Vx_anchors)
+                If V_over <= q_tot_x Then
                     Call Output.reg(doc, page, gfx, "Overstrength factor not provided. Option 2 cannot be checked.")
                 End If
-                If H2 > q_tot_x Then
+                If V_over > q_tot_x Then
 
-                    Call Output.reg(doc, page, gfx, "factored shear with overstrength = " & Format(H2, "#########0.00") & " kips ")
-                    If shearx >= H2 Then
+                    Call Output.reg(doc, page, gfx, "factored shear with overstrength = " & Format(V_over, "#########0.00") & " kips ")
+                    If shearx >= V_over Then
                         Call Output.regsubreg(doc, page, gfx, "≤ ϕV", "nx")
                         Call Output.reg(doc, page, gfx, "(" & Format(shearx, "#########0.00") & " kips).")
                         Call Output.NewLine(doc, page, gfx)
                         Call Output.reg(doc, page, gfx, "Option 2 is satisfied.")
 
                     End If
-                    If shearx < H2 Then
+                    If shearx < V_over Then
                         Call Output.regsubreg(doc, page, gfx, "> ϕV", "nx")
                         Call Output.reg(doc, page, gfx, "(" & Format(shearx, "#########0.00") & " kips).")
                         Call Output.NewLine(doc, page, gfx)
@@ -735,25 +735,25 @@ skipdoc_duct_old:
 
                 Call Output.reg(doc, page, gfx, "Option 2 - Shear strength exceeds the factored shear with overstrength.")
                 Call Output.NewLine(doc, page, gfx)
-                ' H2 is recomputed with the same formula as the flag step so that the printed
-                ' value and verdict match H9.
-                H2 = Math.Abs(Vyseis_All * omega + (1 - Vy_anchors_seis) * Vy_anchors)
+                ' V_over is recomputed with the same formula as the flag step so that the printed
+                ' value and verdict match shy_opt2.
+                V_over = Math.Abs(Vyseis_All * omega + (1 - Vy_anchors_seis) * Vy_anchors)
 
-                If H2 <= q_tot_y Then
+                If V_over <= q_tot_y Then
                     Call Output.reg(doc, page, gfx, "Overstrength factor not provided. Option 2 cannot be checked.")
                 End If
 
-                If H2 > q_tot_y Then
+                If V_over > q_tot_y Then
 
-                    Call Output.reg(doc, page, gfx, "factored shear with overstrength = " & Format(H2, "#########0.00") & " kips ")
+                    Call Output.reg(doc, page, gfx, "factored shear with overstrength = " & Format(V_over, "#########0.00") & " kips ")
 
-                    If sheary >= H2 Then
+                    If sheary >= V_over Then
                         Call Output.regsubreg(doc, page, gfx, "≤ ϕV", "ny")
                         Call Output.reg(doc, page, gfx, "(" & Format(sheary, "#########0.00") & " kips).")
                         Call Output.NewLine(doc, page, gfx)
                         Call Output.reg(doc, page, gfx, "Option 2 is satisfied.")
                     End If
-                    If sheary < H2 Then
+                    If sheary < V_over Then
                         Call Output.regsubreg(doc, page, gfx, "> ϕV", "ny")
                         Call Output.reg(doc, page, gfx, "(" & Format(sheary, "#########0.00") & " kips).")
                         Call Output.NewLine(doc, page, gfx)
