@@ -542,26 +542,26 @@ skipdoc_duct_old:
                     Call Output.reg(doc, page, gfx, "Not Ductile; ")
                 End If
 
-                ' all_temp becomes 1 when any concrete utilization exceeds the steel utilization,
+                ' conc_higher becomes 1 when any concrete utilization exceeds the steel utilization,
                 ' and the report then answers "No".
-                Dim all_temp As Integer = 0
-                If util_duct(1) < util_duct(2) Then all_temp = 1
-                If util_duct(1) < util_duct(3) Then all_temp = 1
-                If util_duct(1) < util_duct(4) Then all_temp = 1
+                Dim conc_higher As Integer = 0
+                If util_duct(1) < util_duct(2) Then conc_higher = 1
+                If util_duct(1) < util_duct(3) Then conc_higher = 1
+                If util_duct(1) < util_duct(4) Then conc_higher = 1
 
                 Call Output.reg(doc, page, gfx, "Steel anchor has highest strength utilization: ")
-                If all_temp = 0 Then
+                If conc_higher = 0 Then
                     Call Output.reg(doc, page, gfx, "Yes.")
                 End If
-                If all_temp = 1 Then
+                If conc_higher = 1 Then
                     Call Output.reg(doc, page, gfx, "No.")
                 End If
 
-                If all_temp = 1 Or indexsteel = 0 Then
+                If conc_higher = 1 Or indexsteel = 0 Then
                     Call Output.reg(doc, page, gfx, "Option 1 is NOT satisfied.")
                 End If
 
-                If all_temp = 0 And indexsteel = 1 Then
+                If conc_higher = 0 And indexsteel = 1 Then
                     ' secD3343a3a6 supplies the section reference text placed in the sentence; it
                     ' is not built here.
                     Call Output.reg(doc, page, gfx, "Option 1 is satisfied, provided the conditions set forth in " & secD3343a3a6 & _
