@@ -10,7 +10,7 @@ Imports System.Runtime.InteropServices
 ''' otherwise keep earlier values.
 ''' </summary>
 Module SideFaceNew
-    Private BOLTcnt, ACTBOLTcnt As Integer
+    Private BOLTnum, ACTBOLTcnt As Integer
     Private CHARNsb As String
     Private ACTBOLTarr(50), ACTBoltLabel(50) As Integer
     Private Tprop As Single = 0
@@ -20,7 +20,7 @@ Module SideFaceNew
     Private CrACTBOLTcnt As Integer
     Public Sub sidefaceBNew()
 
-        BOLTcnt = 1
+        BOLTnum = 1
         ACTBOLTcnt = 0
         util_strength(3) = 0
         util_duct(3) = 0
@@ -425,65 +425,65 @@ Module SideFaceNew
         ' Finds the column nearest the left edge that holds at least one qualifying anchor,
         ' stepping right past empty columns. It records each such anchor's row (ACTBOLTarr),
         ' number (ACTBoltLabel) and summed tension in kips (Tprop).
-        Dim ro_w, co_l As Integer
+        Dim row, col As Integer
 
         ACTBOLTcnt = 0
-        co_l = 1
+        col = 1
 
         Tprop = 0
         S1 = 0
 
         Do
-            For ro_w = 1 To NROW
+            For row = 1 To NROW
                 If arrtype = "Grid" Then
                     ' Grid numbering is row by row: column + (row − 1)·NCOL, so NCOL = 3, row 2,
                     ' column 1 gives 4. Other layouts hold anchors on the perimeter only, so each
                     ' position has its own formula and an inner position, holding none, is skipped.
-                    BOLTcnt = co_l + (ro_w - 1) * NCOL
+                    BOLTnum = col + (row - 1) * NCOL
                 Else
-                    If co_l = 1 Then
-                        BOLTcnt = co_l + (ro_w - 1) * NCOL - Math.Max(0, ro_w - 2) * (NCOL - 2)
-                    ElseIf co_l > 1 And co_l < NCOL Then
-                        If ro_w = 1 Then
-                            BOLTcnt = co_l
-                        ElseIf ro_w = NROW Then
-                            BOLTcnt = 2 * (co_l + NROW - 2) + (NCOL - co_l)
+                    If col = 1 Then
+                        BOLTnum = col + (row - 1) * NCOL - Math.Max(0, row - 2) * (NCOL - 2)
+                    ElseIf col > 1 And col < NCOL Then
+                        If row = 1 Then
+                            BOLTnum = col
+                        ElseIf row = NROW Then
+                            BOLTnum = 2 * (col + NROW - 2) + (NCOL - col)
                         Else
                             Continue For
                         End If
-                    ElseIf co_l = NCOL Then
-                        If ro_w < NROW Then
-                            BOLTcnt = co_l + 2 * (ro_w - 1)
+                    ElseIf col = NCOL Then
+                        If row < NROW Then
+                            BOLTnum = col + 2 * (row - 1)
                         Else
-                            BOLTcnt = N
+                            BOLTnum = N
                         End If
                     End If
                 End If
                 ' When T_anchors is zero or more, every anchor in the line qualifies; otherwise
                 ' only anchors flagged intension do.
-                If T_anchors >= 0 Or anchAllAnchors(BOLTcnt).intension = True Then
+                If T_anchors >= 0 Or anchAllAnchors(BOLTnum).intension = True Then
                     ACTBOLTcnt = ACTBOLTcnt + 1
 
                     ' Example: CXLEFT = 4, SX = 6 and column 2 give Ca1 = 10.
-                    Ca1 = CXLEFT + (co_l - 1) * SX
+                    Ca1 = CXLEFT + (col - 1) * SX
                     ' Rows are stored in ascending order, so entries 1 and ACTBOLTcnt are the end
                     ' anchors used for S1 and the end-anchor check. ACTBoltLabel and ACTBOLTarr
                     ' have indices 0 to 50, with one entry per qualifying anchor from index 1.
-                    ACTBOLTarr(ACTBOLTcnt) = ro_w
-                    ACTBoltLabel(ACTBOLTcnt) = BOLTcnt
-                    Tprop = Tprop - anchAllAnchors(BOLTcnt).T / 1000
+                    ACTBOLTarr(ACTBOLTcnt) = row
+                    ACTBoltLabel(ACTBOLTcnt) = BOLTnum
+                    Tprop = Tprop - anchAllAnchors(BOLTnum).T / 1000
                 End If
             Next
             If ACTBOLTcnt = 0 Then
-                co_l = co_l + 1
+                col = col + 1
             Else
                 Exit Do
             End If
         Loop
         If ACTBOLTcnt = 1 Then
-            ro_w = ACTBOLTarr(1)
-            Ca2_1 = CYTOP + (NROW - ro_w) * SY
-            Ca2_2 = CYBOTTOM + (ro_w - 1) * SY
+            row = ACTBOLTarr(1)
+            Ca2_1 = CYTOP + (NROW - row) * SY
+            Ca2_2 = CYBOTTOM + (row - 1) * SY
 
             ' A lone anchor's ca2 is the nearer of its top and bottom edge distances.
             Ca2 = Math.Min(Ca2_1, Ca2_2)
@@ -502,59 +502,59 @@ Module SideFaceNew
     ''' </summary>
     Public Sub CalculateTsfbR()
 
-        Dim ro_w, co_l As Integer
+        Dim row, col As Integer
 
         ACTBOLTcnt = 0
-        co_l = NCOL
+        col = NCOL
 
         Tprop = 0
         S1 = 0
 
         Do
-            For ro_w = 1 To NROW
+            For row = 1 To NROW
 
                 If arrtype = "Grid" Then
-                    BOLTcnt = co_l + (ro_w - 1) * NCOL
+                    BOLTnum = col + (row - 1) * NCOL
                 Else
-                    If co_l = 1 Then
-                        BOLTcnt = co_l + (ro_w - 1) * NCOL - Math.Max(0, ro_w - 2) * (NCOL - 2)
-                    ElseIf co_l > 1 And co_l < NCOL Then
-                        If ro_w = 1 Then
-                            BOLTcnt = co_l
-                        ElseIf ro_w = NROW Then
-                            BOLTcnt = 2 * (co_l + NROW - 2) + (NCOL - co_l)
+                    If col = 1 Then
+                        BOLTnum = col + (row - 1) * NCOL - Math.Max(0, row - 2) * (NCOL - 2)
+                    ElseIf col > 1 And col < NCOL Then
+                        If row = 1 Then
+                            BOLTnum = col
+                        ElseIf row = NROW Then
+                            BOLTnum = 2 * (col + NROW - 2) + (NCOL - col)
                         Else
                             Continue For
                         End If
-                    ElseIf co_l = NCOL Then
-                        If ro_w < NROW Then
-                            BOLTcnt = co_l + 2 * (ro_w - 1)
+                    ElseIf col = NCOL Then
+                        If row < NROW Then
+                            BOLTnum = col + 2 * (row - 1)
                         Else
-                            BOLTcnt = N
+                            BOLTnum = N
                         End If
                     End If
                 End If
 
-                If T_anchors >= 0 Or anchAllAnchors(BOLTcnt).intension = True Then
+                If T_anchors >= 0 Or anchAllAnchors(BOLTnum).intension = True Then
                     ACTBOLTcnt = ACTBOLTcnt + 1
 
-                    Ca1 = CXRIGHT + (NCOL - co_l) * SX
-                    ACTBOLTarr(ACTBOLTcnt) = ro_w
-                    ACTBoltLabel(ACTBOLTcnt) = BOLTcnt
-                    Tprop = Tprop - anchAllAnchors(BOLTcnt).T / 1000
+                    Ca1 = CXRIGHT + (NCOL - col) * SX
+                    ACTBOLTarr(ACTBOLTcnt) = row
+                    ACTBoltLabel(ACTBOLTcnt) = BOLTnum
+                    Tprop = Tprop - anchAllAnchors(BOLTnum).T / 1000
                 End If
             Next
 
             If ACTBOLTcnt = 0 Then
-                co_l = co_l - 1
+                col = col - 1
             Else
                 Exit Do
             End If
         Loop
         If ACTBOLTcnt = 1 Then
-            ro_w = ACTBOLTarr(1)
-            Ca2_1 = CYTOP + (NROW - ro_w) * SY
-            Ca2_2 = CYBOTTOM + (ro_w - 1) * SY
+            row = ACTBOLTarr(1)
+            Ca2_1 = CYTOP + (NROW - row) * SY
+            Ca2_2 = CYBOTTOM + (row - 1) * SY
 
             Ca2 = Math.Min(Ca2_1, Ca2_2)
         End If
@@ -570,52 +570,52 @@ Module SideFaceNew
     ''' </summary>
     Public Sub CalculateTsfbB()
 
-        Dim ro_w, co_l As Integer
+        Dim row, col As Integer
 
         ACTBOLTcnt = 0
-        ro_w = 1
+        row = 1
 
         Tprop = 0
         S1 = 0
 
         Do
-            For co_l = 1 To NCOL
+            For col = 1 To NCOL
                 If arrtype = "Grid" Then
-                    BOLTcnt = co_l + (ro_w - 1) * NCOL
+                    BOLTnum = col + (row - 1) * NCOL
                 Else
-                    If ro_w = 1 Then
-                        BOLTcnt = co_l
-                    ElseIf ro_w > 1 And ro_w < NROW Then
-                        If co_l = 1 Then
-                            BOLTcnt = NCOL + 2 * (ro_w - 2) + 1
-                        ElseIf co_l = NCOL Then
-                            BOLTcnt = NCOL + 2 * (ro_w - 2) + 2
+                    If row = 1 Then
+                        BOLTnum = col
+                    ElseIf row > 1 And row < NROW Then
+                        If col = 1 Then
+                            BOLTnum = NCOL + 2 * (row - 2) + 1
+                        ElseIf col = NCOL Then
+                            BOLTnum = NCOL + 2 * (row - 2) + 2
                         Else
                             Continue For
                         End If
-                    ElseIf ro_w = NROW Then
-                        BOLTcnt = NCOL + 2 * (NROW - 2) + co_l
+                    ElseIf row = NROW Then
+                        BOLTnum = NCOL + 2 * (NROW - 2) + col
                     End If
                 End If
-                If T_anchors >= 0 Or anchAllAnchors(BOLTcnt).intension = True Then
+                If T_anchors >= 0 Or anchAllAnchors(BOLTnum).intension = True Then
                     ACTBOLTcnt = ACTBOLTcnt + 1
 
-                    Ca1 = CYBOTTOM + (ro_w - 1) * SY
-                    ACTBOLTarr(ACTBOLTcnt) = co_l
-                    ACTBoltLabel(ACTBOLTcnt) = BOLTcnt
-                    Tprop = Tprop - anchAllAnchors(BOLTcnt).T / 1000
+                    Ca1 = CYBOTTOM + (row - 1) * SY
+                    ACTBOLTarr(ACTBOLTcnt) = col
+                    ACTBoltLabel(ACTBOLTcnt) = BOLTnum
+                    Tprop = Tprop - anchAllAnchors(BOLTnum).T / 1000
                 End If
             Next
             If ACTBOLTcnt = 0 Then
-                ro_w = ro_w + 1
+                row = row + 1
             Else
                 Exit Do
             End If
         Loop
         If ACTBOLTcnt = 1 Then
-            co_l = ACTBOLTarr(1)
-            Ca2_1 = CXRIGHT + (NCOL - co_l) * SX
-            Ca2_2 = CXLEFT + (co_l - 1) * SX
+            col = ACTBOLTarr(1)
+            Ca2_1 = CXRIGHT + (NCOL - col) * SX
+            Ca2_2 = CXLEFT + (col - 1) * SX
 
             Ca2 = Math.Min(Ca2_1, Ca2_2)
         End If
@@ -631,52 +631,52 @@ Module SideFaceNew
     ''' </summary>
     Public Sub CalculateTsfbT()
 
-        Dim ro_w, co_l As Integer
+        Dim row, col As Integer
 
         ACTBOLTcnt = 0
-        ro_w = NROW
+        row = NROW
 
         Tprop = 0
         S1 = 0
 
         Do
-            For co_l = 1 To NCOL
+            For col = 1 To NCOL
                 If arrtype = "Grid" Then
-                    BOLTcnt = co_l + (ro_w - 1) * NCOL
+                    BOLTnum = col + (row - 1) * NCOL
                 Else
-                    If ro_w = 1 Then
-                        BOLTcnt = co_l
-                    ElseIf ro_w > 1 And ro_w < NROW Then
-                        If co_l = 1 Then
-                            BOLTcnt = NCOL + 2 * (ro_w - 2) + 1
-                        ElseIf co_l = NCOL Then
-                            BOLTcnt = NCOL + 2 * (ro_w - 2) + 2
+                    If row = 1 Then
+                        BOLTnum = col
+                    ElseIf row > 1 And row < NROW Then
+                        If col = 1 Then
+                            BOLTnum = NCOL + 2 * (row - 2) + 1
+                        ElseIf col = NCOL Then
+                            BOLTnum = NCOL + 2 * (row - 2) + 2
                         Else
                             Continue For
                         End If
-                    ElseIf ro_w = NROW Then
-                        BOLTcnt = NCOL + 2 * (NROW - 2) + co_l
+                    ElseIf row = NROW Then
+                        BOLTnum = NCOL + 2 * (NROW - 2) + col
                     End If
                 End If
-                If T_anchors >= 0 Or anchAllAnchors(BOLTcnt).intension = True Then
+                If T_anchors >= 0 Or anchAllAnchors(BOLTnum).intension = True Then
                     ACTBOLTcnt = ACTBOLTcnt + 1
 
-                    Ca1 = CYTOP + (NROW - ro_w) * SY
-                    ACTBOLTarr(ACTBOLTcnt) = co_l
-                    ACTBoltLabel(ACTBOLTcnt) = BOLTcnt
-                    Tprop = Tprop - anchAllAnchors(BOLTcnt).T / 1000
+                    Ca1 = CYTOP + (NROW - row) * SY
+                    ACTBOLTarr(ACTBOLTcnt) = col
+                    ACTBoltLabel(ACTBOLTcnt) = BOLTnum
+                    Tprop = Tprop - anchAllAnchors(BOLTnum).T / 1000
                 End If
             Next
             If ACTBOLTcnt = 0 Then
-                ro_w = ro_w - 1
+                row = row - 1
             Else
                 Exit Do
             End If
         Loop
         If ACTBOLTcnt = 1 Then
-            co_l = ACTBOLTarr(1)
-            Ca2_1 = CXRIGHT + (NCOL - co_l) * SX
-            Ca2_2 = CXLEFT + (co_l - 1) * SX
+            col = ACTBOLTarr(1)
+            Ca2_1 = CXRIGHT + (NCOL - col) * SX
+            Ca2_2 = CXLEFT + (col - 1) * SX
 
             Ca2 = Math.Min(Ca2_1, Ca2_2)
         End If
