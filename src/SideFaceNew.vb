@@ -116,49 +116,49 @@ Module SideFaceNew
                 ' and the one with the higher load-to-strength ratio governs.
                 If lowers1 > 6 * Ca1 Then
 
-                    Dim T_anch1 = -anchAllAnchors(ACTBoltLabel(ACTBOLTcnt)).T / 1000
-                    Dim ROW_tempss, ROW_yy As Integer
-                    Dim CA_tmps, edgeF_2, edgeF_2L, NsbgL, NsbgR, CA_tmpsL As Single
-                    Dim T_anch2 As Double
+                    Dim T_last = -anchAllAnchors(ACTBoltLabel(ACTBOLTcnt)).T / 1000
+                    Dim pos_last, pos_first As Integer
+                    Dim ca2_last, edgeF_last, edgeF_first, Nsbg_first, Nsbg_last, ca2_first As Single
+                    Dim T_first As Double
                     ' An end anchor with no orthogonal edge within 3 ca1 keeps the full strength.
-                    NsbgR = Nsb : NsbgL = Nsb : edgeF_2 = 1 : edgeF_2L = 1
-                    ROW_tempss = ACTBOLTarr(ACTBOLTcnt)
+                    Nsbg_last = Nsb : Nsbg_first = Nsb : edgeF_last = 1 : edgeF_first = 1
+                    pos_last = ACTBOLTarr(ACTBOLTcnt)
 
                     ' For the last qualifying anchor, this is the distance to the top edge
                     ' (left/right scans) or the right edge (top/bottom scans). Rows and columns
                     ' count up from 1 at the bottom and left. Example: CYTOP = 4, NROW = 4, row 3,
                     ' SY = 6 gives 4 + 1·6 = 10.
-                    If xy = 1 Or xy = 2 Then CA_tmps = CYTOP + (NROW - ROW_tempss) * SY
-                    If xy = 3 Or xy = 4 Then CA_tmps = CXRIGHT + (NCOL - ROW_tempss) * SX
-                    If CA_tmps < 3 * Ca1 Then
-                        edgeF_2 = Math.Max(0.5, Math.Min(0.25 * (1 + CA_tmps / Ca1), 1))
-                        NsbgR = Nsb * edgeF_2
+                    If xy = 1 Or xy = 2 Then ca2_last = CYTOP + (NROW - pos_last) * SY
+                    If xy = 3 Or xy = 4 Then ca2_last = CXRIGHT + (NCOL - pos_last) * SX
+                    If ca2_last < 3 * Ca1 Then
+                        edgeF_last = Math.Max(0.5, Math.Min(0.25 * (1 + ca2_last / Ca1), 1))
+                        Nsbg_last = Nsb * edgeF_last
                     End If
 
-                    T_anch2 = -anchAllAnchors(ACTBoltLabel(1)).T / 1000
-                    ROW_yy = ACTBOLTarr(1)
+                    T_first = -anchAllAnchors(ACTBoltLabel(1)).T / 1000
+                    pos_first = ACTBOLTarr(1)
 
                     ' For the first qualifying anchor, this is the distance to the bottom or left
                     ' edge. Example: CYBOTTOM = 3, row 2, SY = 6 gives 9.
-                    If xy = 1 Or xy = 2 Then CA_tmpsL = CYBOTTOM + (ROW_yy - 1) * SY
-                    If xy = 3 Or xy = 4 Then CA_tmpsL = CXLEFT + (ROW_yy - 1) * SX
+                    If xy = 1 Or xy = 2 Then ca2_first = CYBOTTOM + (pos_first - 1) * SY
+                    If xy = 3 Or xy = 4 Then ca2_first = CXLEFT + (pos_first - 1) * SX
 
-                    If CA_tmpsL < 3 * Ca1 Then
-                        edgeF_2L = Math.Max(0.5, Math.Min(0.25 * (1 + CA_tmpsL / Ca1), 1))
-                        NsbgL = Nsb * edgeF_2L
+                    If ca2_first < 3 * Ca1 Then
+                        edgeF_first = Math.Max(0.5, Math.Min(0.25 * (1 + ca2_first / Ca1), 1))
+                        Nsbg_first = Nsb * edgeF_first
                     End If
                     ' The two tests are complements, so exactly one end anchor is taken.
-                    If T_anch1 / NsbgR >= T_anch2 / NsbgL Then
-                        Tprop = T_anch1
-                        Nsbg = NsbgR
-                        Ca2 = CA_tmps
-                        edgeF_1 = edgeF_2
+                    If T_last / Nsbg_last >= T_first / Nsbg_first Then
+                        Tprop = T_last
+                        Nsbg = Nsbg_last
+                        Ca2 = ca2_last
+                        edgeF_1 = edgeF_last
                     End If
-                    If T_anch1 / NsbgR < T_anch2 / NsbgL Then
-                        Tprop = T_anch2
-                        Nsbg = NsbgL
-                        Ca2 = CA_tmpsL
-                        edgeF_1 = edgeF_2L
+                    If T_last / Nsbg_last < T_first / Nsbg_first Then
+                        Tprop = T_first
+                        Nsbg = Nsbg_first
+                        Ca2 = ca2_first
+                        edgeF_1 = edgeF_first
                     End If
 
                 End If
