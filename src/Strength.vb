@@ -50,7 +50,7 @@ Module Strength
 
         If WriteOutput = 0 Then
 
-            Dim cc As Integer = 0
+            Dim n_loads As Integer = 0
 
 
             If iftension = True Then
@@ -67,7 +67,7 @@ Module Strength
                 ' utilization index 0.
                 tension = tensiontable(tenfailmode - 1)
 
-                cc = cc + 1
+                n_loads = n_loads + 1
 
             End If
 
@@ -75,20 +75,20 @@ Module Strength
             If ifshearx = True Then
                 shearxfailmode = util_xstrength.ToList().IndexOf(util_xstrength.Max)
                 shearx = sheartable(shearxfailmode - 1)
-                cc = cc + 1
+                n_loads = n_loads + 1
             End If
 
             If ifsheary = True Then
                 shearyfailmode = util_ystrength.ToList().IndexOf(util_ystrength.Max)
                 sheary = sheartabley(shearyfailmode - 1)
-                cc = cc + 1
+                n_loads = n_loads + 1
             End If
 
 
             ' With two or more active loads, the ratio is the sum of each maximum utilization
             ' raised to 1.67, e.g. 0.60 and 0.50 give 0.43 + 0.31 = 0.74. All three maxima are
             ' summed whichever loads are active. -1 marks "no interaction check".
-            If cc > 1 Then
+            If n_loads > 1 Then
                 interaction = Math.Pow(util_strength.Max, 1.67) + Math.Pow(util_xstrength.Max, 1.67) + Math.Pow(util_ystrength.Max, 1.67)
             Else
                 interaction = -1
@@ -109,7 +109,7 @@ Module Strength
         If WriteOutput = 1 Then
 
 
-            Dim cc As Integer = 0
+            Dim n_loads As Integer = 0
 
             If iftension = True Then
                 tenfailmode = util_strength.ToList().IndexOf(util_strength.Max)
@@ -122,7 +122,7 @@ Module Strength
                 ' kips. This is the numerator printed in the interaction lines.
                 tempTen = Math.Abs(util_strength(tenfailmode) * tensiontable(tenfailmode - 1))
 
-                cc = cc + 1
+                n_loads = n_loads + 1
 
             End If
 
@@ -130,17 +130,17 @@ Module Strength
             If ifshearx = True Then
                 shearxfailmode = util_xstrength.ToList().IndexOf(util_xstrength.Max)
                 tempVx = Math.Abs(util_xstrength(shearxfailmode) * sheartable(shearxfailmode - 1))
-                cc = cc + 1
+                n_loads = n_loads + 1
             End If
 
             If ifsheary = True Then
                 shearyfailmode = util_ystrength.ToList().IndexOf(util_ystrength.Max)
                 tempVy = Math.Abs(util_ystrength(shearyfailmode) * sheartabley(shearyfailmode - 1))
-                cc = cc + 1
+                n_loads = n_loads + 1
             End If
 
 
-            If cc > 1 Then
+            If n_loads > 1 Then
                 interaction = Math.Pow(util_strength.Max, 1.67) + Math.Pow(util_xstrength.Max, 1.67) + Math.Pow(util_ystrength.Max, 1.67)
             Else
                 interaction = -1
@@ -281,7 +281,7 @@ Module Strength
             End If
 
 
-            ' This condition holds exactly when cc > 1, so interaction is never -1 inside this
+            ' This condition holds exactly when n_loads > 1, so interaction is never -1 inside this
             ' block.
             If (iftension And ifshearx) Or (iftension And ifsheary) Or (ifshearx And ifsheary) Then
 
