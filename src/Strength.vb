@@ -12,9 +12,9 @@ Module Strength
     ''' These demands are set only in pass 1 and only when their load is active. As module fields
     ''' they keep their values between calls.
     ''' </summary>
-    Dim tempVx As Single
-    Dim tempVy As Single
-    Dim tempTen As Single
+    Dim demandVx As Single
+    Dim demandVy As Single
+    Dim demandTen As Single
 
     ''' <summary>
     ''' These hold the index of the governing mode in the utilization arrays and last across calls.
@@ -120,7 +120,7 @@ Module Strength
 
                 ' Utilization times strength gives back the demand, e.g. 0.80 × 12.50 kips = 10.00
                 ' kips. This is the numerator printed in the interaction lines.
-                tempTen = Math.Abs(util_strength(tenfailmode) * tensiontable(tenfailmode - 1))
+                demandTen = Math.Abs(util_strength(tenfailmode) * tensiontable(tenfailmode - 1))
 
                 n_loads = n_loads + 1
 
@@ -129,13 +129,13 @@ Module Strength
 
             If ifshearx = True Then
                 shearxfailmode = util_xstrength.ToList().IndexOf(util_xstrength.Max)
-                tempVx = Math.Abs(util_xstrength(shearxfailmode) * sheartable(shearxfailmode - 1))
+                demandVx = Math.Abs(util_xstrength(shearxfailmode) * sheartable(shearxfailmode - 1))
                 n_loads = n_loads + 1
             End If
 
             If ifsheary = True Then
                 shearyfailmode = util_ystrength.ToList().IndexOf(util_ystrength.Max)
-                tempVy = Math.Abs(util_ystrength(shearyfailmode) * sheartabley(shearyfailmode - 1))
+                demandVy = Math.Abs(util_ystrength(shearyfailmode) * sheartabley(shearyfailmode - 1))
                 n_loads = n_loads + 1
             End If
 
@@ -336,15 +336,15 @@ Module Strength
                     ' Each bracket shows demand over strength rounded to two decimals. Recomputing
                     ' from these printed figures can differ slightly from the interaction value
                     ' below.
-                    Output.simp_regsupreg(simpdoc, simppage, simp_gfx, "[" & Format(tempTen, "###########0.00") & "/" & Format(tension, "###########0.00") & "]", "5/3")
-                    Output.regsupreg(doc, page, gfx, "[" & Format(tempTen, "###########0.00") & "/" & Format(tension, "###########0.00") & "]", "5/3")
+                    Output.simp_regsupreg(simpdoc, simppage, simp_gfx, "[" & Format(demandTen, "###########0.00") & "/" & Format(tension, "###########0.00") & "]", "5/3")
+                    Output.regsupreg(doc, page, gfx, "[" & Format(demandTen, "###########0.00") & "/" & Format(tension, "###########0.00") & "]", "5/3")
 
-                    Output.simp_regsupreg(simpdoc, simppage, simp_gfx, " + [" & Format(tempVx, "###########0.00") & "/" & Format(shearx, "###########0.00") & "]", "5/3")
-                    Output.regsupreg(doc, page, gfx, " + [" & Format(tempVx, "###########0.00") & "/" & Format(shearx, "###########0.00") & "]", "5/3")
-                    Output.simp_regsupreg(simpdoc, simppage, simp_gfx, " + [" & Format(tempVy, "###########0.00") & "/" & Format(sheary, "###########0.00") & "]", "5/3")
+                    Output.simp_regsupreg(simpdoc, simppage, simp_gfx, " + [" & Format(demandVx, "###########0.00") & "/" & Format(shearx, "###########0.00") & "]", "5/3")
+                    Output.regsupreg(doc, page, gfx, " + [" & Format(demandVx, "###########0.00") & "/" & Format(shearx, "###########0.00") & "]", "5/3")
+                    Output.simp_regsupreg(simpdoc, simppage, simp_gfx, " + [" & Format(demandVy, "###########0.00") & "/" & Format(sheary, "###########0.00") & "]", "5/3")
                     Output.simp_NewLine(simpdoc, simppage, simp_gfx)
 
-                    Output.regsupreg(doc, page, gfx, " + [" & Format(tempVy, "###########0.00") & "/" & Format(sheary, "###########0.00") & "]", "5/3")
+                    Output.regsupreg(doc, page, gfx, " + [" & Format(demandVy, "###########0.00") & "/" & Format(sheary, "###########0.00") & "]", "5/3")
                     Output.NewLine(doc, page, gfx)
 
                 ElseIf iftension And ifshearx Then
@@ -374,12 +374,12 @@ Module Strength
                     Output.shift_x(125)
                     Output.reg(doc, page, gfx, "=")
 
-                    Output.simp_regsupreg(simpdoc, simppage, simp_gfx, "[" & Format(tempTen, "###########0.00") & "/" & Format(tension, "###########0.00") & "]", "5/3")
-                    Output.regsupreg(doc, page, gfx, "[" & Format(tempTen, "###########0.00") & "/" & Format(tension, "###########0.00") & "]", "5/3")
-                    Output.simp_regsupreg(simpdoc, simppage, simp_gfx, " + [" & Format(tempVx, "###########0.00") & "/" & Format(shearx, "###########0.00") & "]", "5/3")
+                    Output.simp_regsupreg(simpdoc, simppage, simp_gfx, "[" & Format(demandTen, "###########0.00") & "/" & Format(tension, "###########0.00") & "]", "5/3")
+                    Output.regsupreg(doc, page, gfx, "[" & Format(demandTen, "###########0.00") & "/" & Format(tension, "###########0.00") & "]", "5/3")
+                    Output.simp_regsupreg(simpdoc, simppage, simp_gfx, " + [" & Format(demandVx, "###########0.00") & "/" & Format(shearx, "###########0.00") & "]", "5/3")
                     Output.simp_NewLine(simpdoc, simppage, simp_gfx)
 
-                    Output.regsupreg(doc, page, gfx, " + [" & Format(tempVx, "###########0.00") & "/" & Format(shearx, "###########0.00") & "]", "5/3")
+                    Output.regsupreg(doc, page, gfx, " + [" & Format(demandVx, "###########0.00") & "/" & Format(shearx, "###########0.00") & "]", "5/3")
                     Output.NewLine(doc, page, gfx)
 
                 ElseIf iftension And ifsheary Then
@@ -409,12 +409,12 @@ Module Strength
                     Output.shift_x(125)
                     Output.reg(doc, page, gfx, "=")
 
-                    Output.simp_regsupreg(simpdoc, simppage, simp_gfx, "[" & Format(tempTen, "###########0.00") & "/" & Format(tension, "###########0.00") & "]", "5/3")
-                    Output.regsupreg(doc, page, gfx, "[" & Format(tempTen, "###########0.00") & "/" & Format(tension, "###########0.00") & "]", "5/3")
-                    Output.simp_regsupreg(simpdoc, simppage, simp_gfx, " + [" & Format(tempVy, "###########0.00") & "/" & Format(sheary, "###########0.00") & "]", "5/3")
+                    Output.simp_regsupreg(simpdoc, simppage, simp_gfx, "[" & Format(demandTen, "###########0.00") & "/" & Format(tension, "###########0.00") & "]", "5/3")
+                    Output.regsupreg(doc, page, gfx, "[" & Format(demandTen, "###########0.00") & "/" & Format(tension, "###########0.00") & "]", "5/3")
+                    Output.simp_regsupreg(simpdoc, simppage, simp_gfx, " + [" & Format(demandVy, "###########0.00") & "/" & Format(sheary, "###########0.00") & "]", "5/3")
                     Output.simp_NewLine(simpdoc, simppage, simp_gfx)
 
-                    Output.regsupreg(doc, page, gfx, " + [" & Format(tempVy, "###########0.00") & "/" & Format(sheary, "###########0.00") & "]", "5/3")
+                    Output.regsupreg(doc, page, gfx, " + [" & Format(demandVy, "###########0.00") & "/" & Format(sheary, "###########0.00") & "]", "5/3")
                     Output.NewLine(doc, page, gfx)
 
                 ElseIf ifshearx And ifsheary Then
@@ -444,12 +444,12 @@ Module Strength
                     Output.shift_x(125)
                     Output.reg(doc, page, gfx, "=")
 
-                    Output.simp_regsupreg(simpdoc, simppage, simp_gfx, "[" & Format(tempVx, "###########0.00") & "/" & Format(shearx, "###########0.00") & "]", "5/3")
-                    Output.regsupreg(doc, page, gfx, "[" & Format(tempVx, "###########0.00") & "/" & Format(shearx, "###########0.00") & "]", "5/3")
-                    Output.simp_regsupreg(simpdoc, simppage, simp_gfx, " + [" & Format(tempVy, "###########0.00") & "/" & Format(sheary, "###########0.00") & "]", "5/3")
+                    Output.simp_regsupreg(simpdoc, simppage, simp_gfx, "[" & Format(demandVx, "###########0.00") & "/" & Format(shearx, "###########0.00") & "]", "5/3")
+                    Output.regsupreg(doc, page, gfx, "[" & Format(demandVx, "###########0.00") & "/" & Format(shearx, "###########0.00") & "]", "5/3")
+                    Output.simp_regsupreg(simpdoc, simppage, simp_gfx, " + [" & Format(demandVy, "###########0.00") & "/" & Format(sheary, "###########0.00") & "]", "5/3")
                     Output.simp_NewLine(simpdoc, simppage, simp_gfx)
 
-                    Output.regsupreg(doc, page, gfx, " + [" & Format(tempVy, "###########0.00") & "/" & Format(sheary, "###########0.00") & "]", "5/3")
+                    Output.regsupreg(doc, page, gfx, " + [" & Format(demandVy, "###########0.00") & "/" & Format(sheary, "###########0.00") & "]", "5/3")
                     Output.NewLine(doc, page, gfx)
 
                 End If
