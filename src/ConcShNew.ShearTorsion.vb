@@ -58,7 +58,7 @@ Partial Public Module ConcShNew
         Dim IND As Integer
         Dim Tu_avail As Single
         Dim Xcg_1, Ycg_1, sum_xa, Xcg_n_max, Xcg_n_min, Ycg_n_max, Ycg_n_min As Single
-        Dim N_start As Integer
+        Dim n_loaded As Integer
         IND = 1
         If (arrtype = "Perimeter") Then
             For m = 1 To nrow1
@@ -88,7 +88,7 @@ Partial Public Module ConcShNew
         End If
         x_sum = 0.0
         y_sum = 0.0
-        N_start = 0
+        n_loaded = 0
         ' Each anchor first takes an equal share of the direct shear. x_sum and y_sum sum
         ' coordinates here, not loads, to find the group centroid.
         For IND = 1 To anchshearBO.Count - 1
@@ -155,7 +155,7 @@ Partial Public Module ConcShNew
             If (direction = "xpos") Then
                 If (anchshearBO(IND).V_x >= 0) Then
                     V_applied = V_applied + anchshearBO(IND).V_x
-                    N_start = N_start + 1
+                    n_loaded = n_loaded + 1
                     x_sum = x_sum + anchshearBO(IND).x
                     y_sum = y_sum + anchshearBO(IND).y
                     If (anchshearBO(IND).x >= Xcg_n_max) Then Xcg_n_max = anchshearBO(IND).x
@@ -170,7 +170,7 @@ Partial Public Module ConcShNew
             If (direction = "xneg") Then
                 If (anchshearBO(IND).V_x < 0) Then
                     V_applied = V_applied + anchshearBO(IND).V_x
-                    N_start = N_start + 1
+                    n_loaded = n_loaded + 1
                     x_sum = x_sum + anchshearBO(IND).x
                     y_sum = y_sum + anchshearBO(IND).y
                     If (anchshearBO(IND).x >= Xcg_n_max) Then Xcg_n_max = anchshearBO(IND).x
@@ -183,7 +183,7 @@ Partial Public Module ConcShNew
             If (direction = "ypos") Then
                 If (anchshearBO(IND).V_y >= 0) Then
                     V_applied = V_applied + anchshearBO(IND).V_y
-                    N_start = N_start + 1
+                    n_loaded = n_loaded + 1
                     x_sum = x_sum + anchshearBO(IND).x
                     y_sum = y_sum + anchshearBO(IND).y
                     If (anchshearBO(IND).x >= Xcg_n_max) Then Xcg_n_max = anchshearBO(IND).x
@@ -196,7 +196,7 @@ Partial Public Module ConcShNew
             If (direction = "yneg") Then
                 If (anchshearBO(IND).V_y < 0) Then
                     V_applied = V_applied + anchshearBO(IND).V_y
-                    N_start = N_start + 1
+                    n_loaded = n_loaded + 1
                     x_sum = x_sum + anchshearBO(IND).x
                     y_sum = y_sum + anchshearBO(IND).y
                     If (anchshearBO(IND).x >= Xcg_n_max) Then Xcg_n_max = anchshearBO(IND).x
@@ -216,8 +216,8 @@ Partial Public Module ConcShNew
 
         ' The centroid is now that of the loaded set only, and sum_xa is reused as the moment of
         ' the loaded shear about it.
-        Xcg_1 = x_sum / N_start
-        Ycg_1 = y_sum / N_start
+        Xcg_1 = x_sum / n_loaded
+        Ycg_1 = y_sum / n_loaded
         sum_xa = 0.0
         V_line = 0.0
         V_line21 = 0.0
