@@ -38,7 +38,7 @@ Partial Public Module ConcShNew
         End If
         Dim m, n As Integer
         If arrtype = "Grid" Then
-            i1_max = nrow1 * ncol1 'the numbers of studs in the group (circular pattern)
+            i1_max = nrow1 * ncol1 'the numbers of studs in the group (grid pattern)
         ElseIf arrtype = "Perimeter" Then
             i1_max = nrow1 * ncol1 - (nrow1 - 2) * (ncol1 - 2) 'the numbers of studs in the group (perimeter pattern)
             ' A partial group with fewer rows than the full layout never reaches the far edge row,
