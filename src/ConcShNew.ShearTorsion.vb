@@ -38,7 +38,7 @@ Partial Public Module ConcShNew
         End If
         Dim m, n As Integer
         If arrtype = "Grid" Then
-            i1_max = nrow1 * ncol1 'the numbers of studs in the group (circular pattern)
+            i1_max = nrow1 * ncol1 'the numbers of studs in the group (grid pattern)
         ElseIf arrtype = "Perimeter" Then
             i1_max = nrow1 * ncol1 - (nrow1 - 2) * (ncol1 - 2) 'the numbers of studs in the group (perimeter pattern)
             ' A partial group with fewer rows than the full layout never reaches the far edge row,
@@ -53,12 +53,12 @@ Partial Public Module ConcShNew
         ' Slot 0 stays unused and anchors occupy 1 to i1_max, which is why every loop runs to
         ' Count - 1.
         ReDim anchshearBO(i1_max)
-        Dim Vx_sum As Single
-        Dim Vy_sum As Single
+        Dim x_sum As Single
+        Dim y_sum As Single
         Dim IND As Integer
         Dim Tu_avail As Single
         Dim Xcg_1, Ycg_1, sum_xa, Xcg_n_max, Xcg_n_min, Ycg_n_max, Ycg_n_min As Single
-        Dim N_start As Integer
+        Dim n_loaded As Integer
         IND = 1
         If (arrtype = "Perimeter") Then
             For m = 1 To nrow1
@@ -86,19 +86,19 @@ Partial Public Module ConcShNew
                 Next
             Next
         End If
-        Vx_sum = 0.0
-        Vy_sum = 0.0
-        N_start = 0
-        ' Each anchor first takes an equal share of the direct shear. Vx_sum and Vy_sum sum
+        x_sum = 0.0
+        y_sum = 0.0
+        n_loaded = 0
+        ' Each anchor first takes an equal share of the direct shear. x_sum and y_sum sum
         ' coordinates here, not loads, to find the group centroid.
         For IND = 1 To anchshearBO.Count - 1
             anchshearBO(IND).V_x = VX / (anchshearBO.Count - 1)
             anchshearBO(IND).V_y = VY / (anchshearBO.Count - 1)
-            Vx_sum = Vx_sum + anchshearBO(IND).x
-            Vy_sum = Vy_sum + anchshearBO(IND).y
+            x_sum = x_sum + anchshearBO(IND).x
+            y_sum = y_sum + anchshearBO(IND).y
         Next
-        Xcg_1 = Vx_sum / (anchshearBO.Count - 1)
-        Ycg_1 = Vy_sum / (anchshearBO.Count - 1)
+        Xcg_1 = x_sum / (anchshearBO.Count - 1)
+        Ycg_1 = y_sum / (anchshearBO.Count - 1)
         ' Moment of the shear about the group centroid, counterclockwise positive. VX acting at
         ' height eccnytemp adds -VX*(eccnytemp - Ycg_1), and VY acting at eccnxtemp adds
         ' +VY*(eccnxtemp - Xcg_1). Only the shear in the checked direction enters.
@@ -124,8 +124,8 @@ Partial Public Module ConcShNew
         Xcg_n_min = 1000
         Ycg_n_max = -1000
         Ycg_n_min = 1000
-        Vx_sum = 0.0
-        Vy_sum = 0.0
+        x_sum = 0.0
+        y_sum = 0.0
         Vx_max_temp = 0.0
         Vy_max_temp = 0.0
         For IND = 1 To anchshearBO.Count - 1
@@ -155,9 +155,9 @@ Partial Public Module ConcShNew
             If (direction = "xpos") Then
                 If (anchshearBO(IND).V_x >= 0) Then
                     V_applied = V_applied + anchshearBO(IND).V_x
-                    N_start = N_start + 1
-                    Vx_sum = Vx_sum + anchshearBO(IND).x
-                    Vy_sum = Vy_sum + anchshearBO(IND).y
+                    n_loaded = n_loaded + 1
+                    x_sum = x_sum + anchshearBO(IND).x
+                    y_sum = y_sum + anchshearBO(IND).y
                     If (anchshearBO(IND).x >= Xcg_n_max) Then Xcg_n_max = anchshearBO(IND).x
                     If (anchshearBO(IND).x < Xcg_n_min) Then Xcg_n_min = anchshearBO(IND).x
                     If (anchshearBO(IND).y >= Ycg_n_max) Then Ycg_n_max = anchshearBO(IND).y
@@ -170,9 +170,9 @@ Partial Public Module ConcShNew
             If (direction = "xneg") Then
                 If (anchshearBO(IND).V_x < 0) Then
                     V_applied = V_applied + anchshearBO(IND).V_x
-                    N_start = N_start + 1
-                    Vx_sum = Vx_sum + anchshearBO(IND).x
-                    Vy_sum = Vy_sum + anchshearBO(IND).y
+                    n_loaded = n_loaded + 1
+                    x_sum = x_sum + anchshearBO(IND).x
+                    y_sum = y_sum + anchshearBO(IND).y
                     If (anchshearBO(IND).x >= Xcg_n_max) Then Xcg_n_max = anchshearBO(IND).x
                     If (anchshearBO(IND).x < Xcg_n_min) Then Xcg_n_min = anchshearBO(IND).x
                     If (anchshearBO(IND).y >= Ycg_n_max) Then Ycg_n_max = anchshearBO(IND).y
@@ -183,9 +183,9 @@ Partial Public Module ConcShNew
             If (direction = "ypos") Then
                 If (anchshearBO(IND).V_y >= 0) Then
                     V_applied = V_applied + anchshearBO(IND).V_y
-                    N_start = N_start + 1
-                    Vx_sum = Vx_sum + anchshearBO(IND).x
-                    Vy_sum = Vy_sum + anchshearBO(IND).y
+                    n_loaded = n_loaded + 1
+                    x_sum = x_sum + anchshearBO(IND).x
+                    y_sum = y_sum + anchshearBO(IND).y
                     If (anchshearBO(IND).x >= Xcg_n_max) Then Xcg_n_max = anchshearBO(IND).x
                     If (anchshearBO(IND).x < Xcg_n_min) Then Xcg_n_min = anchshearBO(IND).x
                     If (anchshearBO(IND).y >= Ycg_n_max) Then Ycg_n_max = anchshearBO(IND).y
@@ -196,9 +196,9 @@ Partial Public Module ConcShNew
             If (direction = "yneg") Then
                 If (anchshearBO(IND).V_y < 0) Then
                     V_applied = V_applied + anchshearBO(IND).V_y
-                    N_start = N_start + 1
-                    Vx_sum = Vx_sum + anchshearBO(IND).x
-                    Vy_sum = Vy_sum + anchshearBO(IND).y
+                    n_loaded = n_loaded + 1
+                    x_sum = x_sum + anchshearBO(IND).x
+                    y_sum = y_sum + anchshearBO(IND).y
                     If (anchshearBO(IND).x >= Xcg_n_max) Then Xcg_n_max = anchshearBO(IND).x
                     If (anchshearBO(IND).x < Xcg_n_min) Then Xcg_n_min = anchshearBO(IND).x
                     If (anchshearBO(IND).y >= Ycg_n_max) Then Ycg_n_max = anchshearBO(IND).y
@@ -216,8 +216,8 @@ Partial Public Module ConcShNew
 
         ' The centroid is now that of the loaded set only, and sum_xa is reused as the moment of
         ' the loaded shear about it.
-        Xcg_1 = Vx_sum / N_start
-        Ycg_1 = Vy_sum / N_start
+        Xcg_1 = x_sum / n_loaded
+        Ycg_1 = y_sum / n_loaded
         sum_xa = 0.0
         V_line = 0.0
         V_line21 = 0.0
@@ -225,17 +225,17 @@ Partial Public Module ConcShNew
         NLine2 = 0
         NLine11 = 0
         NLine12 = 0
-        Dim Xc1_n_max, Xc1_n_min, Yc1_n_max, Yc1_n_min, Xc2_n_max, Xc2_n_min As Single
-        Xc1_n_max = -1000
-        Xc1_n_min = 1000
-        Yc1_n_max = -1000
-        Yc1_n_min = 1000
-        Xc2_n_max = -1000
-        Xc2_n_min = 1000
+        Dim front_max, front_min, side1_max, side1_min, side2_max, side2_min As Single
+        front_max = -1000
+        front_min = 1000
+        side1_max = -1000
+        side1_min = 1000
+        side2_max = -1000
+        side2_min = 1000
         ' The front line is the outermost loaded row in the load direction: the largest x for xpos
         ' and the smallest for xneg, and likewise for y. The side lines are the loaded rows at the
-        ' two extremes across it. For y directions the Xc1, Yc1 and Xc2 pairs hold the other
-        ' coordinate than their names show.
+        ' two extremes across it. The front, side1 and side2 pairs hold the extent of each line
+        ' along it.
         For IND = 1 To anchshearBO.Count - 1
             If (direction = "xpos") Then
                 If (anchshearBO(IND).V_x >= 0) Then
@@ -243,20 +243,20 @@ Partial Public Module ConcShNew
                     If (anchshearBO(IND).x = Xcg_n_max) Then
                         NLine2 = NLine2 + 1
                         V_line = V_line + anchshearBO(IND).V_x
-                        If (anchshearBO(IND).y >= Xc1_n_max) Then Xc1_n_max = anchshearBO(IND).y
-                        If (anchshearBO(IND).y < Xc1_n_min) Then Xc1_n_min = anchshearBO(IND).y
+                        If (anchshearBO(IND).y >= front_max) Then front_max = anchshearBO(IND).y
+                        If (anchshearBO(IND).y < front_min) Then front_min = anchshearBO(IND).y
                     End If
                     If (anchshearBO(IND).y = Ycg_n_max) Then
                         NLine11 = NLine11 + 1
                         V_line21 = V_line21 + anchshearBO(IND).V_x
-                        If (anchshearBO(IND).x >= Yc1_n_max) Then Yc1_n_max = anchshearBO(IND).x
-                        If (anchshearBO(IND).x < Yc1_n_min) Then Yc1_n_min = anchshearBO(IND).x
+                        If (anchshearBO(IND).x >= side1_max) Then side1_max = anchshearBO(IND).x
+                        If (anchshearBO(IND).x < side1_min) Then side1_min = anchshearBO(IND).x
                     End If
                     If (anchshearBO(IND).y = Ycg_n_min) Then
                         NLine12 = NLine12 + 1
                         V_line22 = V_line22 + anchshearBO(IND).V_x
-                        If (anchshearBO(IND).x >= Xc2_n_max) Then Xc2_n_max = anchshearBO(IND).x
-                        If (anchshearBO(IND).x < Xc2_n_min) Then Xc2_n_min = anchshearBO(IND).x
+                        If (anchshearBO(IND).x >= side2_max) Then side2_max = anchshearBO(IND).x
+                        If (anchshearBO(IND).x < side2_min) Then side2_min = anchshearBO(IND).x
                     End If
                 End If
             End If
@@ -266,20 +266,20 @@ Partial Public Module ConcShNew
                     If (anchshearBO(IND).x = Xcg_n_min) Then
                         NLine2 = NLine2 + 1
                         V_line = V_line + anchshearBO(IND).V_x
-                        If (anchshearBO(IND).y >= Xc1_n_max) Then Xc1_n_max = anchshearBO(IND).y
-                        If (anchshearBO(IND).y < Xc1_n_min) Then Xc1_n_min = anchshearBO(IND).y
+                        If (anchshearBO(IND).y >= front_max) Then front_max = anchshearBO(IND).y
+                        If (anchshearBO(IND).y < front_min) Then front_min = anchshearBO(IND).y
                     End If
                     If (anchshearBO(IND).y = Ycg_n_max) Then
                         NLine11 = NLine11 + 1
                         V_line21 = V_line21 + anchshearBO(IND).V_x
-                        If (anchshearBO(IND).x >= Yc1_n_max) Then Yc1_n_max = anchshearBO(IND).x
-                        If (anchshearBO(IND).x < Yc1_n_min) Then Yc1_n_min = anchshearBO(IND).x
+                        If (anchshearBO(IND).x >= side1_max) Then side1_max = anchshearBO(IND).x
+                        If (anchshearBO(IND).x < side1_min) Then side1_min = anchshearBO(IND).x
                     End If
                     If (anchshearBO(IND).y = Ycg_n_min) Then
                         NLine12 = NLine12 + 1
                         V_line22 = V_line22 + anchshearBO(IND).V_x
-                        If (anchshearBO(IND).x >= Xc2_n_max) Then Xc2_n_max = anchshearBO(IND).x
-                        If (anchshearBO(IND).x < Xc2_n_min) Then Xc2_n_min = anchshearBO(IND).x
+                        If (anchshearBO(IND).x >= side2_max) Then side2_max = anchshearBO(IND).x
+                        If (anchshearBO(IND).x < side2_min) Then side2_min = anchshearBO(IND).x
                     End If
                 End If
             End If
@@ -289,20 +289,20 @@ Partial Public Module ConcShNew
                     If (anchshearBO(IND).y = Ycg_n_max) Then
                         NLine2 = NLine2 + 1
                         V_line = V_line + anchshearBO(IND).V_y
-                        If (anchshearBO(IND).x >= Xc1_n_max) Then Xc1_n_max = anchshearBO(IND).x
-                        If (anchshearBO(IND).x < Xc1_n_min) Then Xc1_n_min = anchshearBO(IND).x
+                        If (anchshearBO(IND).x >= front_max) Then front_max = anchshearBO(IND).x
+                        If (anchshearBO(IND).x < front_min) Then front_min = anchshearBO(IND).x
                     End If
                     If (anchshearBO(IND).x = Xcg_n_max) Then
                         NLine11 = NLine11 + 1
                         V_line21 = V_line21 + anchshearBO(IND).V_y
-                        If (anchshearBO(IND).y >= Yc1_n_max) Then Yc1_n_max = anchshearBO(IND).y
-                        If (anchshearBO(IND).y < Yc1_n_min) Then Yc1_n_min = anchshearBO(IND).y
+                        If (anchshearBO(IND).y >= side1_max) Then side1_max = anchshearBO(IND).y
+                        If (anchshearBO(IND).y < side1_min) Then side1_min = anchshearBO(IND).y
                     End If
                     If (anchshearBO(IND).x = Xcg_n_min) Then
                         NLine12 = NLine12 + 1
                         V_line22 = V_line22 + anchshearBO(IND).V_y
-                        If (anchshearBO(IND).y >= Xc2_n_max) Then Xc2_n_max = anchshearBO(IND).y
-                        If (anchshearBO(IND).y < Xc2_n_min) Then Xc2_n_min = anchshearBO(IND).y
+                        If (anchshearBO(IND).y >= side2_max) Then side2_max = anchshearBO(IND).y
+                        If (anchshearBO(IND).y < side2_min) Then side2_min = anchshearBO(IND).y
                     End If
                 End If
             End If
@@ -312,20 +312,20 @@ Partial Public Module ConcShNew
                     If (anchshearBO(IND).y = Ycg_n_min) Then
                         NLine2 = NLine2 + 1
                         V_line = V_line + anchshearBO(IND).V_y
-                        If (anchshearBO(IND).x >= Xc1_n_max) Then Xc1_n_max = anchshearBO(IND).x
-                        If (anchshearBO(IND).x < Xc1_n_min) Then Xc1_n_min = anchshearBO(IND).x
+                        If (anchshearBO(IND).x >= front_max) Then front_max = anchshearBO(IND).x
+                        If (anchshearBO(IND).x < front_min) Then front_min = anchshearBO(IND).x
                     End If
                     If (anchshearBO(IND).x = Xcg_n_max) Then
                         NLine11 = NLine11 + 1
                         V_line21 = V_line21 + anchshearBO(IND).V_y
-                        If (anchshearBO(IND).y >= Yc1_n_max) Then Yc1_n_max = anchshearBO(IND).y
-                        If (anchshearBO(IND).y < Yc1_n_min) Then Yc1_n_min = anchshearBO(IND).y
+                        If (anchshearBO(IND).y >= side1_max) Then side1_max = anchshearBO(IND).y
+                        If (anchshearBO(IND).y < side1_min) Then side1_min = anchshearBO(IND).y
                     End If
                     If (anchshearBO(IND).x = Xcg_n_min) Then
                         NLine12 = NLine12 + 1
                         V_line22 = V_line22 + anchshearBO(IND).V_y
-                        If (anchshearBO(IND).y >= Xc2_n_max) Then Xc2_n_max = anchshearBO(IND).y
-                        If (anchshearBO(IND).y < Xc2_n_min) Then Xc2_n_min = anchshearBO(IND).y
+                        If (anchshearBO(IND).y >= side2_max) Then side2_max = anchshearBO(IND).y
+                        If (anchshearBO(IND).y < side2_min) Then side2_min = anchshearBO(IND).y
                     End If
                 End If
             End If
@@ -339,9 +339,9 @@ Partial Public Module ConcShNew
         S2 = 0.0 : S11 = 0.0 : S12 = 0.0
         ' Spacing is the line length over the number of gaps, and the test skips single-anchor
         ' lines, whose length is zero. Example: anchors from -6 to 6 with NLine2=4 give S2=4.
-        If (Xc1_n_max - Xc1_n_min <> 0.0) Then S2 = Math.Abs(Xc1_n_max - Xc1_n_min) / (NLine2 - 1)
-        If (Yc1_n_max - Yc1_n_min <> 0.0) Then S11 = Math.Abs(Yc1_n_max - Yc1_n_min) / (NLine11 - 1)
-        If (Xc2_n_max - Xc2_n_min <> 0.0) Then S12 = Math.Abs(Xc2_n_max - Xc2_n_min) / (NLine12 - 1)
+        If (front_max - front_min <> 0.0) Then S2 = Math.Abs(front_max - front_min) / (NLine2 - 1)
+        If (side1_max - side1_min <> 0.0) Then S11 = Math.Abs(side1_max - side1_min) / (NLine11 - 1)
+        If (side2_max - side2_min <> 0.0) Then S12 = Math.Abs(side2_max - side2_min) / (NLine12 - 1)
 
         If (direction = "xpos" Or direction = "xneg") Then
             If (direction = "xpos") Then
@@ -352,44 +352,44 @@ Partial Public Module ConcShNew
             Else
                 CA11 = VX_Applied / 2 + PLCLEFT + Xcg_n_min
             End If
-            CA21 = VY_Applied / 2 + PLCTOP - Xc1_n_max
-            CA22 = VY_Applied / 2 + PLCBOTTOM + Xc1_n_min
+            CA21 = VY_Applied / 2 + PLCTOP - front_max
+            CA22 = VY_Applied / 2 + PLCBOTTOM + front_min
             ' When both side-line spacings reach CA11, each side line gets its own edge distances.
             ' A side line with one anchor has spacing 0, so this test fails unless CA11 is 0 or
             ' less. In that case the shear is redistributed over the front line alone.
             If (Math.Min(S11, S12) >= CA11) Then
                 P1CA11 = VY_Applied / 2 + PLCTOP - Ycg_n_max
-                P1CA21 = VX_Applied / 2 + PLCRIGHT - Yc1_n_max
-                P1CA22 = VX_Applied / 2 + PLCLEFT + Yc1_n_min
+                P1CA21 = VX_Applied / 2 + PLCRIGHT - side1_max
+                P1CA22 = VX_Applied / 2 + PLCLEFT + side1_min
                 P2CA11 = VY_Applied / 2 + PLCBOTTOM + Ycg_n_min
-                P2CA21 = VX_Applied / 2 + PLCRIGHT - Xc2_n_max
-                P2CA22 = VX_Applied / 2 + PLCLEFT + Xc2_n_min
+                P2CA21 = VX_Applied / 2 + PLCRIGHT - side2_max
+                P2CA22 = VX_Applied / 2 + PLCLEFT + side2_min
             Else
-                Dim sel_ind, SelX, SelY As Single
+                Dim n_active, front_x, share As Single
                 Dim n_tot As Integer
                 If (direction = "xpos") Then
-                    SelX = Xcg_n_max
+                    front_x = Xcg_n_max
                 Else
-                    SelX = Xcg_n_min
+                    front_x = Xcg_n_min
                 End If
-                ' SelY holds the equal share per anchor from the first pass, so V_x - SelY is the
+                ' share is the equal share per anchor from the first pass, so V_x - share is the
                 ' torsional part of each front anchor.
                 n_tot = anchshearBO.Count - 1
-                SelY = VX / n_tot
+                share = VX / n_tot
                 Dim I As Integer
                 Dim list As New List(Of Integer)
                 Dim activeDict As Dictionary(Of Integer, Boolean)
                 For I = 1 To n_tot
-                    ' Front line anchors are matched within 0.001 of SelX.
-                    If Math.Abs(anchshearBO(I).x - SelX) < 0.001 Then list.Add(I)
+                    ' Front line anchors are matched within 0.001 of front_x.
+                    If Math.Abs(anchshearBO(I).x - front_x) < 0.001 Then list.Add(I)
                 Next
                 activeDict = New Dictionary(Of Integer, Boolean)
                 For Each idx In list
                     activeDict(idx) = True
                 Next
-                sel_ind = list.Count
-                Dim changed As Boolean
-                changed = False
+                n_active = list.Count
+                Dim settled As Boolean
+                settled = False
                 Dim r As Integer
                 r = 0
                 Dim maxIter As Integer
@@ -397,103 +397,103 @@ Partial Public Module ConcShNew
                 ' Spreads VX over the still active front anchors and adds each one's torsional
                 ' part. Anchors that then point against the load are dropped, and this repeats
                 ' until a round drops none, for at most 10 rounds. The average is fixed within a
-                ' round. Example: VX=9 over 9 anchors gives SelY=1. A front anchor with V_x=-3.5
+                ' round. Example: VX=9 over 9 anchors gives share=1. A front anchor with V_x=-3.5
                 ' has -4.5 of torsion, so with 3 active it gets -1.5 and is dropped; with 2 active
                 ' it gets 0 and stays.
-                Do While Not changed And r < maxIter
+                Do While Not settled And r < maxIter
                     r = r + 1
-                    changed = True
-                    If (sel_ind < 1) Then Exit Do
-                    Dim AverShearly As Single
-                    AverShearly = VX / sel_ind
+                    settled = True
+                    If (n_active < 1) Then Exit Do
+                    Dim avg_shear As Single
+                    avg_shear = VX / n_active
                     Dim removedThisRound As Boolean
                     removedThisRound = False
                     For Each idx In list
                         If (activeDict(idx)) Then
-                            Dim Vxi As Single
-                            Vxi = (anchshearBO(idx).V_x - SelY)
-                            Dim diiy As Single
-                            diiy = AverShearly + Vxi
-                            Dim condButYes As Boolean
-                            condButYes = False
-                            If direction = "xpos" And diiy >= 0 Then
-                                condButYes = True
-                            ElseIf (direction = "xneg") And diiy < 0 Then
-                                condButYes = True
+                            Dim torsion_part As Single
+                            torsion_part = (anchshearBO(idx).V_x - share)
+                            Dim V_redist As Single
+                            V_redist = avg_shear + torsion_part
+                            Dim keeps As Boolean
+                            keeps = False
+                            If direction = "xpos" And V_redist >= 0 Then
+                                keeps = True
+                            ElseIf (direction = "xneg") And V_redist < 0 Then
+                                keeps = True
                             End If
-                            If condButYes = False Then
+                            If keeps = False Then
                                 activeDict(idx) = False
-                                sel_ind = sel_ind - 1
+                                n_active = n_active - 1
                                 removedThisRound = True
                             End If
                         End If
                     Next
-                    If (removedThisRound = True) Then changed = False
+                    If (removedThisRound = True) Then settled = False
                 Loop
                 ' With no front anchor left, the front line carries nothing and the side factors
                 ' are set to 1.
-                If (sel_ind < 1) Then
+                If (n_active < 1) Then
                     gfactor = 0.0 : gfactor21 = 1 : gfactor22 = 1 : eccn = 0
                 Else
-                    Dim AverShearly1 As Single
-                    AverShearly1 = VX / sel_ind
-                    Dim VxList As Single = 0.0
-                    Dim VxShear As Single = 0.0
-                    Dim x_n_min, x_n_max, Com_y As Single
-                    Dim c_gravy_x_y As Dictionary(Of Integer, Single)
-                    c_gravy_x_y = New Dictionary(Of Integer, Single)
+                    Dim avg_shear1 As Single
+                    avg_shear1 = VX / n_active
+                    Dim coord_sum As Single = 0.0
+                    Dim redist_sum As Single = 0.0
+                    Dim line_max, line_min, Com_y As Single
+                    Dim anchor_V As Dictionary(Of Integer, Single)
+                    anchor_V = New Dictionary(Of Integer, Single)
                     For Each idx In list
                         If (activeDict(idx)) Then
-                            Dim Vxi As Single
-                            Vxi = (anchshearBO(idx).V_x - SelY)
-                            Dim Vxii As Single
-                            Vxii = AverShearly1 + Vxi
-                            c_gravy_x_y(idx) = Vxii
-                            VxList = VxList + anchshearBO(idx).y
-                            VxShear = VxShear + Vxii
+                            Dim torsion_part As Single
+                            torsion_part = (anchshearBO(idx).V_x - share)
+                            Dim V_redist As Single
+                            V_redist = avg_shear1 + torsion_part
+                            anchor_V(idx) = V_redist
+                            coord_sum = coord_sum + anchshearBO(idx).y
+                            redist_sum = redist_sum + V_redist
                         End If
                     Next
-                    Com_y = VxList / sel_ind
+                    Com_y = coord_sum / n_active
                     If Math.Abs(VX) > 0 Then
-                        gfactor = Math.Abs(VxShear / VX)
+                        gfactor = Math.Abs(redist_sum / VX)
                     Else
                         gfactor = 1
                     End If
-                    ' x_n_min ends as the largest y and x_n_max as the smallest. VxList21
+                    ' line_max ends as the largest y and line_min as the smallest. V_side21
                     ' therefore holds the load at the largest y, which matches gfactor21 from the
                     ' side line at Ycg_n_max.
-                    x_n_min = -10 ^ 30
-                    x_n_max = 10 ^ 30
+                    line_max = -10 ^ 30
+                    line_min = 10 ^ 30
                     For Each idx In list
                         If (activeDict(idx)) Then
-                            If anchshearBO(idx).y > x_n_min Then x_n_min = anchshearBO(idx).y
-                            If anchshearBO(idx).y < x_n_max Then x_n_max = anchshearBO(idx).y
+                            If anchshearBO(idx).y > line_max Then line_max = anchshearBO(idx).y
+                            If anchshearBO(idx).y < line_min Then line_min = anchshearBO(idx).y
                         End If
                     Next
-                    Dim VxList21 As Single
-                    Dim VxList22 As Single
-                    VxList21 = 0.0
-                    VxList22 = 0.0
+                    Dim V_side21 As Single
+                    Dim V_side22 As Single
+                    V_side21 = 0.0
+                    V_side22 = 0.0
                     For Each idx In list
                         If (activeDict(idx)) Then
-                            If (Math.Abs(anchshearBO(idx).y - x_n_min) < 0.001) Then VxList21 = VxList21 + c_gravy_x_y(idx)
-                            If (Math.Abs(anchshearBO(idx).y - x_n_max) < 0.001) Then VxList22 = VxList22 + c_gravy_x_y(idx)
+                            If (Math.Abs(anchshearBO(idx).y - line_max) < 0.001) Then V_side21 = V_side21 + anchor_V(idx)
+                            If (Math.Abs(anchshearBO(idx).y - line_min) < 0.001) Then V_side22 = V_side22 + anchor_V(idx)
                         End If
                     Next
                     If Math.Abs(VX) > 0 Then
-                        gfactor21 = Math.Abs(VxList21 / VX)
-                        gfactor22 = Math.Abs(VxList22 / VX)
+                        gfactor21 = Math.Abs(V_side21 / VX)
+                        gfactor22 = Math.Abs(V_side22 / VX)
                     Else
                         gfactor21 = 1
                         gfactor22 = 1
                     End If
                     ' Lever arm of the redistributed loads about their mean y.
-                    Dim DummyX_lever As Single = 0.0
+                    Dim moment_sum As Single = 0.0
                     For Each idx In list
-                        If (activeDict(idx)) Then DummyX_lever = DummyX_lever + (c_gravy_x_y(idx) * (anchshearBO(idx).y - Com_y))
+                        If (activeDict(idx)) Then moment_sum = moment_sum + (anchor_V(idx) * (anchshearBO(idx).y - Com_y))
                     Next
-                    If (VxShear <> 0) Then
-                        eccn = DummyX_lever / VxShear
+                    If (redist_sum <> 0) Then
+                        eccn = moment_sum / redist_sum
                     Else
                         eccn = 0
                     End If
@@ -504,12 +504,12 @@ Partial Public Module ConcShNew
                 S11 = 0
                 S12 = 0
                 P1CA11 = CA21
-                P1CA21 = VX_Applied / 2 + PLCRIGHT - SelX
+                P1CA21 = VX_Applied / 2 + PLCRIGHT - front_x
                 ' Makes P1CA21 and P1CA22 add up to VX_Applied + PLCLEFT + PLCRIGHT. Example:
                 ' 20+10+10=40 with P1CA21=14 gives P1CA22=26.
                 P1CA22 = VX_Applied + PLCLEFT + PLCRIGHT - P1CA21
                 P2CA11 = CA22
-                P2CA21 = VX_Applied / 2 + PLCRIGHT - SelX
+                P2CA21 = VX_Applied / 2 + PLCRIGHT - front_x
                 P2CA22 = VX_Applied + PLCLEFT + PLCRIGHT - P2CA21
             End If
         End If
@@ -519,134 +519,134 @@ Partial Public Module ConcShNew
             Else
                 CA11 = VY_Applied / 2 + PLCBOTTOM + Ycg_n_min
             End If
-            CA21 = VX_Applied / 2 + PLCRIGHT - Xc1_n_max
-            CA22 = VX_Applied / 2 + PLCLEFT + Xc1_n_min
+            CA21 = VX_Applied / 2 + PLCRIGHT - front_max
+            CA22 = VX_Applied / 2 + PLCLEFT + front_min
             If (Math.Min(S11, S12) >= CA11) Then
                 P1CA11 = VX_Applied / 2 + PLCRIGHT - Xcg_n_max
-                P1CA21 = VY_Applied / 2 + PLCTOP - Yc1_n_max
-                P1CA22 = VY_Applied / 2 + PLCBOTTOM + Yc1_n_min
+                P1CA21 = VY_Applied / 2 + PLCTOP - side1_max
+                P1CA22 = VY_Applied / 2 + PLCBOTTOM + side1_min
                 P2CA11 = VX_Applied / 2 + PLCLEFT + Xcg_n_min
-                P2CA21 = VY_Applied / 2 + PLCTOP - Xc2_n_max
-                P2CA22 = VY_Applied / 2 + PLCBOTTOM + Xc2_n_min
+                P2CA21 = VY_Applied / 2 + PLCTOP - side2_max
+                P2CA22 = VY_Applied / 2 + PLCBOTTOM + side2_min
             Else
-                ' Mirrors the x case, so SelY holds the front line y and SelX the equal share per
+                ' Mirrors the x case, so front_y holds the front line y and share the equal share per
                 ' anchor.
-                Dim sel_ind, SelX, SelY As Single
+                Dim n_active, share, front_y As Single
                 Dim n_tot As Integer
                 If (direction = "ypos") Then
-                    SelY = Ycg_n_max
+                    front_y = Ycg_n_max
                 Else
-                    SelY = Ycg_n_min
+                    front_y = Ycg_n_min
                 End If
                 n_tot = anchshearBO.Count - 1
-                SelX = VY / n_tot
+                share = VY / n_tot
                 Dim I As Integer
                 Dim list As New List(Of Integer)
                 Dim activeDict As Dictionary(Of Integer, Boolean)
                 For I = 1 To n_tot
-                    If Math.Abs(anchshearBO(I).y - SelY) < 0.001 Then list.Add(I)
+                    If Math.Abs(anchshearBO(I).y - front_y) < 0.001 Then list.Add(I)
                 Next
                 activeDict = New Dictionary(Of Integer, Boolean)
                 For Each idx In list
                     activeDict(idx) = True
                 Next
-                sel_ind = list.Count
-                Dim changed As Boolean
-                changed = False
+                n_active = list.Count
+                Dim settled As Boolean
+                settled = False
                 Dim r As Integer
                 r = 0
                 Dim maxIter As Integer
                 maxIter = 10
-                Do While Not changed And r < maxIter
+                Do While Not settled And r < maxIter
                     r = r + 1
-                    changed = True
-                    If (sel_ind < 1) Then Exit Do
-                    Dim AverShearly As Single
-                    AverShearly = VY / sel_ind
+                    settled = True
+                    If (n_active < 1) Then Exit Do
+                    Dim avg_shear As Single
+                    avg_shear = VY / n_active
                     Dim removedThisRound As Boolean
                     removedThisRound = False
                     For Each idx In list
                         If (activeDict(idx)) Then
-                            Dim Vxi As Single
-                            Vxi = (anchshearBO(idx).V_y - SelX)
-                            Dim diiy As Single
-                            diiy = AverShearly + Vxi
-                            Dim condButYes As Boolean
-                            condButYes = False
-                            If direction = "ypos" And diiy >= 0 Then
-                                condButYes = True
-                            ElseIf (direction = "yneg") And diiy < 0 Then
-                                condButYes = True
+                            Dim torsion_part As Single
+                            torsion_part = (anchshearBO(idx).V_y - share)
+                            Dim V_redist As Single
+                            V_redist = avg_shear + torsion_part
+                            Dim keeps As Boolean
+                            keeps = False
+                            If direction = "ypos" And V_redist >= 0 Then
+                                keeps = True
+                            ElseIf (direction = "yneg") And V_redist < 0 Then
+                                keeps = True
                             End If
-                            If condButYes = False Then
+                            If keeps = False Then
                                 activeDict(idx) = False
-                                sel_ind = sel_ind - 1
+                                n_active = n_active - 1
                                 removedThisRound = True
                             End If
                         End If
                     Next
-                    If (removedThisRound = True) Then changed = False
+                    If (removedThisRound = True) Then settled = False
                 Loop
-                If (sel_ind < 1) Then
+                If (n_active < 1) Then
                     gfactor = 0.0 : gfactor21 = 1 : gfactor22 = 1 : eccn = 0
                 Else
-                    Dim AverShearly1 As Single
-                    AverShearly1 = VY / sel_ind
-                    Dim VxList As Single = 0.0
-                    Dim VxShear As Single = 0.0
-                    Dim x_n_min, x_n_max, Com_x As Single
-                    Dim c_gravy_x_y As Dictionary(Of Integer, Single)
-                    c_gravy_x_y = New Dictionary(Of Integer, Single)
+                    Dim avg_shear1 As Single
+                    avg_shear1 = VY / n_active
+                    Dim coord_sum As Single = 0.0
+                    Dim redist_sum As Single = 0.0
+                    Dim line_max, line_min, Com_x As Single
+                    Dim anchor_V As Dictionary(Of Integer, Single)
+                    anchor_V = New Dictionary(Of Integer, Single)
                     For Each idx In list
                         If (activeDict(idx)) Then
-                            Dim Vxi As Single
-                            Vxi = (anchshearBO(idx).V_y - SelX)
-                            Dim Vxii As Single
-                            Vxii = AverShearly1 + Vxi
-                            c_gravy_x_y(idx) = Vxii
-                            VxList = VxList + anchshearBO(idx).x
-                            VxShear = VxShear + Vxii
+                            Dim torsion_part As Single
+                            torsion_part = (anchshearBO(idx).V_y - share)
+                            Dim V_redist As Single
+                            V_redist = avg_shear1 + torsion_part
+                            anchor_V(idx) = V_redist
+                            coord_sum = coord_sum + anchshearBO(idx).x
+                            redist_sum = redist_sum + V_redist
                         End If
                     Next
-                    Com_x = VxList / sel_ind
+                    Com_x = coord_sum / n_active
                     If Math.Abs(VY) > 0 Then
-                        gfactor = Math.Abs(VxShear / VY)
+                        gfactor = Math.Abs(redist_sum / VY)
                     Else
                         gfactor = 1
                     End If
-                    ' x_n_min ends as the largest x, so VxList21 matches the side line at
+                    ' line_max ends as the largest x, so V_side21 matches the side line at
                     ' Xcg_n_max.
-                    x_n_min = -10 ^ 30
-                    x_n_max = 10 ^ 30
+                    line_max = -10 ^ 30
+                    line_min = 10 ^ 30
                     For Each idx In list
                         If (activeDict(idx)) Then
-                            If anchshearBO(idx).x > x_n_min Then x_n_min = anchshearBO(idx).x
-                            If anchshearBO(idx).x < x_n_max Then x_n_max = anchshearBO(idx).x
+                            If anchshearBO(idx).x > line_max Then line_max = anchshearBO(idx).x
+                            If anchshearBO(idx).x < line_min Then line_min = anchshearBO(idx).x
                         End If
                     Next
-                    Dim VxList21 As Single
-                    Dim VxList22 As Single
-                    VxList21 = 0.0
-                    VxList22 = 0.0
+                    Dim V_side21 As Single
+                    Dim V_side22 As Single
+                    V_side21 = 0.0
+                    V_side22 = 0.0
                     For Each idx In list
                         If (activeDict(idx)) Then
-                            If (Math.Abs(anchshearBO(idx).x - x_n_min) < 0.001) Then VxList21 = VxList21 + c_gravy_x_y(idx)
-                            If (Math.Abs(anchshearBO(idx).x - x_n_max) < 0.001) Then VxList22 = VxList22 + c_gravy_x_y(idx)
+                            If (Math.Abs(anchshearBO(idx).x - line_max) < 0.001) Then V_side21 = V_side21 + anchor_V(idx)
+                            If (Math.Abs(anchshearBO(idx).x - line_min) < 0.001) Then V_side22 = V_side22 + anchor_V(idx)
                         End If
                     Next
                     If Math.Abs(VY) > 0 Then
-                        gfactor21 = Math.Abs(VxList21 / VY)
-                        gfactor22 = Math.Abs(VxList22 / VY)
+                        gfactor21 = Math.Abs(V_side21 / VY)
+                        gfactor22 = Math.Abs(V_side22 / VY)
                     Else
                         gfactor21 = 1
                         gfactor22 = 1
                     End If
-                    Dim DummyX_lever As Single = 0.0
+                    Dim moment_sum As Single = 0.0
                     For Each idx In list
-                        If (activeDict(idx)) Then DummyX_lever = DummyX_lever + (c_gravy_x_y(idx) * (anchshearBO(idx).x - Com_x))
+                        If (activeDict(idx)) Then moment_sum = moment_sum + (anchor_V(idx) * (anchshearBO(idx).x - Com_x))
                     Next
-                    If (VxShear <> 0) Then
-                        eccn = DummyX_lever / VxShear
+                    If (redist_sum <> 0) Then
+                        eccn = moment_sum / redist_sum
                     Else
                         eccn = 0
                     End If
@@ -656,11 +656,11 @@ Partial Public Module ConcShNew
                 S11 = 0
                 S12 = 0
                 P1CA11 = CA21
-                P1CA21 = VY_Applied / 2 + PLCTOP - SelY
+                P1CA21 = VY_Applied / 2 + PLCTOP - front_y
                 ' P1CA21 and P1CA22 add up to VY_Applied + PLCTOP + PLCBOTTOM.
                 P1CA22 = VY_Applied + PLCTOP + PLCBOTTOM - P1CA21
                 P2CA11 = CA22
-                P2CA21 = VY_Applied / 2 + PLCTOP - SelY
+                P2CA21 = VY_Applied / 2 + PLCTOP - front_y
                 P2CA22 = VY_Applied + PLCTOP + PLCBOTTOM - P2CA21
             End If
         End If

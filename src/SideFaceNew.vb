@@ -10,7 +10,7 @@ Imports System.Runtime.InteropServices
 ''' otherwise keep earlier values.
 ''' </summary>
 Module SideFaceNew
-    Private BOLTcnt, ACTBOLTcnt As Integer
+    Private BOLTnum, ACTBOLTcnt As Integer
     Private CHARNsb As String
     Private ACTBOLTarr(50), ACTBoltLabel(50) As Integer
     Private Tprop As Single = 0
@@ -20,7 +20,7 @@ Module SideFaceNew
     Private CrACTBOLTcnt As Integer
     Public Sub sidefaceBNew()
 
-        BOLTcnt = 1
+        BOLTnum = 1
         ACTBOLTcnt = 0
         util_strength(3) = 0
         util_duct(3) = 0
@@ -116,49 +116,49 @@ Module SideFaceNew
                 ' and the one with the higher load-to-strength ratio governs.
                 If lowers1 > 6 * Ca1 Then
 
-                    Dim T_anch1 = -anchAllAnchors(ACTBoltLabel(ACTBOLTcnt)).T / 1000
-                    Dim ROW_tempss, ROW_yy As Integer
-                    Dim CA_tmps, edgeF_2, edgeF_2L, NsbgL, NsbgR, CA_tmpsL As Single
-                    Dim T_anch2 As Double
+                    Dim T_last = -anchAllAnchors(ACTBoltLabel(ACTBOLTcnt)).T / 1000
+                    Dim pos_last, pos_first As Integer
+                    Dim ca2_last, edgeF_last, edgeF_first, Nsbg_first, Nsbg_last, ca2_first As Single
+                    Dim T_first As Double
                     ' An end anchor with no orthogonal edge within 3 ca1 keeps the full strength.
-                    NsbgR = Nsb : NsbgL = Nsb : edgeF_2 = 1 : edgeF_2L = 1
-                    ROW_tempss = ACTBOLTarr(ACTBOLTcnt)
+                    Nsbg_last = Nsb : Nsbg_first = Nsb : edgeF_last = 1 : edgeF_first = 1
+                    pos_last = ACTBOLTarr(ACTBOLTcnt)
 
                     ' For the last qualifying anchor, this is the distance to the top edge
                     ' (left/right scans) or the right edge (top/bottom scans). Rows and columns
                     ' count up from 1 at the bottom and left. Example: CYTOP = 4, NROW = 4, row 3,
                     ' SY = 6 gives 4 + 1·6 = 10.
-                    If xy = 1 Or xy = 2 Then CA_tmps = CYTOP + (NROW - ROW_tempss) * SY
-                    If xy = 3 Or xy = 4 Then CA_tmps = CXRIGHT + (NCOL - ROW_tempss) * SX
-                    If CA_tmps < 3 * Ca1 Then
-                        edgeF_2 = Math.Max(0.5, Math.Min(0.25 * (1 + CA_tmps / Ca1), 1))
-                        NsbgR = Nsb * edgeF_2
+                    If xy = 1 Or xy = 2 Then ca2_last = CYTOP + (NROW - pos_last) * SY
+                    If xy = 3 Or xy = 4 Then ca2_last = CXRIGHT + (NCOL - pos_last) * SX
+                    If ca2_last < 3 * Ca1 Then
+                        edgeF_last = Math.Max(0.5, Math.Min(0.25 * (1 + ca2_last / Ca1), 1))
+                        Nsbg_last = Nsb * edgeF_last
                     End If
 
-                    T_anch2 = -anchAllAnchors(ACTBoltLabel(1)).T / 1000
-                    ROW_yy = ACTBOLTarr(1)
+                    T_first = -anchAllAnchors(ACTBoltLabel(1)).T / 1000
+                    pos_first = ACTBOLTarr(1)
 
                     ' For the first qualifying anchor, this is the distance to the bottom or left
                     ' edge. Example: CYBOTTOM = 3, row 2, SY = 6 gives 9.
-                    If xy = 1 Or xy = 2 Then CA_tmpsL = CYBOTTOM + (ROW_yy - 1) * SY
-                    If xy = 3 Or xy = 4 Then CA_tmpsL = CXLEFT + (ROW_yy - 1) * SX
+                    If xy = 1 Or xy = 2 Then ca2_first = CYBOTTOM + (pos_first - 1) * SY
+                    If xy = 3 Or xy = 4 Then ca2_first = CXLEFT + (pos_first - 1) * SX
 
-                    If CA_tmpsL < 3 * Ca1 Then
-                        edgeF_2L = Math.Max(0.5, Math.Min(0.25 * (1 + CA_tmpsL / Ca1), 1))
-                        NsbgL = Nsb * edgeF_2L
+                    If ca2_first < 3 * Ca1 Then
+                        edgeF_first = Math.Max(0.5, Math.Min(0.25 * (1 + ca2_first / Ca1), 1))
+                        Nsbg_first = Nsb * edgeF_first
                     End If
                     ' The two tests are complements, so exactly one end anchor is taken.
-                    If T_anch1 / NsbgR >= T_anch2 / NsbgL Then
-                        Tprop = T_anch1
-                        Nsbg = NsbgR
-                        Ca2 = CA_tmps
-                        edgeF_1 = edgeF_2
+                    If T_last / Nsbg_last >= T_first / Nsbg_first Then
+                        Tprop = T_last
+                        Nsbg = Nsbg_last
+                        Ca2 = ca2_last
+                        edgeF_1 = edgeF_last
                     End If
-                    If T_anch1 / NsbgR < T_anch2 / NsbgL Then
-                        Tprop = T_anch2
-                        Nsbg = NsbgL
-                        Ca2 = CA_tmpsL
-                        edgeF_1 = edgeF_2L
+                    If T_last / Nsbg_last < T_first / Nsbg_first Then
+                        Tprop = T_first
+                        Nsbg = Nsbg_first
+                        Ca2 = ca2_first
+                        edgeF_1 = edgeF_first
                     End If
 
                 End If
@@ -425,65 +425,65 @@ Module SideFaceNew
         ' Finds the column nearest the left edge that holds at least one qualifying anchor,
         ' stepping right past empty columns. It records each such anchor's row (ACTBOLTarr),
         ' number (ACTBoltLabel) and summed tension in kips (Tprop).
-        Dim ro_w, co_l As Integer
+        Dim row, col As Integer
 
         ACTBOLTcnt = 0
-        co_l = 1
+        col = 1
 
         Tprop = 0
         S1 = 0
 
         Do
-            For ro_w = 1 To NROW
+            For row = 1 To NROW
                 If arrtype = "Grid" Then
                     ' Grid numbering is row by row: column + (row − 1)·NCOL, so NCOL = 3, row 2,
                     ' column 1 gives 4. Other layouts hold anchors on the perimeter only, so each
                     ' position has its own formula and an inner position, holding none, is skipped.
-                    BOLTcnt = co_l + (ro_w - 1) * NCOL
+                    BOLTnum = col + (row - 1) * NCOL
                 Else
-                    If co_l = 1 Then
-                        BOLTcnt = co_l + (ro_w - 1) * NCOL - Math.Max(0, ro_w - 2) * (NCOL - 2)
-                    ElseIf co_l > 1 And co_l < NCOL Then
-                        If ro_w = 1 Then
-                            BOLTcnt = co_l
-                        ElseIf ro_w = NROW Then
-                            BOLTcnt = 2 * (co_l + NROW - 2) + (NCOL - co_l)
+                    If col = 1 Then
+                        BOLTnum = col + (row - 1) * NCOL - Math.Max(0, row - 2) * (NCOL - 2)
+                    ElseIf col > 1 And col < NCOL Then
+                        If row = 1 Then
+                            BOLTnum = col
+                        ElseIf row = NROW Then
+                            BOLTnum = 2 * (col + NROW - 2) + (NCOL - col)
                         Else
                             Continue For
                         End If
-                    ElseIf co_l = NCOL Then
-                        If ro_w < NROW Then
-                            BOLTcnt = co_l + 2 * (ro_w - 1)
+                    ElseIf col = NCOL Then
+                        If row < NROW Then
+                            BOLTnum = col + 2 * (row - 1)
                         Else
-                            BOLTcnt = N
+                            BOLTnum = N
                         End If
                     End If
                 End If
                 ' When T_anchors is zero or more, every anchor in the line qualifies; otherwise
                 ' only anchors flagged intension do.
-                If T_anchors >= 0 Or anchAllAnchors(BOLTcnt).intension = True Then
+                If T_anchors >= 0 Or anchAllAnchors(BOLTnum).intension = True Then
                     ACTBOLTcnt = ACTBOLTcnt + 1
 
                     ' Example: CXLEFT = 4, SX = 6 and column 2 give Ca1 = 10.
-                    Ca1 = CXLEFT + (co_l - 1) * SX
+                    Ca1 = CXLEFT + (col - 1) * SX
                     ' Rows are stored in ascending order, so entries 1 and ACTBOLTcnt are the end
                     ' anchors used for S1 and the end-anchor check. ACTBoltLabel and ACTBOLTarr
                     ' have indices 0 to 50, with one entry per qualifying anchor from index 1.
-                    ACTBOLTarr(ACTBOLTcnt) = ro_w
-                    ACTBoltLabel(ACTBOLTcnt) = BOLTcnt
-                    Tprop = Tprop - anchAllAnchors(BOLTcnt).T / 1000
+                    ACTBOLTarr(ACTBOLTcnt) = row
+                    ACTBoltLabel(ACTBOLTcnt) = BOLTnum
+                    Tprop = Tprop - anchAllAnchors(BOLTnum).T / 1000
                 End If
             Next
             If ACTBOLTcnt = 0 Then
-                co_l = co_l + 1
+                col = col + 1
             Else
                 Exit Do
             End If
         Loop
         If ACTBOLTcnt = 1 Then
-            ro_w = ACTBOLTarr(1)
-            Ca2_1 = CYTOP + (NROW - ro_w) * SY
-            Ca2_2 = CYBOTTOM + (ro_w - 1) * SY
+            row = ACTBOLTarr(1)
+            Ca2_1 = CYTOP + (NROW - row) * SY
+            Ca2_2 = CYBOTTOM + (row - 1) * SY
 
             ' A lone anchor's ca2 is the nearer of its top and bottom edge distances.
             Ca2 = Math.Min(Ca2_1, Ca2_2)
@@ -502,59 +502,59 @@ Module SideFaceNew
     ''' </summary>
     Public Sub CalculateTsfbR()
 
-        Dim ro_w, co_l As Integer
+        Dim row, col As Integer
 
         ACTBOLTcnt = 0
-        co_l = NCOL
+        col = NCOL
 
         Tprop = 0
         S1 = 0
 
         Do
-            For ro_w = 1 To NROW
+            For row = 1 To NROW
 
                 If arrtype = "Grid" Then
-                    BOLTcnt = co_l + (ro_w - 1) * NCOL
+                    BOLTnum = col + (row - 1) * NCOL
                 Else
-                    If co_l = 1 Then
-                        BOLTcnt = co_l + (ro_w - 1) * NCOL - Math.Max(0, ro_w - 2) * (NCOL - 2)
-                    ElseIf co_l > 1 And co_l < NCOL Then
-                        If ro_w = 1 Then
-                            BOLTcnt = co_l
-                        ElseIf ro_w = NROW Then
-                            BOLTcnt = 2 * (co_l + NROW - 2) + (NCOL - co_l)
+                    If col = 1 Then
+                        BOLTnum = col + (row - 1) * NCOL - Math.Max(0, row - 2) * (NCOL - 2)
+                    ElseIf col > 1 And col < NCOL Then
+                        If row = 1 Then
+                            BOLTnum = col
+                        ElseIf row = NROW Then
+                            BOLTnum = 2 * (col + NROW - 2) + (NCOL - col)
                         Else
                             Continue For
                         End If
-                    ElseIf co_l = NCOL Then
-                        If ro_w < NROW Then
-                            BOLTcnt = co_l + 2 * (ro_w - 1)
+                    ElseIf col = NCOL Then
+                        If row < NROW Then
+                            BOLTnum = col + 2 * (row - 1)
                         Else
-                            BOLTcnt = N
+                            BOLTnum = N
                         End If
                     End If
                 End If
 
-                If T_anchors >= 0 Or anchAllAnchors(BOLTcnt).intension = True Then
+                If T_anchors >= 0 Or anchAllAnchors(BOLTnum).intension = True Then
                     ACTBOLTcnt = ACTBOLTcnt + 1
 
-                    Ca1 = CXRIGHT + (NCOL - co_l) * SX
-                    ACTBOLTarr(ACTBOLTcnt) = ro_w
-                    ACTBoltLabel(ACTBOLTcnt) = BOLTcnt
-                    Tprop = Tprop - anchAllAnchors(BOLTcnt).T / 1000
+                    Ca1 = CXRIGHT + (NCOL - col) * SX
+                    ACTBOLTarr(ACTBOLTcnt) = row
+                    ACTBoltLabel(ACTBOLTcnt) = BOLTnum
+                    Tprop = Tprop - anchAllAnchors(BOLTnum).T / 1000
                 End If
             Next
 
             If ACTBOLTcnt = 0 Then
-                co_l = co_l - 1
+                col = col - 1
             Else
                 Exit Do
             End If
         Loop
         If ACTBOLTcnt = 1 Then
-            ro_w = ACTBOLTarr(1)
-            Ca2_1 = CYTOP + (NROW - ro_w) * SY
-            Ca2_2 = CYBOTTOM + (ro_w - 1) * SY
+            row = ACTBOLTarr(1)
+            Ca2_1 = CYTOP + (NROW - row) * SY
+            Ca2_2 = CYBOTTOM + (row - 1) * SY
 
             Ca2 = Math.Min(Ca2_1, Ca2_2)
         End If
@@ -570,52 +570,52 @@ Module SideFaceNew
     ''' </summary>
     Public Sub CalculateTsfbB()
 
-        Dim ro_w, co_l As Integer
+        Dim row, col As Integer
 
         ACTBOLTcnt = 0
-        ro_w = 1
+        row = 1
 
         Tprop = 0
         S1 = 0
 
         Do
-            For co_l = 1 To NCOL
+            For col = 1 To NCOL
                 If arrtype = "Grid" Then
-                    BOLTcnt = co_l + (ro_w - 1) * NCOL
+                    BOLTnum = col + (row - 1) * NCOL
                 Else
-                    If ro_w = 1 Then
-                        BOLTcnt = co_l
-                    ElseIf ro_w > 1 And ro_w < NROW Then
-                        If co_l = 1 Then
-                            BOLTcnt = NCOL + 2 * (ro_w - 2) + 1
-                        ElseIf co_l = NCOL Then
-                            BOLTcnt = NCOL + 2 * (ro_w - 2) + 2
+                    If row = 1 Then
+                        BOLTnum = col
+                    ElseIf row > 1 And row < NROW Then
+                        If col = 1 Then
+                            BOLTnum = NCOL + 2 * (row - 2) + 1
+                        ElseIf col = NCOL Then
+                            BOLTnum = NCOL + 2 * (row - 2) + 2
                         Else
                             Continue For
                         End If
-                    ElseIf ro_w = NROW Then
-                        BOLTcnt = NCOL + 2 * (NROW - 2) + co_l
+                    ElseIf row = NROW Then
+                        BOLTnum = NCOL + 2 * (NROW - 2) + col
                     End If
                 End If
-                If T_anchors >= 0 Or anchAllAnchors(BOLTcnt).intension = True Then
+                If T_anchors >= 0 Or anchAllAnchors(BOLTnum).intension = True Then
                     ACTBOLTcnt = ACTBOLTcnt + 1
 
-                    Ca1 = CYBOTTOM + (ro_w - 1) * SY
-                    ACTBOLTarr(ACTBOLTcnt) = co_l
-                    ACTBoltLabel(ACTBOLTcnt) = BOLTcnt
-                    Tprop = Tprop - anchAllAnchors(BOLTcnt).T / 1000
+                    Ca1 = CYBOTTOM + (row - 1) * SY
+                    ACTBOLTarr(ACTBOLTcnt) = col
+                    ACTBoltLabel(ACTBOLTcnt) = BOLTnum
+                    Tprop = Tprop - anchAllAnchors(BOLTnum).T / 1000
                 End If
             Next
             If ACTBOLTcnt = 0 Then
-                ro_w = ro_w + 1
+                row = row + 1
             Else
                 Exit Do
             End If
         Loop
         If ACTBOLTcnt = 1 Then
-            co_l = ACTBOLTarr(1)
-            Ca2_1 = CXRIGHT + (NCOL - co_l) * SX
-            Ca2_2 = CXLEFT + (co_l - 1) * SX
+            col = ACTBOLTarr(1)
+            Ca2_1 = CXRIGHT + (NCOL - col) * SX
+            Ca2_2 = CXLEFT + (col - 1) * SX
 
             Ca2 = Math.Min(Ca2_1, Ca2_2)
         End If
@@ -631,52 +631,52 @@ Module SideFaceNew
     ''' </summary>
     Public Sub CalculateTsfbT()
 
-        Dim ro_w, co_l As Integer
+        Dim row, col As Integer
 
         ACTBOLTcnt = 0
-        ro_w = NROW
+        row = NROW
 
         Tprop = 0
         S1 = 0
 
         Do
-            For co_l = 1 To NCOL
+            For col = 1 To NCOL
                 If arrtype = "Grid" Then
-                    BOLTcnt = co_l + (ro_w - 1) * NCOL
+                    BOLTnum = col + (row - 1) * NCOL
                 Else
-                    If ro_w = 1 Then
-                        BOLTcnt = co_l
-                    ElseIf ro_w > 1 And ro_w < NROW Then
-                        If co_l = 1 Then
-                            BOLTcnt = NCOL + 2 * (ro_w - 2) + 1
-                        ElseIf co_l = NCOL Then
-                            BOLTcnt = NCOL + 2 * (ro_w - 2) + 2
+                    If row = 1 Then
+                        BOLTnum = col
+                    ElseIf row > 1 And row < NROW Then
+                        If col = 1 Then
+                            BOLTnum = NCOL + 2 * (row - 2) + 1
+                        ElseIf col = NCOL Then
+                            BOLTnum = NCOL + 2 * (row - 2) + 2
                         Else
                             Continue For
                         End If
-                    ElseIf ro_w = NROW Then
-                        BOLTcnt = NCOL + 2 * (NROW - 2) + co_l
+                    ElseIf row = NROW Then
+                        BOLTnum = NCOL + 2 * (NROW - 2) + col
                     End If
                 End If
-                If T_anchors >= 0 Or anchAllAnchors(BOLTcnt).intension = True Then
+                If T_anchors >= 0 Or anchAllAnchors(BOLTnum).intension = True Then
                     ACTBOLTcnt = ACTBOLTcnt + 1
 
-                    Ca1 = CYTOP + (NROW - ro_w) * SY
-                    ACTBOLTarr(ACTBOLTcnt) = co_l
-                    ACTBoltLabel(ACTBOLTcnt) = BOLTcnt
-                    Tprop = Tprop - anchAllAnchors(BOLTcnt).T / 1000
+                    Ca1 = CYTOP + (NROW - row) * SY
+                    ACTBOLTarr(ACTBOLTcnt) = col
+                    ACTBoltLabel(ACTBOLTcnt) = BOLTnum
+                    Tprop = Tprop - anchAllAnchors(BOLTnum).T / 1000
                 End If
             Next
             If ACTBOLTcnt = 0 Then
-                ro_w = ro_w - 1
+                row = row - 1
             Else
                 Exit Do
             End If
         Loop
         If ACTBOLTcnt = 1 Then
-            co_l = ACTBOLTarr(1)
-            Ca2_1 = CXRIGHT + (NCOL - co_l) * SX
-            Ca2_2 = CXLEFT + (co_l - 1) * SX
+            col = ACTBOLTarr(1)
+            Ca2_1 = CXRIGHT + (NCOL - col) * SX
+            Ca2_2 = CXLEFT + (col - 1) * SX
 
             Ca2 = Math.Min(Ca2_1, Ca2_2)
         End If
