@@ -12,8 +12,8 @@ Partial Public Class Output
     ''' </summary>
     Public Sub breakoutsurface_x(ByRef doc As Object, ByRef page As Object, ByRef gfx As XGraphics)
 
-        Dim dx As Single = 150.0
-        Dim dy As Single = 150.0
+        Dim boxw As Single = 150.0
+        Dim boxh As Single = 150.0
         Dim startx As Single = 325
         Dim starty As Single = dispYLOC + 5
         ' Marker diameter. Positions below subtract cbox / 2 so the marker is centred, and the
@@ -25,8 +25,8 @@ Partial Public Class Output
         Dim totalw As Single = PLCLEFT + PLX + PLCRIGHT ' v3.5.0.0
         Dim totalh As Single = PLCBOTTOM + PLY + PLCTOP ' v3.5.0.0
         ' Ratios of the 150 by 150 box to the full drawn size on each axis.
-        Dim r1 As Single = dx / totalw
-        Dim r2 As Single = dy / totalh
+        Dim r1 As Single = boxw / totalw
+        Dim r2 As Single = boxh / totalh
 
         Dim scale As Single
         Dim polx As Single
@@ -39,10 +39,10 @@ Partial Public Class Output
         If r1 < r2 Then
             scale = r1
             polx = startx
-            poly = starty + (dy - scale * totalh) / 2
+            poly = starty + (boxh - scale * totalh) / 2
         ElseIf r1 > r2 Then
             scale = r2
-            polx = startx + (dx - scale * totalw) / 2
+            polx = startx + (boxw - scale * totalw) / 2
             poly = starty
         Else
             scale = r1
