@@ -79,7 +79,7 @@ Partial Public Class Output
 
 
         Dim anchourdis As Single = ConcShNew.lineout
-        Dim fcctr As Integer = 1
+        Dim anchorNo As Integer = 1
         Dim anchordistancex As Single
         Dim anchordistancey As Single
 
@@ -97,17 +97,17 @@ Partial Public Class Output
 
                     ' Index 0 of prntshearBO_x is skipped. If the list holds one item or fewer,
                     ' nothing is shaded.
-                    For asfg As Integer = 1 To PlateCalculations.prntshearBO_x.Count - 1
+                    For boIndex As Integer = 1 To PlateCalculations.prntshearBO_x.Count - 1
                         ' Matching uses exact coordinate equality, so both lists must hold
                         ' identical x and y values.
-                        If PlateCalculations.anchAllAnchors(fcctr).x = PlateCalculations.prntshearBO_x(asfg).x Then
-                            If PlateCalculations.anchAllAnchors(fcctr).y = PlateCalculations.prntshearBO_x(asfg).y Then
+                        If PlateCalculations.anchAllAnchors(anchorNo).x = PlateCalculations.prntshearBO_x(boIndex).x Then
+                            If PlateCalculations.anchAllAnchors(anchorNo).y = PlateCalculations.prntshearBO_x(boIndex).y Then
                                 ' An anchor at (0, 0) only counts when zero_zero_X is set; every
                                 ' other position counts.
-                                If (PlateCalculations.anchAllAnchors(fcctr).x <> 0 Or PlateCalculations.anchAllAnchors(fcctr).y <> 0) Or (PlateCalculations.anchAllAnchors(fcctr).x = 0 And PlateCalculations.anchAllAnchors(fcctr).y = 0 And ConcShNew.zero_zero_X = True) Then
+                                If (PlateCalculations.anchAllAnchors(anchorNo).x <> 0 Or PlateCalculations.anchAllAnchors(anchorNo).y <> 0) Or (PlateCalculations.anchAllAnchors(anchorNo).x = 0 And PlateCalculations.anchAllAnchors(anchorNo).y = 0 And ConcShNew.zero_zero_X = True) Then
                                     ' Only anchors whose V_x sign agrees with the chosen shear
                                     ' direction are shaded.
-                                    If (ConcShNew.x_sh_dir = "positive" And PlateCalculations.prntshearBO_x(asfg).V_x > 0) Or (ConcShNew.x_sh_dir = "negative" And PlateCalculations.prntshearBO_x(asfg).V_x < 0) Then
+                                    If (ConcShNew.x_sh_dir = "positive" And PlateCalculations.prntshearBO_x(boIndex).V_x > 0) Or (ConcShNew.x_sh_dir = "negative" And PlateCalculations.prntshearBO_x(boIndex).V_x < 0) Then
                                         ' Only the anchourdis-th column counted from the right is
                                         ' shaded. Example: NCOL 4 and anchourdis 2 gives column 3.
                                         If (ConcShNew.x_sh_dir = "positive" And column1 = NCOL - anchourdis + 1) Then
@@ -176,7 +176,7 @@ Partial Public Class Output
                     ' Advances once per grid cell, matched or not. Entry n of anchAllAnchors is
                     ' paired with the nth cell, going along each row left to right and starting
                     ' from the bottom row.
-                    fcctr = fcctr + 1
+                    anchorNo = anchorNo + 1
                 Next
             Next
 
@@ -195,15 +195,15 @@ Partial Public Class Output
 
                         gfx.DrawEllipse(XBrushes.LightGray, anchordistancex, anchordistancey, cbox, cbox)
                         ' The number drawn is the same index used to look up anchAllAnchors.
-                        gfx.DrawString(fcctr, regTBFont, XBrushes.Gray, anchordistancex + 10, anchordistancey + 15)
+                        gfx.DrawString(anchorNo, regTBFont, XBrushes.Gray, anchordistancex + 10, anchordistancey + 15)
 
 
                         ' Same matching, direction and column rules as the grid pattern.
-                        For asfg As Integer = 1 To PlateCalculations.prntshearBO_x.Count - 1
-                            If PlateCalculations.anchAllAnchors(fcctr).x = PlateCalculations.prntshearBO_x(asfg).x Then
-                                If PlateCalculations.anchAllAnchors(fcctr).y = PlateCalculations.prntshearBO_x(asfg).y Then
-                                    If (PlateCalculations.anchAllAnchors(fcctr).x <> 0 Or PlateCalculations.anchAllAnchors(fcctr).y <> 0) Or (PlateCalculations.anchAllAnchors(fcctr).x = 0 And PlateCalculations.anchAllAnchors(fcctr).y = 0 And ConcShNew.zero_zero_X = True) Then
-                                        If (ConcShNew.x_sh_dir = "positive" And PlateCalculations.prntshearBO_x(asfg).V_x > 0) Or (ConcShNew.x_sh_dir = "negative" And PlateCalculations.prntshearBO_x(asfg).V_x < 0) Then
+                        For boIndex As Integer = 1 To PlateCalculations.prntshearBO_x.Count - 1
+                            If PlateCalculations.anchAllAnchors(anchorNo).x = PlateCalculations.prntshearBO_x(boIndex).x Then
+                                If PlateCalculations.anchAllAnchors(anchorNo).y = PlateCalculations.prntshearBO_x(boIndex).y Then
+                                    If (PlateCalculations.anchAllAnchors(anchorNo).x <> 0 Or PlateCalculations.anchAllAnchors(anchorNo).y <> 0) Or (PlateCalculations.anchAllAnchors(anchorNo).x = 0 And PlateCalculations.anchAllAnchors(anchorNo).y = 0 And ConcShNew.zero_zero_X = True) Then
+                                        If (ConcShNew.x_sh_dir = "positive" And PlateCalculations.prntshearBO_x(boIndex).V_x > 0) Or (ConcShNew.x_sh_dir = "negative" And PlateCalculations.prntshearBO_x(boIndex).V_x < 0) Then
                                             ' Same right-side polygon as the grid pattern: 1.5
                                             ' slope ends, clipped to the top or bottom edge.
                                             If (ConcShNew.x_sh_dir = "positive" And column1 = NCOL - anchourdis + 1) Then
@@ -250,7 +250,7 @@ Partial Public Class Output
                         Next
                         ' Advances only for anchor cells, keeping the label and the lookup in
                         ' step.
-                        fcctr = fcctr + 1
+                        anchorNo = anchorNo + 1
                     ElseIf row1 = 1 Or row1 = NROW Then
                         ' Top or bottom row of an inner column; placed the same way as the side
                         ' columns.
@@ -258,15 +258,15 @@ Partial Public Class Output
                         anchordistancey = ltcoly - (row1 - 1) * pointh - (cbox / 2)
 
                         gfx.DrawEllipse(XBrushes.LightGray, anchordistancex, anchordistancey, cbox, cbox)
-                        gfx.DrawString(fcctr, regTBFont, XBrushes.Gray, anchordistancex + 10, anchordistancey + 15)
+                        gfx.DrawString(anchorNo, regTBFont, XBrushes.Gray, anchordistancex + 10, anchordistancey + 15)
 
 
                         ' Same matching, direction and column rules as above.
-                        For asfg As Integer = 1 To PlateCalculations.prntshearBO_x.Count - 1
-                            If PlateCalculations.anchAllAnchors(fcctr).x = PlateCalculations.prntshearBO_x(asfg).x Then
-                                If PlateCalculations.anchAllAnchors(fcctr).y = PlateCalculations.prntshearBO_x(asfg).y Then
-                                    If (PlateCalculations.anchAllAnchors(fcctr).x <> 0 Or PlateCalculations.anchAllAnchors(fcctr).y <> 0) Or (PlateCalculations.anchAllAnchors(fcctr).x = 0 And PlateCalculations.anchAllAnchors(fcctr).y = 0 And ConcShNew.zero_zero_X = True) Then
-                                        If (ConcShNew.x_sh_dir = "positive" And PlateCalculations.prntshearBO_x(asfg).V_x > 0) Or (ConcShNew.x_sh_dir = "negative" And PlateCalculations.prntshearBO_x(asfg).V_x < 0) Then
+                        For boIndex As Integer = 1 To PlateCalculations.prntshearBO_x.Count - 1
+                            If PlateCalculations.anchAllAnchors(anchorNo).x = PlateCalculations.prntshearBO_x(boIndex).x Then
+                                If PlateCalculations.anchAllAnchors(anchorNo).y = PlateCalculations.prntshearBO_x(boIndex).y Then
+                                    If (PlateCalculations.anchAllAnchors(anchorNo).x <> 0 Or PlateCalculations.anchAllAnchors(anchorNo).y <> 0) Or (PlateCalculations.anchAllAnchors(anchorNo).x = 0 And PlateCalculations.anchAllAnchors(anchorNo).y = 0 And ConcShNew.zero_zero_X = True) Then
+                                        If (ConcShNew.x_sh_dir = "positive" And PlateCalculations.prntshearBO_x(boIndex).V_x > 0) Or (ConcShNew.x_sh_dir = "negative" And PlateCalculations.prntshearBO_x(boIndex).V_x < 0) Then
                                             If (ConcShNew.x_sh_dir = "positive" And column1 = NCOL - anchourdis + 1) Then
                                                 Dim prime(0 To 4) As XPoint
                                                 prime(0) = New XPoint(polx + tablew, poly)
@@ -309,7 +309,7 @@ Partial Public Class Output
 
                         Next
                         ' Advances only for anchor cells, as in the side-column branch.
-                        fcctr = fcctr + 1
+                        anchorNo = anchorNo + 1
                     End If
                 Next
             Next
