@@ -78,7 +78,7 @@ Partial Public Class Output
         Dim c1 As Single = ConcShNew.ca1out * scale
 
 
-        Dim anchourdis As Single = ConcShNew.lineout
+        Dim breakoutLine As Single = ConcShNew.lineout
         Dim anchorNo As Integer = 1
         Dim anchordistancex As Single
         Dim anchordistancey As Single
@@ -108,15 +108,15 @@ Partial Public Class Output
                                     ' Only anchors whose V_x sign agrees with the chosen shear
                                     ' direction are shaded.
                                     If (ConcShNew.x_sh_dir = "positive" And PlateCalculations.prntshearBO_x(boIndex).V_x > 0) Or (ConcShNew.x_sh_dir = "negative" And PlateCalculations.prntshearBO_x(boIndex).V_x < 0) Then
-                                        ' Only the anchourdis-th column counted from the right is
-                                        ' shaded. Example: NCOL 4 and anchourdis 2 gives column 3.
-                                        If (ConcShNew.x_sh_dir = "positive" And column1 = NCOL - anchourdis + 1) Then
-                                            Dim prime(0 To 4) As XPoint
+                                        ' Only the breakoutLine-th column counted from the right is
+                                        ' shaded. Example: NCOL 4 and breakoutLine 2 gives column 3.
+                                        If (ConcShNew.x_sh_dir = "positive" And column1 = NCOL - breakoutLine + 1) Then
+                                            Dim boArea(0 To 4) As XPoint
                                             ' The vertices run top-right corner, upper end, anchor
                                             ' centre, lower end, bottom-right corner. This order
                                             ' makes the fill span from the anchor out to the whole
                                             ' right side.
-                                            prime(0) = New XPoint(polx + tablew, poly)
+                                            boArea(0) = New XPoint(polx + tablew, poly)
                                             ' The breakout sides leave the anchor centre at a
                                             ' slope of 1.5 vertical per 1 horizontal toward the
                                             ' right side. If the upper side would cross the top of
@@ -125,47 +125,47 @@ Partial Public Class Output
                                             ' centre 20 from the right side gives an end 30 above
                                             ' the centre.
                                             If anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2) < poly Then
-                                                prime(1) = New XPoint(anchordistancex + cbox / 2 + (pointt + pointh * (NROW - row1)) / 1.5, poly)
+                                                boArea(1) = New XPoint(anchordistancex + cbox / 2 + (pointt + pointh * (NROW - row1)) / 1.5, poly)
                                             Else
-                                                prime(1) = New XPoint(polx + tablew, anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2))
+                                                boArea(1) = New XPoint(polx + tablew, anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2))
                                             End If
-                                            prime(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
+                                            boArea(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
                                             ' Same test for the lower side: its end is put on the
                                             ' bottom edge when the 1.5 slope would pass below the
                                             ' box.
                                             If anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2) > poly + tableh Then
-                                                prime(3) = New XPoint(anchordistancex + cbox / 2 + (pointb + pointh * (row1 - 1)) / 1.5, poly + tableh)
+                                                boArea(3) = New XPoint(anchordistancex + cbox / 2 + (pointb + pointh * (row1 - 1)) / 1.5, poly + tableh)
                                             Else
-                                                prime(3) = New XPoint(polx + tablew, anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2))
+                                                boArea(3) = New XPoint(polx + tablew, anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2))
                                             End If
-                                            prime(4) = New XPoint(polx + tablew, poly + tableh)
+                                            boArea(4) = New XPoint(polx + tablew, poly + tableh)
                                             ' The transparent pen fills the area without an
                                             ' outline.
-                                            gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, prime, XFillMode.Winding)
+                                            gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, boArea, XFillMode.Winding)
                                         End If
 
-                                        ' For negative shear it is the anchourdis-th column
-                                        ' counted from the left. Example: anchourdis 2 gives
+                                        ' For negative shear it is the breakoutLine-th column
+                                        ' counted from the left. Example: breakoutLine 2 gives
                                         ' column 2.
-                                        If ConcShNew.x_sh_dir = "negative" And column1 = anchourdis Then
-                                            Dim prime(0 To 4) As XPoint
-                                            prime(0) = New XPoint(polx, poly)
+                                        If ConcShNew.x_sh_dir = "negative" And column1 = breakoutLine Then
+                                            Dim boArea(0 To 4) As XPoint
+                                            boArea(0) = New XPoint(polx, poly)
                                             ' Mirror of the positive case toward the left side.
                                             ' The same 1.5 slope applies and the ends are clipped
                                             ' to the top or bottom edge.
                                             If anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx) < poly Then
-                                                prime(1) = New XPoint(anchordistancex + cbox / 2 - (anchordistancey + cbox / 2 - poly) / 1.5, poly)
+                                                boArea(1) = New XPoint(anchordistancex + cbox / 2 - (anchordistancey + cbox / 2 - poly) / 1.5, poly)
                                             Else
-                                                prime(1) = New XPoint(polx, anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx))
+                                                boArea(1) = New XPoint(polx, anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx))
                                             End If
-                                            prime(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
+                                            boArea(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
                                             If anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx) > poly + tableh Then
-                                                prime(3) = New XPoint(anchordistancex + cbox / 2 - (poly + tableh - anchordistancey - cbox / 2) / 1.5, poly + tableh)
+                                                boArea(3) = New XPoint(anchordistancex + cbox / 2 - (poly + tableh - anchordistancey - cbox / 2) / 1.5, poly + tableh)
                                             Else
-                                                prime(3) = New XPoint(polx, anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx))
+                                                boArea(3) = New XPoint(polx, anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx))
                                             End If
-                                            prime(4) = New XPoint(polx, poly + tableh)
-                                            gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, prime, XFillMode.Winding)
+                                            boArea(4) = New XPoint(polx, poly + tableh)
+                                            gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, boArea, XFillMode.Winding)
                                         End If
                                     End If
                                 End If
@@ -206,41 +206,41 @@ Partial Public Class Output
                                         If (ConcShNew.x_sh_dir = "positive" And PlateCalculations.prntshearBO_x(boIndex).V_x > 0) Or (ConcShNew.x_sh_dir = "negative" And PlateCalculations.prntshearBO_x(boIndex).V_x < 0) Then
                                             ' Same right-side polygon as the grid pattern: 1.5
                                             ' slope ends, clipped to the top or bottom edge.
-                                            If (ConcShNew.x_sh_dir = "positive" And column1 = NCOL - anchourdis + 1) Then
-                                                Dim prime(0 To 4) As XPoint
-                                                prime(0) = New XPoint(polx + tablew, poly)
+                                            If (ConcShNew.x_sh_dir = "positive" And column1 = NCOL - breakoutLine + 1) Then
+                                                Dim boArea(0 To 4) As XPoint
+                                                boArea(0) = New XPoint(polx + tablew, poly)
                                                 If anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2) < poly Then
-                                                    prime(1) = New XPoint(anchordistancex + cbox / 2 + (pointt + pointh * (NROW - row1)) / 1.5, poly)
+                                                    boArea(1) = New XPoint(anchordistancex + cbox / 2 + (pointt + pointh * (NROW - row1)) / 1.5, poly)
                                                 Else
-                                                    prime(1) = New XPoint(polx + tablew, anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2))
+                                                    boArea(1) = New XPoint(polx + tablew, anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2))
                                                 End If
-                                                prime(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
+                                                boArea(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
                                                 If anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2) > poly + tableh Then
-                                                    prime(3) = New XPoint(anchordistancex + cbox / 2 + (pointb + pointh * (row1 - 1)) / 1.5, poly + tableh)
+                                                    boArea(3) = New XPoint(anchordistancex + cbox / 2 + (pointb + pointh * (row1 - 1)) / 1.5, poly + tableh)
                                                 Else
-                                                    prime(3) = New XPoint(polx + tablew, anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2))
+                                                    boArea(3) = New XPoint(polx + tablew, anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2))
                                                 End If
-                                                prime(4) = New XPoint(polx + tablew, poly + tableh)
-                                                gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, prime, XFillMode.Winding)
+                                                boArea(4) = New XPoint(polx + tablew, poly + tableh)
+                                                gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, boArea, XFillMode.Winding)
                                             End If
 
                                             ' Same left-side polygon as the grid pattern.
-                                            If ConcShNew.x_sh_dir = "negative" And column1 = anchourdis Then
-                                                Dim prime(0 To 4) As XPoint
-                                                prime(0) = New XPoint(polx, poly)
+                                            If ConcShNew.x_sh_dir = "negative" And column1 = breakoutLine Then
+                                                Dim boArea(0 To 4) As XPoint
+                                                boArea(0) = New XPoint(polx, poly)
                                                 If anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx) < poly Then
-                                                    prime(1) = New XPoint(anchordistancex + cbox / 2 - (anchordistancey + cbox / 2 - poly) / 1.5, poly)
+                                                    boArea(1) = New XPoint(anchordistancex + cbox / 2 - (anchordistancey + cbox / 2 - poly) / 1.5, poly)
                                                 Else
-                                                    prime(1) = New XPoint(polx, anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx))
+                                                    boArea(1) = New XPoint(polx, anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx))
                                                 End If
-                                                prime(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
+                                                boArea(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
                                                 If anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx) > poly + tableh Then
-                                                    prime(3) = New XPoint(anchordistancex + cbox / 2 - (poly + tableh - anchordistancey - cbox / 2) / 1.5, poly + tableh)
+                                                    boArea(3) = New XPoint(anchordistancex + cbox / 2 - (poly + tableh - anchordistancey - cbox / 2) / 1.5, poly + tableh)
                                                 Else
-                                                    prime(3) = New XPoint(polx, anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx))
+                                                    boArea(3) = New XPoint(polx, anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx))
                                                 End If
-                                                prime(4) = New XPoint(polx, poly + tableh)
-                                                gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, prime, XFillMode.Winding)
+                                                boArea(4) = New XPoint(polx, poly + tableh)
+                                                gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, boArea, XFillMode.Winding)
                                             End If
                                         End If
                                     End If
@@ -267,40 +267,40 @@ Partial Public Class Output
                                 If PlateCalculations.anchAllAnchors(anchorNo).y = PlateCalculations.prntshearBO_x(boIndex).y Then
                                     If (PlateCalculations.anchAllAnchors(anchorNo).x <> 0 Or PlateCalculations.anchAllAnchors(anchorNo).y <> 0) Or (PlateCalculations.anchAllAnchors(anchorNo).x = 0 And PlateCalculations.anchAllAnchors(anchorNo).y = 0 And ConcShNew.zero_zero_X = True) Then
                                         If (ConcShNew.x_sh_dir = "positive" And PlateCalculations.prntshearBO_x(boIndex).V_x > 0) Or (ConcShNew.x_sh_dir = "negative" And PlateCalculations.prntshearBO_x(boIndex).V_x < 0) Then
-                                            If (ConcShNew.x_sh_dir = "positive" And column1 = NCOL - anchourdis + 1) Then
-                                                Dim prime(0 To 4) As XPoint
-                                                prime(0) = New XPoint(polx + tablew, poly)
+                                            If (ConcShNew.x_sh_dir = "positive" And column1 = NCOL - breakoutLine + 1) Then
+                                                Dim boArea(0 To 4) As XPoint
+                                                boArea(0) = New XPoint(polx + tablew, poly)
                                                 If anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2) < poly Then
-                                                    prime(1) = New XPoint(anchordistancex + cbox / 2 + (pointt + pointh * (NROW - row1)) / 1.5, poly)
+                                                    boArea(1) = New XPoint(anchordistancex + cbox / 2 + (pointt + pointh * (NROW - row1)) / 1.5, poly)
                                                 Else
-                                                    prime(1) = New XPoint(polx + tablew, anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2))
+                                                    boArea(1) = New XPoint(polx + tablew, anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2))
                                                 End If
-                                                prime(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
+                                                boArea(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
                                                 If anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2) > poly + tableh Then
-                                                    prime(3) = New XPoint(anchordistancex + cbox / 2 + (pointb + pointh * (row1 - 1)) / 1.5, poly + tableh)
+                                                    boArea(3) = New XPoint(anchordistancex + cbox / 2 + (pointb + pointh * (row1 - 1)) / 1.5, poly + tableh)
                                                 Else
-                                                    prime(3) = New XPoint(polx + tablew, anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2))
+                                                    boArea(3) = New XPoint(polx + tablew, anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2))
                                                 End If
-                                                prime(4) = New XPoint(polx + tablew, poly + tableh)
-                                                gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, prime, XFillMode.Winding)
+                                                boArea(4) = New XPoint(polx + tablew, poly + tableh)
+                                                gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, boArea, XFillMode.Winding)
                                             End If
 
-                                            If ConcShNew.x_sh_dir = "negative" And column1 = anchourdis Then
-                                                Dim prime(0 To 4) As XPoint
-                                                prime(0) = New XPoint(polx, poly)
+                                            If ConcShNew.x_sh_dir = "negative" And column1 = breakoutLine Then
+                                                Dim boArea(0 To 4) As XPoint
+                                                boArea(0) = New XPoint(polx, poly)
                                                 If anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx) < poly Then
-                                                    prime(1) = New XPoint(anchordistancex + cbox / 2 - (anchordistancey + cbox / 2 - poly) / 1.5, poly)
+                                                    boArea(1) = New XPoint(anchordistancex + cbox / 2 - (anchordistancey + cbox / 2 - poly) / 1.5, poly)
                                                 Else
-                                                    prime(1) = New XPoint(polx, anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx))
+                                                    boArea(1) = New XPoint(polx, anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx))
                                                 End If
-                                                prime(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
+                                                boArea(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
                                                 If anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx) > poly + tableh Then
-                                                    prime(3) = New XPoint(anchordistancex + cbox / 2 - (poly + tableh - anchordistancey - cbox / 2) / 1.5, poly + tableh)
+                                                    boArea(3) = New XPoint(anchordistancex + cbox / 2 - (poly + tableh - anchordistancey - cbox / 2) / 1.5, poly + tableh)
                                                 Else
-                                                    prime(3) = New XPoint(polx, anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx))
+                                                    boArea(3) = New XPoint(polx, anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx))
                                                 End If
-                                                prime(4) = New XPoint(polx, poly + tableh)
-                                                gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, prime, XFillMode.Winding)
+                                                boArea(4) = New XPoint(polx, poly + tableh)
+                                                gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, boArea, XFillMode.Winding)
                                             End If
                                         End If
                                     End If
