@@ -209,12 +209,12 @@ Partial Public Class Output
 
         Dim x1 As Single = dispXLOC
         Dim y1 As Single = dispYLOC
-        ' x2 and y2 are a width and a height, not a second corner. The width covers the whole
+        ' sqrtw and sqrth are a width and a height, not a second corner. The width covers the whole
         ' expression under the sign plus two "." widths, e.g. 40 + 10 + 20 + 2 × 3 = 76.
-        Dim x2 As Single = stringsize.Width + stringSBsize.Width + stringAfterSBsize.Width + spsize.Width * 2
-        Dim y2 As Single = stringsize.Height
+        Dim sqrtw As Single = stringsize.Width + stringSBsize.Width + stringAfterSBsize.Width + spsize.Width * 2
+        Dim sqrth As Single = stringsize.Height
 
-        Call draw_sqrt(gfx, x1, y1, x2, y2)
+        Call draw_sqrt(gfx, x1, y1, sqrtw, sqrth)
 
         'grab each word and print it
         Dim wordsize As XSize
@@ -275,10 +275,10 @@ Partial Public Class Output
 
         Dim x1 As Single = dispXLOC
         Dim y1 As Single = dispYLOC
-        Dim x2 As Single = stringsize.Width + stringSBsize.Width
-        Dim y2 As Single = stringsize.Height
+        Dim sqrtw As Single = stringsize.Width + stringSBsize.Width
+        Dim sqrth As Single = stringsize.Height
 
-        Call draw_sqrt(gfx, x1, y1, x2, y2)
+        Call draw_sqrt(gfx, x1, y1, sqrtw, sqrth)
 
         'grab each word and print it
         Dim wordsize As XSize
