@@ -92,8 +92,8 @@ Partial Public Class Output
         sHeight = 0.8 * sHeight
 
         Dim shim As XSize = gfx.MeasureString(".", regFont)
-        ' y1 holds the x coordinate where the tick starts.
-        Dim y1 As Single = XLOC
+        ' tickx holds the x coordinate where the tick starts.
+        Dim tickx As Single = XLOC
         ' For example, with sHeight 10 (scaled to 8) and dispYLOC 100, the tick starts at y 96,
         ' drops to 100 and rises to 92.
         Dim y2 As Double = dispYLOC - 0.5 * sHeight
@@ -108,7 +108,7 @@ Partial Public Class Output
         Dim x4 As Double = x2 + sWidth + 2 * shim.Width
         Dim y5 As Single = y4
 
-        gfx.DrawLine(TablePen2, y1, y2, x1, y3)
+        gfx.DrawLine(TablePen2, tickx, y2, x1, y3)
         gfx.DrawLine(TablePen2, x1, y3, x2, y4)
         gfx.DrawLine(TablePen2, x2, y4, x4, y5)
 
@@ -470,14 +470,14 @@ Partial Public Class Output
         End If
 
         'check if entire paragraph will fit on the existing line
-        Dim textArray As String
+        Dim spacedtext As String
         ' A literal "@" in the symbol text is treated the same as a space: it is skipped and X
         ' advances by one dot width.
-        textArray = Replace(prntSLtext, " ", "@")
+        spacedtext = Replace(prntSLtext, " ", "@")
 
         ' The subscript width is included, so symbol and subscript stay together on one line.
         If dispXLOC + SLsize.Width + SPsize.Width < dispallowedL + dispLeftMarg Then
-            For Each c As Char In textArray.ToCharArray
+            For Each c As Char In spacedtext.ToCharArray
                 If c = "@" Then
                     dispXLOC = dispXLOC + regsize.Width
                 ElseIf c = "ϕ" Then
