@@ -17,7 +17,7 @@ Partial Public Class Output
         TablePen2.Width = 0.2
         Dim A05 As Single = 150
         Dim A06 As Single = 150
-        Dim A07 As Single = 350 'start of bar (X-location)
+        Dim axisx As Single = 350 'start of bar (X-location)
         Dim YLOC As Single = 0
         Dim xwidth As Single = 0
         Dim curx As Double = 0
@@ -77,30 +77,30 @@ Partial Public Class Output
                 End If
                 ' The axis tick runs from half a row above the baseline, less 5, to half a row
                 ' below it, so the ticks of consecutive rows join into one vertical axis.
-                gfx.DrawLine(TablePen2, A07, YLOC - dY / 2 - 5, A07, YLOC + dY / 2)
+                gfx.DrawLine(TablePen2, axisx, YLOC - dY / 2 - 5, axisx, YLOC + dY / 2)
                 xwidth = gfx.MeasureString(failuremodes(i), regFont).Width
                 curx = util_strength(i) * unitcurx
-                ' The label is right-aligned to end 5 points left of the axis at A07.
-                gfx.DrawString(failuremodes(i), regFont, XBrushes.Black, A07 - xwidth - 5, YLOC)
+                ' The label is right-aligned to end 5 points left of the axis at axisx.
+                gfx.DrawString(failuremodes(i), regFont, XBrushes.Black, axisx - xwidth - 5, YLOC)
                 ' The governing mode is the one equal to the maximum of the whole array. Tied
                 ' modes each get the dark bar and a verdict. Only governing rows show OK or NOT
                 ' OK.
                 If util_strength(i) = util_strength.Max Then
                     ' The bar is 5 high and sits just above the text baseline, starting 5 right of
                     ' the axis.
-                    gfx.DrawRectangle(TablePen2, XBrushes.DarkRed, A07 + 5, YLOC - 5, curx, 5)
+                    gfx.DrawRectangle(TablePen2, XBrushes.DarkRed, axisx + 5, YLOC - 5, curx, 5)
                     If util_strength(i) <= 1 Then
                         ' The verdict sits 35 points past the bar end, leaving room for the ratio
                         ' text drawn at 10 points past it. A ratio of exactly 1.00 counts as OK.
-                        gfx.DrawString("OK", regSPFont, XBrushes.Green, A07 + curx + 35, YLOC)
+                        gfx.DrawString("OK", regSPFont, XBrushes.Green, axisx + curx + 35, YLOC)
                     Else
-                        gfx.DrawString("NOT OK", regSPFont, XBrushes.Red, A07 + curx + 35, YLOC)
+                        gfx.DrawString("NOT OK", regSPFont, XBrushes.Red, axisx + curx + 35, YLOC)
                     End If
                 Else
-                    gfx.DrawRectangle(TablePen2, XBrushes.MistyRose, A07 + 5, YLOC - 5, curx, 5)
+                    gfx.DrawRectangle(TablePen2, XBrushes.MistyRose, axisx + 5, YLOC - 5, curx, 5)
                 End If
 
-                gfx.DrawString(Format(util_strength(i), "0.00"), regSPFont, XBrushes.Black, A07 + curx + 10, YLOC)
+                gfx.DrawString(Format(util_strength(i), "0.00"), regSPFont, XBrushes.Black, axisx + curx + 10, YLOC)
                 ' Each drawn row advances the cursor by dY.
                 YLOC += dY
             Next
@@ -109,22 +109,22 @@ Partial Public Class Output
         'Shearx
         If ifshearx = True Then
             For i = 1 To 3
-                gfx.DrawLine(TablePen2, A07, YLOC - dY / 2 - 5, A07, YLOC + dY / 2)
+                gfx.DrawLine(TablePen2, axisx, YLOC - dY / 2 - 5, axisx, YLOC + dY / 2)
                 xwidth = gfx.MeasureString(failuremodex(i), regFont).Width
                 curx = util_xstrength(i) * unitcurx
-                gfx.DrawString(failuremodex(i), regFont, XBrushes.Black, A07 - xwidth - 5, YLOC)
+                gfx.DrawString(failuremodex(i), regFont, XBrushes.Black, axisx - xwidth - 5, YLOC)
                 If util_xstrength(i) = util_xstrength.Max Then
-                    gfx.DrawRectangle(TablePen2, XBrushes.DarkCyan, A07 + 5, YLOC - 5, curx, 5)
+                    gfx.DrawRectangle(TablePen2, XBrushes.DarkCyan, axisx + 5, YLOC - 5, curx, 5)
                     If util_xstrength(i) <= 1 Then
-                        gfx.DrawString("OK", regSPFont, XBrushes.Green, A07 + curx + 35, YLOC)
+                        gfx.DrawString("OK", regSPFont, XBrushes.Green, axisx + curx + 35, YLOC)
                     Else
-                        gfx.DrawString("NOT OK", regSPFont, XBrushes.Red, A07 + curx + 35, YLOC)
+                        gfx.DrawString("NOT OK", regSPFont, XBrushes.Red, axisx + curx + 35, YLOC)
                     End If
                 Else
-                    gfx.DrawRectangle(TablePen2, XBrushes.LightCyan, A07 + 5, YLOC - 5, curx, 5)
+                    gfx.DrawRectangle(TablePen2, XBrushes.LightCyan, axisx + 5, YLOC - 5, curx, 5)
                 End If
 
-                gfx.DrawString(Format(util_xstrength(i), "0.00"), regSPFont, XBrushes.Black, A07 + curx + 10, YLOC)
+                gfx.DrawString(Format(util_xstrength(i), "0.00"), regSPFont, XBrushes.Black, axisx + curx + 10, YLOC)
                 YLOC += dY
             Next
         End If
@@ -132,22 +132,22 @@ Partial Public Class Output
         'sheary
         If ifsheary = True Then
             For i = 1 To 3
-                gfx.DrawLine(TablePen2, A07, YLOC - dY / 2 - 5, A07, YLOC + dY / 2)
+                gfx.DrawLine(TablePen2, axisx, YLOC - dY / 2 - 5, axisx, YLOC + dY / 2)
                 xwidth = gfx.MeasureString(failuremodey(i), regFont).Width
                 curx = util_ystrength(i) * unitcurx
-                gfx.DrawString(failuremodey(i), regFont, XBrushes.Black, A07 - xwidth - 5, YLOC)
+                gfx.DrawString(failuremodey(i), regFont, XBrushes.Black, axisx - xwidth - 5, YLOC)
                 If util_ystrength(i) = util_ystrength.Max Then
-                    gfx.DrawRectangle(TablePen2, XBrushes.DarkGreen, A07 + 5, YLOC - 5, curx, 5)
+                    gfx.DrawRectangle(TablePen2, XBrushes.DarkGreen, axisx + 5, YLOC - 5, curx, 5)
                     If util_ystrength(i) <= 1 Then
-                        gfx.DrawString("OK", regSPFont, XBrushes.Green, A07 + curx + 35, YLOC)
+                        gfx.DrawString("OK", regSPFont, XBrushes.Green, axisx + curx + 35, YLOC)
                     Else
-                        gfx.DrawString("NOT OK", regSPFont, XBrushes.Red, A07 + curx + 35, YLOC)
+                        gfx.DrawString("NOT OK", regSPFont, XBrushes.Red, axisx + curx + 35, YLOC)
                     End If
                 Else
-                    gfx.DrawRectangle(TablePen2, XBrushes.LightGreen, A07 + 5, YLOC - 5, curx, 5)
+                    gfx.DrawRectangle(TablePen2, XBrushes.LightGreen, axisx + 5, YLOC - 5, curx, 5)
                 End If
 
-                gfx.DrawString(Format(util_ystrength(i), "0.00"), regSPFont, XBrushes.Black, A07 + curx + 10, YLOC)
+                gfx.DrawString(Format(util_ystrength(i), "0.00"), regSPFont, XBrushes.Black, axisx + curx + 10, YLOC)
                 YLOC += dY
             Next
         End If
