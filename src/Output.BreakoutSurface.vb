@@ -12,8 +12,8 @@ Partial Public Class Output
     ''' </summary>
     Public Sub breakoutsurface_x(ByRef doc As Object, ByRef page As Object, ByRef gfx As XGraphics)
 
-        Dim dx As Single = 150.0
-        Dim dy As Single = 150.0
+        Dim boxw As Single = 150.0
+        Dim boxh As Single = 150.0
         Dim startx As Single = 325
         Dim starty As Single = dispYLOC + 5
         ' Marker diameter. Positions below subtract cbox / 2 so the marker is centred, and the
@@ -25,8 +25,8 @@ Partial Public Class Output
         Dim totalw As Single = PLCLEFT + PLX + PLCRIGHT ' v3.5.0.0
         Dim totalh As Single = PLCBOTTOM + PLY + PLCTOP ' v3.5.0.0
         ' Ratios of the 150 by 150 box to the full drawn size on each axis.
-        Dim r1 As Single = dx / totalw
-        Dim r2 As Single = dy / totalh
+        Dim r1 As Single = boxw / totalw
+        Dim r2 As Single = boxh / totalh
 
         Dim scale As Single
         Dim polx As Single
@@ -39,10 +39,10 @@ Partial Public Class Output
         If r1 < r2 Then
             scale = r1
             polx = startx
-            poly = starty + (dy - scale * totalh) / 2
+            poly = starty + (boxh - scale * totalh) / 2
         ElseIf r1 > r2 Then
             scale = r2
-            polx = startx + (dx - scale * totalw) / 2
+            polx = startx + (boxw - scale * totalw) / 2
             poly = starty
         Else
             scale = r1
@@ -78,8 +78,8 @@ Partial Public Class Output
         Dim c1 As Single = ConcShNew.ca1out * scale
 
 
-        Dim anchourdis As Single = ConcShNew.lineout
-        Dim fcctr As Integer = 1
+        Dim breakoutLine As Single = ConcShNew.lineout
+        Dim anchorNo As Integer = 1
         Dim anchordistancex As Single
         Dim anchordistancey As Single
 
@@ -97,26 +97,26 @@ Partial Public Class Output
 
                     ' Index 0 of prntshearBO_x is skipped. If the list holds one item or fewer,
                     ' nothing is shaded.
-                    For asfg As Integer = 1 To PlateCalculations.prntshearBO_x.Count - 1
+                    For boIndex As Integer = 1 To PlateCalculations.prntshearBO_x.Count - 1
                         ' Matching uses exact coordinate equality, so both lists must hold
                         ' identical x and y values.
-                        If PlateCalculations.anchAllAnchors(fcctr).x = PlateCalculations.prntshearBO_x(asfg).x Then
-                            If PlateCalculations.anchAllAnchors(fcctr).y = PlateCalculations.prntshearBO_x(asfg).y Then
+                        If PlateCalculations.anchAllAnchors(anchorNo).x = PlateCalculations.prntshearBO_x(boIndex).x Then
+                            If PlateCalculations.anchAllAnchors(anchorNo).y = PlateCalculations.prntshearBO_x(boIndex).y Then
                                 ' An anchor at (0, 0) only counts when zero_zero_X is set; every
                                 ' other position counts.
-                                If (PlateCalculations.anchAllAnchors(fcctr).x <> 0 Or PlateCalculations.anchAllAnchors(fcctr).y <> 0) Or (PlateCalculations.anchAllAnchors(fcctr).x = 0 And PlateCalculations.anchAllAnchors(fcctr).y = 0 And ConcShNew.zero_zero_X = True) Then
+                                If (PlateCalculations.anchAllAnchors(anchorNo).x <> 0 Or PlateCalculations.anchAllAnchors(anchorNo).y <> 0) Or (PlateCalculations.anchAllAnchors(anchorNo).x = 0 And PlateCalculations.anchAllAnchors(anchorNo).y = 0 And ConcShNew.zero_zero_X = True) Then
                                     ' Only anchors whose V_x sign agrees with the chosen shear
                                     ' direction are shaded.
-                                    If (ConcShNew.x_sh_dir = "positive" And PlateCalculations.prntshearBO_x(asfg).V_x > 0) Or (ConcShNew.x_sh_dir = "negative" And PlateCalculations.prntshearBO_x(asfg).V_x < 0) Then
-                                        ' Only the anchourdis-th column counted from the right is
-                                        ' shaded. Example: NCOL 4 and anchourdis 2 gives column 3.
-                                        If (ConcShNew.x_sh_dir = "positive" And column1 = NCOL - anchourdis + 1) Then
-                                            Dim prime(0 To 4) As XPoint
+                                    If (ConcShNew.x_sh_dir = "positive" And PlateCalculations.prntshearBO_x(boIndex).V_x > 0) Or (ConcShNew.x_sh_dir = "negative" And PlateCalculations.prntshearBO_x(boIndex).V_x < 0) Then
+                                        ' Only the breakoutLine-th column counted from the right is
+                                        ' shaded. Example: NCOL 4 and breakoutLine 2 gives column 3.
+                                        If (ConcShNew.x_sh_dir = "positive" And column1 = NCOL - breakoutLine + 1) Then
+                                            Dim boArea(0 To 4) As XPoint
                                             ' The vertices run top-right corner, upper end, anchor
                                             ' centre, lower end, bottom-right corner. This order
                                             ' makes the fill span from the anchor out to the whole
                                             ' right side.
-                                            prime(0) = New XPoint(polx + tablew, poly)
+                                            boArea(0) = New XPoint(polx + tablew, poly)
                                             ' The breakout sides leave the anchor centre at a
                                             ' slope of 1.5 vertical per 1 horizontal toward the
                                             ' right side. If the upper side would cross the top of
@@ -125,47 +125,47 @@ Partial Public Class Output
                                             ' centre 20 from the right side gives an end 30 above
                                             ' the centre.
                                             If anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2) < poly Then
-                                                prime(1) = New XPoint(anchordistancex + cbox / 2 + (pointt + pointh * (NROW - row1)) / 1.5, poly)
+                                                boArea(1) = New XPoint(anchordistancex + cbox / 2 + (pointt + pointh * (NROW - row1)) / 1.5, poly)
                                             Else
-                                                prime(1) = New XPoint(polx + tablew, anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2))
+                                                boArea(1) = New XPoint(polx + tablew, anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2))
                                             End If
-                                            prime(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
+                                            boArea(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
                                             ' Same test for the lower side: its end is put on the
                                             ' bottom edge when the 1.5 slope would pass below the
                                             ' box.
                                             If anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2) > poly + tableh Then
-                                                prime(3) = New XPoint(anchordistancex + cbox / 2 + (pointb + pointh * (row1 - 1)) / 1.5, poly + tableh)
+                                                boArea(3) = New XPoint(anchordistancex + cbox / 2 + (pointb + pointh * (row1 - 1)) / 1.5, poly + tableh)
                                             Else
-                                                prime(3) = New XPoint(polx + tablew, anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2))
+                                                boArea(3) = New XPoint(polx + tablew, anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2))
                                             End If
-                                            prime(4) = New XPoint(polx + tablew, poly + tableh)
+                                            boArea(4) = New XPoint(polx + tablew, poly + tableh)
                                             ' The transparent pen fills the area without an
                                             ' outline.
-                                            gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, prime, XFillMode.Winding)
+                                            gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, boArea, XFillMode.Winding)
                                         End If
 
-                                        ' For negative shear it is the anchourdis-th column
-                                        ' counted from the left. Example: anchourdis 2 gives
+                                        ' For negative shear it is the breakoutLine-th column
+                                        ' counted from the left. Example: breakoutLine 2 gives
                                         ' column 2.
-                                        If ConcShNew.x_sh_dir = "negative" And column1 = anchourdis Then
-                                            Dim prime(0 To 4) As XPoint
-                                            prime(0) = New XPoint(polx, poly)
+                                        If ConcShNew.x_sh_dir = "negative" And column1 = breakoutLine Then
+                                            Dim boArea(0 To 4) As XPoint
+                                            boArea(0) = New XPoint(polx, poly)
                                             ' Mirror of the positive case toward the left side.
                                             ' The same 1.5 slope applies and the ends are clipped
                                             ' to the top or bottom edge.
                                             If anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx) < poly Then
-                                                prime(1) = New XPoint(anchordistancex + cbox / 2 - (anchordistancey + cbox / 2 - poly) / 1.5, poly)
+                                                boArea(1) = New XPoint(anchordistancex + cbox / 2 - (anchordistancey + cbox / 2 - poly) / 1.5, poly)
                                             Else
-                                                prime(1) = New XPoint(polx, anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx))
+                                                boArea(1) = New XPoint(polx, anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx))
                                             End If
-                                            prime(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
+                                            boArea(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
                                             If anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx) > poly + tableh Then
-                                                prime(3) = New XPoint(anchordistancex + cbox / 2 - (poly + tableh - anchordistancey - cbox / 2) / 1.5, poly + tableh)
+                                                boArea(3) = New XPoint(anchordistancex + cbox / 2 - (poly + tableh - anchordistancey - cbox / 2) / 1.5, poly + tableh)
                                             Else
-                                                prime(3) = New XPoint(polx, anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx))
+                                                boArea(3) = New XPoint(polx, anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx))
                                             End If
-                                            prime(4) = New XPoint(polx, poly + tableh)
-                                            gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, prime, XFillMode.Winding)
+                                            boArea(4) = New XPoint(polx, poly + tableh)
+                                            gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, boArea, XFillMode.Winding)
                                         End If
                                     End If
                                 End If
@@ -176,7 +176,7 @@ Partial Public Class Output
                     ' Advances once per grid cell, matched or not. Entry n of anchAllAnchors is
                     ' paired with the nth cell, going along each row left to right and starting
                     ' from the bottom row.
-                    fcctr = fcctr + 1
+                    anchorNo = anchorNo + 1
                 Next
             Next
 
@@ -195,52 +195,52 @@ Partial Public Class Output
 
                         gfx.DrawEllipse(XBrushes.LightGray, anchordistancex, anchordistancey, cbox, cbox)
                         ' The number drawn is the same index used to look up anchAllAnchors.
-                        gfx.DrawString(fcctr, regTBFont, XBrushes.Gray, anchordistancex + 10, anchordistancey + 15)
+                        gfx.DrawString(anchorNo, regTBFont, XBrushes.Gray, anchordistancex + 10, anchordistancey + 15)
 
 
                         ' Same matching, direction and column rules as the grid pattern.
-                        For asfg As Integer = 1 To PlateCalculations.prntshearBO_x.Count - 1
-                            If PlateCalculations.anchAllAnchors(fcctr).x = PlateCalculations.prntshearBO_x(asfg).x Then
-                                If PlateCalculations.anchAllAnchors(fcctr).y = PlateCalculations.prntshearBO_x(asfg).y Then
-                                    If (PlateCalculations.anchAllAnchors(fcctr).x <> 0 Or PlateCalculations.anchAllAnchors(fcctr).y <> 0) Or (PlateCalculations.anchAllAnchors(fcctr).x = 0 And PlateCalculations.anchAllAnchors(fcctr).y = 0 And ConcShNew.zero_zero_X = True) Then
-                                        If (ConcShNew.x_sh_dir = "positive" And PlateCalculations.prntshearBO_x(asfg).V_x > 0) Or (ConcShNew.x_sh_dir = "negative" And PlateCalculations.prntshearBO_x(asfg).V_x < 0) Then
+                        For boIndex As Integer = 1 To PlateCalculations.prntshearBO_x.Count - 1
+                            If PlateCalculations.anchAllAnchors(anchorNo).x = PlateCalculations.prntshearBO_x(boIndex).x Then
+                                If PlateCalculations.anchAllAnchors(anchorNo).y = PlateCalculations.prntshearBO_x(boIndex).y Then
+                                    If (PlateCalculations.anchAllAnchors(anchorNo).x <> 0 Or PlateCalculations.anchAllAnchors(anchorNo).y <> 0) Or (PlateCalculations.anchAllAnchors(anchorNo).x = 0 And PlateCalculations.anchAllAnchors(anchorNo).y = 0 And ConcShNew.zero_zero_X = True) Then
+                                        If (ConcShNew.x_sh_dir = "positive" And PlateCalculations.prntshearBO_x(boIndex).V_x > 0) Or (ConcShNew.x_sh_dir = "negative" And PlateCalculations.prntshearBO_x(boIndex).V_x < 0) Then
                                             ' Same right-side polygon as the grid pattern: 1.5
                                             ' slope ends, clipped to the top or bottom edge.
-                                            If (ConcShNew.x_sh_dir = "positive" And column1 = NCOL - anchourdis + 1) Then
-                                                Dim prime(0 To 4) As XPoint
-                                                prime(0) = New XPoint(polx + tablew, poly)
+                                            If (ConcShNew.x_sh_dir = "positive" And column1 = NCOL - breakoutLine + 1) Then
+                                                Dim boArea(0 To 4) As XPoint
+                                                boArea(0) = New XPoint(polx + tablew, poly)
                                                 If anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2) < poly Then
-                                                    prime(1) = New XPoint(anchordistancex + cbox / 2 + (pointt + pointh * (NROW - row1)) / 1.5, poly)
+                                                    boArea(1) = New XPoint(anchordistancex + cbox / 2 + (pointt + pointh * (NROW - row1)) / 1.5, poly)
                                                 Else
-                                                    prime(1) = New XPoint(polx + tablew, anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2))
+                                                    boArea(1) = New XPoint(polx + tablew, anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2))
                                                 End If
-                                                prime(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
+                                                boArea(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
                                                 If anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2) > poly + tableh Then
-                                                    prime(3) = New XPoint(anchordistancex + cbox / 2 + (pointb + pointh * (row1 - 1)) / 1.5, poly + tableh)
+                                                    boArea(3) = New XPoint(anchordistancex + cbox / 2 + (pointb + pointh * (row1 - 1)) / 1.5, poly + tableh)
                                                 Else
-                                                    prime(3) = New XPoint(polx + tablew, anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2))
+                                                    boArea(3) = New XPoint(polx + tablew, anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2))
                                                 End If
-                                                prime(4) = New XPoint(polx + tablew, poly + tableh)
-                                                gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, prime, XFillMode.Winding)
+                                                boArea(4) = New XPoint(polx + tablew, poly + tableh)
+                                                gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, boArea, XFillMode.Winding)
                                             End If
 
                                             ' Same left-side polygon as the grid pattern.
-                                            If ConcShNew.x_sh_dir = "negative" And column1 = anchourdis Then
-                                                Dim prime(0 To 4) As XPoint
-                                                prime(0) = New XPoint(polx, poly)
+                                            If ConcShNew.x_sh_dir = "negative" And column1 = breakoutLine Then
+                                                Dim boArea(0 To 4) As XPoint
+                                                boArea(0) = New XPoint(polx, poly)
                                                 If anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx) < poly Then
-                                                    prime(1) = New XPoint(anchordistancex + cbox / 2 - (anchordistancey + cbox / 2 - poly) / 1.5, poly)
+                                                    boArea(1) = New XPoint(anchordistancex + cbox / 2 - (anchordistancey + cbox / 2 - poly) / 1.5, poly)
                                                 Else
-                                                    prime(1) = New XPoint(polx, anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx))
+                                                    boArea(1) = New XPoint(polx, anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx))
                                                 End If
-                                                prime(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
+                                                boArea(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
                                                 If anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx) > poly + tableh Then
-                                                    prime(3) = New XPoint(anchordistancex + cbox / 2 - (poly + tableh - anchordistancey - cbox / 2) / 1.5, poly + tableh)
+                                                    boArea(3) = New XPoint(anchordistancex + cbox / 2 - (poly + tableh - anchordistancey - cbox / 2) / 1.5, poly + tableh)
                                                 Else
-                                                    prime(3) = New XPoint(polx, anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx))
+                                                    boArea(3) = New XPoint(polx, anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx))
                                                 End If
-                                                prime(4) = New XPoint(polx, poly + tableh)
-                                                gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, prime, XFillMode.Winding)
+                                                boArea(4) = New XPoint(polx, poly + tableh)
+                                                gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, boArea, XFillMode.Winding)
                                             End If
                                         End If
                                     End If
@@ -250,7 +250,7 @@ Partial Public Class Output
                         Next
                         ' Advances only for anchor cells, keeping the label and the lookup in
                         ' step.
-                        fcctr = fcctr + 1
+                        anchorNo = anchorNo + 1
                     ElseIf row1 = 1 Or row1 = NROW Then
                         ' Top or bottom row of an inner column; placed the same way as the side
                         ' columns.
@@ -258,49 +258,49 @@ Partial Public Class Output
                         anchordistancey = ltcoly - (row1 - 1) * pointh - (cbox / 2)
 
                         gfx.DrawEllipse(XBrushes.LightGray, anchordistancex, anchordistancey, cbox, cbox)
-                        gfx.DrawString(fcctr, regTBFont, XBrushes.Gray, anchordistancex + 10, anchordistancey + 15)
+                        gfx.DrawString(anchorNo, regTBFont, XBrushes.Gray, anchordistancex + 10, anchordistancey + 15)
 
 
                         ' Same matching, direction and column rules as above.
-                        For asfg As Integer = 1 To PlateCalculations.prntshearBO_x.Count - 1
-                            If PlateCalculations.anchAllAnchors(fcctr).x = PlateCalculations.prntshearBO_x(asfg).x Then
-                                If PlateCalculations.anchAllAnchors(fcctr).y = PlateCalculations.prntshearBO_x(asfg).y Then
-                                    If (PlateCalculations.anchAllAnchors(fcctr).x <> 0 Or PlateCalculations.anchAllAnchors(fcctr).y <> 0) Or (PlateCalculations.anchAllAnchors(fcctr).x = 0 And PlateCalculations.anchAllAnchors(fcctr).y = 0 And ConcShNew.zero_zero_X = True) Then
-                                        If (ConcShNew.x_sh_dir = "positive" And PlateCalculations.prntshearBO_x(asfg).V_x > 0) Or (ConcShNew.x_sh_dir = "negative" And PlateCalculations.prntshearBO_x(asfg).V_x < 0) Then
-                                            If (ConcShNew.x_sh_dir = "positive" And column1 = NCOL - anchourdis + 1) Then
-                                                Dim prime(0 To 4) As XPoint
-                                                prime(0) = New XPoint(polx + tablew, poly)
+                        For boIndex As Integer = 1 To PlateCalculations.prntshearBO_x.Count - 1
+                            If PlateCalculations.anchAllAnchors(anchorNo).x = PlateCalculations.prntshearBO_x(boIndex).x Then
+                                If PlateCalculations.anchAllAnchors(anchorNo).y = PlateCalculations.prntshearBO_x(boIndex).y Then
+                                    If (PlateCalculations.anchAllAnchors(anchorNo).x <> 0 Or PlateCalculations.anchAllAnchors(anchorNo).y <> 0) Or (PlateCalculations.anchAllAnchors(anchorNo).x = 0 And PlateCalculations.anchAllAnchors(anchorNo).y = 0 And ConcShNew.zero_zero_X = True) Then
+                                        If (ConcShNew.x_sh_dir = "positive" And PlateCalculations.prntshearBO_x(boIndex).V_x > 0) Or (ConcShNew.x_sh_dir = "negative" And PlateCalculations.prntshearBO_x(boIndex).V_x < 0) Then
+                                            If (ConcShNew.x_sh_dir = "positive" And column1 = NCOL - breakoutLine + 1) Then
+                                                Dim boArea(0 To 4) As XPoint
+                                                boArea(0) = New XPoint(polx + tablew, poly)
                                                 If anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2) < poly Then
-                                                    prime(1) = New XPoint(anchordistancex + cbox / 2 + (pointt + pointh * (NROW - row1)) / 1.5, poly)
+                                                    boArea(1) = New XPoint(anchordistancex + cbox / 2 + (pointt + pointh * (NROW - row1)) / 1.5, poly)
                                                 Else
-                                                    prime(1) = New XPoint(polx + tablew, anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2))
+                                                    boArea(1) = New XPoint(polx + tablew, anchordistancey + cbox / 2 - 1.5 * (polx + tablew - anchordistancex - cbox / 2))
                                                 End If
-                                                prime(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
+                                                boArea(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
                                                 If anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2) > poly + tableh Then
-                                                    prime(3) = New XPoint(anchordistancex + cbox / 2 + (pointb + pointh * (row1 - 1)) / 1.5, poly + tableh)
+                                                    boArea(3) = New XPoint(anchordistancex + cbox / 2 + (pointb + pointh * (row1 - 1)) / 1.5, poly + tableh)
                                                 Else
-                                                    prime(3) = New XPoint(polx + tablew, anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2))
+                                                    boArea(3) = New XPoint(polx + tablew, anchordistancey + cbox / 2 + 1.5 * (polx + tablew - anchordistancex - cbox / 2))
                                                 End If
-                                                prime(4) = New XPoint(polx + tablew, poly + tableh)
-                                                gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, prime, XFillMode.Winding)
+                                                boArea(4) = New XPoint(polx + tablew, poly + tableh)
+                                                gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, boArea, XFillMode.Winding)
                                             End If
 
-                                            If ConcShNew.x_sh_dir = "negative" And column1 = anchourdis Then
-                                                Dim prime(0 To 4) As XPoint
-                                                prime(0) = New XPoint(polx, poly)
+                                            If ConcShNew.x_sh_dir = "negative" And column1 = breakoutLine Then
+                                                Dim boArea(0 To 4) As XPoint
+                                                boArea(0) = New XPoint(polx, poly)
                                                 If anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx) < poly Then
-                                                    prime(1) = New XPoint(anchordistancex + cbox / 2 - (anchordistancey + cbox / 2 - poly) / 1.5, poly)
+                                                    boArea(1) = New XPoint(anchordistancex + cbox / 2 - (anchordistancey + cbox / 2 - poly) / 1.5, poly)
                                                 Else
-                                                    prime(1) = New XPoint(polx, anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx))
+                                                    boArea(1) = New XPoint(polx, anchordistancey + cbox / 2 - 1.5 * (anchordistancex + cbox / 2 - polx))
                                                 End If
-                                                prime(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
+                                                boArea(2) = New XPoint(anchordistancex + cbox / 2, anchordistancey + cbox / 2)
                                                 If anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx) > poly + tableh Then
-                                                    prime(3) = New XPoint(anchordistancex + cbox / 2 - (poly + tableh - anchordistancey - cbox / 2) / 1.5, poly + tableh)
+                                                    boArea(3) = New XPoint(anchordistancex + cbox / 2 - (poly + tableh - anchordistancey - cbox / 2) / 1.5, poly + tableh)
                                                 Else
-                                                    prime(3) = New XPoint(polx, anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx))
+                                                    boArea(3) = New XPoint(polx, anchordistancey + cbox / 2 + 1.5 * (anchordistancex + cbox / 2 - polx))
                                                 End If
-                                                prime(4) = New XPoint(polx, poly + tableh)
-                                                gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, prime, XFillMode.Winding)
+                                                boArea(4) = New XPoint(polx, poly + tableh)
+                                                gfx.DrawPolygon(XPens.Transparent, XBrushes.Cyan, boArea, XFillMode.Winding)
                                             End If
                                         End If
                                     End If
@@ -309,7 +309,7 @@ Partial Public Class Output
 
                         Next
                         ' Advances only for anchor cells, as in the side-column branch.
-                        fcctr = fcctr + 1
+                        anchorNo = anchorNo + 1
                     End If
                 Next
             Next
