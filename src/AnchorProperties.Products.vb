@@ -273,7 +273,7 @@ Partial Public Class AnchorProperties
     End Sub
 
     ''' <summary>
-    ''' Digits, backspace and one decimal point only, as Form1's Hc_Box_KeyPress.
+    ''' Digits, backspace and one decimal point only, as Form1's Layout_KeyPress.
     ''' </summary>
     Private Sub Number_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Abrg_Box.KeyPress, Ase_Box.KeyPress, da_Box.KeyPress, futa_Box.KeyPress, fy_Box.KeyPress, ha_Box.KeyPress, hef_Box.KeyPress, tfix_Box.KeyPress, LongTemp_Box.KeyPress, ShortTemp_Box.KeyPress
         If (Asc(e.KeyChar) < Asc("0") Or Asc(e.KeyChar) > Asc("9")) And Asc(e.KeyChar) <> 8 And Asc(e.KeyChar) <> 46 Then

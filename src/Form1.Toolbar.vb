@@ -225,7 +225,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Hc_Box_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Sx_Box.KeyPress, Sy_Box.KeyPress, CT_Box.KeyPress, CB_Box.KeyPress, CL_Box.KeyPress, CR_Box.KeyPress, CpL_Box.KeyPress, CpT_Box.KeyPress, Lpx_Box.KeyPress, Lpy_Box.KeyPress
+    Private Sub Layout_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Sx_Box.KeyPress, Sy_Box.KeyPress, CT_Box.KeyPress, CB_Box.KeyPress, CL_Box.KeyPress, CR_Box.KeyPress, CpL_Box.KeyPress, CpT_Box.KeyPress, Lpx_Box.KeyPress, Lpy_Box.KeyPress
         ' Digits, backspace (8) and the decimal point (46) get through; all other characters are
         ' dropped.
         If (Asc(e.KeyChar) < Asc("0") Or Asc(e.KeyChar) > Asc("9")) And Asc(e.KeyChar) <> 8 And Asc(e.KeyChar) <> 46 Then
