@@ -42,7 +42,7 @@ Partial Public Class Form1
             Next
             ' Shown before rows are added, so the scaling of its first showing leaves them in place.
             ResultPanel.Show()
-            Yb = 0
+            resultRowTop = 0
         End If
 
         For Each item As Integer In items
@@ -254,7 +254,7 @@ Partial Public Class Form1
                 prefix = prefix & heads(k)
             Next
         End Using
-        Dim y As Integer = Yb + ResultPanel.QresultMain_Panel.AutoScrollPosition.Y
+        Dim y As Integer = resultRowTop + ResultPanel.QresultMain_Panel.AutoScrollPosition.Y
         For k As Integer = 0 To texts.Length - 1
             Dim lbl As New Label()
             lbl.Text = texts(k)
@@ -281,6 +281,6 @@ Partial Public Class Form1
             ResultPanel.QresultMain_Panel.Controls.Add(btn)
             x = x + btn.Width + 4
         Next
-        Yb = Yb + btn.Height + 4
+        resultRowTop = resultRowTop + btn.Height + 4
     End Sub
 End Class

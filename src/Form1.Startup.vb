@@ -137,25 +137,25 @@ Partial Public Class Form1
 
         End If
 
-        intX = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Width
-        intY = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height
+        screenWidth = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Width
+        screenHeight = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height
 
         ' At a ratio of 1.5 this asks for 1296 x 825, then caps each side at the screen size minus
         ' 50.
         Me.Height = 550 * dpiRATIO
 
         Me.Width = 864 * dpiRATIO
-        If Me.Width > intX - 50 Then
-            Me.Width = intX - 50
+        If Me.Width > screenWidth - 50 Then
+            Me.Width = screenWidth - 50
         End If
-        If Me.Height > intY - 50 Then
-            Me.Height = intY - 50
+        If Me.Height > screenHeight - 50 Then
+            Me.Height = screenHeight - 50
         End If
 
         ' Centres the window. For example, a screen 1920 wide and a window 1296 wide give Left =
         ' 312.
-        Me.Top = (intY / 2) - (Me.Height / 2)
-        Me.Left = (intX / 2) - (Me.Width / 2)
+        Me.Top = (screenHeight / 2) - (Me.Height / 2)
+        Me.Left = (screenWidth / 2) - (Me.Width / 2)
         appPath = Path.GetDirectoryName(Application.ExecutablePath)
         Dim dInfo As New IO.DirectoryInfo(appPath)
         Dim dParent As IO.DirectoryInfo = dInfo.Parent

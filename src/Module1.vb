@@ -19,8 +19,8 @@ Public Module Module1
     Public Path1, indexchange, IndexRevision, IChange As Object
     Public dirpath, filename, simpfilename, filepath, filepathload As String
     Public appPath, parentPath As String
-    Public AltText As String, Yvalue As String
-    Public intX As Object, intY As Object, dpiRATIO As Object
+    Public abrgLabel As String, yieldText As String
+    Public screenWidth As Object, screenHeight As Object, dpiRATIO As Object
     Public Title As Object, PrVersion As Object
     Public WriteOutput As Object
     Public CheckUpdate As Integer, ExpDate As Integer
@@ -157,7 +157,7 @@ Public Module Module1
     Public simp_forprint(10000, 3) As String
     Public forprintcounter As Integer, prntpagenumber As Integer
     Public simp_forprintcounter As Integer, simp_prntpagenumber As Integer
-    Public i_button, jj, Yb As Integer
+    Public i_button, jj, resultRowTop As Integer
     Public btn As Button
     Public nListCount, panelclearindex As Integer
     Public CaseX As Integer, CaseY As Integer

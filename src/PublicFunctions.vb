@@ -389,17 +389,17 @@ LoadFailed:
         FileClose()
         ' Output mode replaces any existing file at filepath.
         FileOpen(i, filepath, OpenMode.Output)
-        AltText = "Anchor Head Bearing Area = "
+        abrgLabel = "Anchor Head Bearing Area = "
         ' The ABRG label depends on the anchor type. Adhesive anchors get no ABRG line at all, so
         ' reading such a file leaves Abrg_Box and Abrg unchanged.
-        If AnchorProperties.AnchorType_Combo.Text = "J or L Hook" Then AltText = "Bearing Length of Hook = "
-        If AnchorProperties.AnchorType_Combo.Text = "Adhesive" Then AltText = ""
+        If AnchorProperties.AnchorType_Combo.Text = "J or L Hook" Then abrgLabel = "Bearing Length of Hook = "
+        If AnchorProperties.AnchorType_Combo.Text = "Adhesive" Then abrgLabel = ""
 
-        Yvalue = AnchorProperties.fy_Box.Text
+        yieldText = AnchorProperties.fy_Box.Text
         ' The yield strength is written only for steel type "OTHER". For other types no FYTA line
         ' is written, so openfile leaves fy_Box as it is.
         If AnchorProperties.SteelType_Combo.Text <> "OTHER" Then
-            Yvalue = ""
+            yieldText = ""
         End If
 
         ' Every line puts a four-character key first and its value at column 40, where openfile
@@ -448,15 +448,15 @@ LoadFailed:
         End If
         PrintLine(i, "MACH.  Anchor Material: ", TAB(40), AnchorProperties.SteelType_Combo.Text)
         PrintLine(i, "FUTA.  Steel Ultimate Strength = ", TAB(40), Format(AnchorProperties.futa_Box.Text, ""))
-        If Yvalue <> "" Then
-            PrintLine(i, "FYTA.  Steel Yield Strength = ", TAB(40), Yvalue)
+        If yieldText <> "" Then
+            PrintLine(i, "FYTA.  Steel Yield Strength = ", TAB(40), yieldText)
         End If
         PrintLine(i, "DUCT.  Anchor Material Ductile? ", TAB(40), AnchorProperties.Ductile_Box.Text)
         PrintLine(i, "DACH.  Anchor Diameter = ", TAB(40), AnchorProperties.da_Box.Text)
         PrintLine(i, "AASE.  Effective C/s Area = ", TAB(40), AnchorProperties.Ase_Box.Text)
-        If AltText <> "" Then
+        If abrgLabel <> "" Then
             Print(i, "ABRG.  ")
-            PrintLine(i, AltText, TAB(40), AnchorProperties.Abrg_Box.Text)
+            PrintLine(i, abrgLabel, TAB(40), AnchorProperties.Abrg_Box.Text)
         End If
         PrintLine(i, "AHEF.  Anchor Embedment Depth = ", TAB(40), AnchorProperties.hef_Box.Text)
 
